@@ -1,0 +1,64 @@
+Partial Class IrsForm1096Uc
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents IrsFormData1099Div As CheckBox
+    Public WithEvents Label32 As Label
+    Friend WithEvents Panel34 As Panel
+    Friend WithEvents IrsFormData1098C As CheckBox
+    Public WithEvents Label25 As Label
+    Friend WithEvents Panel33 As Panel
+    Friend WithEvents IrsFormData1098 As CheckBox
+    Public WithEvents Label24 As Label
+    Friend WithEvents Panel32 As Panel
+    Friend WithEvents IrsFormData1097BTC As CheckBox
+    Public WithEvents Label23 As Label
+    Friend WithEvents Panel51 As Panel
+    Friend WithEvents IrsFormData1098t As CheckBox
+    Public WithEvents Label43 As Label
+    Friend WithEvents Panel49 As Panel
+    Friend WithEvents IrsFormData1099c As CheckBox
+    Public WithEvents Label41 As Label
+    Friend WithEvents Panel50 As Panel
+    Friend WithEvents IrsFormData1099Cap As CheckBox
+    Public WithEvents Label42 As Label
+    Friend WithEvents Panel48 As Panel
+    Friend WithEvents IrsFormData1099b As CheckBox
+    Public WithEvents Label40 As Label
+
+    Friend WithEvents Panel36 As Panel
+    Friend WithEvents Panel37 As Panel
+    Friend WithEvents Panel38 As Panel
+    Friend WithEvents Panel39 As Panel
+    Friend WithEvents Panel46 As Panel
+    Friend WithEvents Panel47 As Panel
+    Friend WithEvents Panel52 As Panel
+    Friend WithEvents Panel53 As Panel
+    Friend WithEvents Panel54 As Panel
+    Friend WithEvents Panel55 As Panel
+    Friend WithEvents Panel56 As Panel
+    Friend WithEvents Panel57 As Panel
+    Friend WithEvents Panel58 As Panel
+    Friend WithEvents Panel59 As Panel
+    Friend WithEvents IrsFormData1099Misc As CheckBox
+    Public WithEvents Label51 As Label
+    Friend WithEvents Panel60 As Panel
+    Friend WithEvents IrsFormData1099Ltc As CheckBox
+    Public WithEvents Label52 As Label
+    Friend WithEvents Panel35 As Panel
+    Friend WithEvents IrsFormData1099A As CheckBox
+    Public WithEvents Label27 As Label
+    Public WithEvents lblInstruction As Label
+    Friend WithEvents Panel64 As Panel
+    Friend WithEvents IrsFormData1098F As CheckBox
+    Public WithEvents Label56 As Label
+    Friend WithEvents Panel61 As Panel
+    Public WithEvents Label57 As Label
+    Friend WithEvents IrsFormData3922 As CheckBox
+    Public WithEvents Label39 As Label
+    Public WithEvents Label30 As Label
+    Friend WithEvents IrsFormData5498 As CheckBox
+    Friend WithEvents IrsFormData5498Esa As CheckBox
+    Public WithEvents Label44 As Label
+    Friend WithEvents IrsFormData5498QA As CheckBox
+    Public WithEvents Label45 As Label
+End Class

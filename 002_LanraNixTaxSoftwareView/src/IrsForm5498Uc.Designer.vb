@@ -1,0 +1,67 @@
+Partial Class IrsForm5498Uc
+    Inherits System.Windows.Forms.UserControl
+
+    Public WithEvents Label52 As System.Windows.Forms.Label
+    Public WithEvents dptDateRMD As System.Windows.Forms.TextBox
+    Friend WithEvents Panel20 As System.Windows.Forms.Panel
+    Friend WithEvents Panel19 As System.Windows.Forms.Panel
+    Public WithEvents Label50 As System.Windows.Forms.Label
+    Public WithEvents Label49 As System.Windows.Forms.Label
+    Public WithEvents txtAmtRMD As System.Windows.Forms.TextBox
+    Friend WithEvents Panel17 As System.Windows.Forms.Panel
+    Public WithEvents Label42 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Public WithEvents txtAmtLifeInsurance As System.Windows.Forms.TextBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Public WithEvents txtAmtIraContributions As System.Windows.Forms.TextBox
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Panel18 As System.Windows.Forms.Panel
+    Public WithEvents Label46 As System.Windows.Forms.Label
+    Public WithEvents Label34 As System.Windows.Forms.Label
+    Public WithEvents Label44 As System.Windows.Forms.Label
+    Public WithEvents txtAmtRothIRA As System.Windows.Forms.TextBox
+    Public WithEvents txtCodeAsset As System.Windows.Forms.TextBox
+    Friend WithEvents Panel27 As System.Windows.Forms.Panel
+    Public WithEvents Label66 As System.Windows.Forms.Label
+    Public WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Panel26 As System.Windows.Forms.Panel
+    Public WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents Panel25 As System.Windows.Forms.Panel
+    Public WithEvents Label68 As System.Windows.Forms.Label
+    Public WithEvents lblFormYear As System.Windows.Forms.Label
+    Friend WithEvents Panel24 As System.Windows.Forms.Panel
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents txtAccountNumber As System.Windows.Forms.TextBox
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Public WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Public WithEvents txtRecipientNameSuffix As System.Windows.Forms.TextBox
+    Public WithEvents Label43 As System.Windows.Forms.Label
+    Public WithEvents txtRecipientNameFirst As System.Windows.Forms.TextBox
+    Public WithEvents txtRecipientNameLast As System.Windows.Forms.TextBox
+    Public WithEvents txtRecipientNameMiddleInitial As System.Windows.Forms.TextBox
+    Public WithEvents txtTaxpayerNo As System.Windows.Forms.TextBox
+    Public WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Panel16 As System.Windows.Forms.Panel
+    Public WithEvents Label41 As System.Windows.Forms.Label
+    Public WithEvents txtRecipientAddressCityStateZip As System.Windows.Forms.TextBox
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Public WithEvents txtFederalNum As System.Windows.Forms.TextBox
+    Public WithEvents Label33 As System.Windows.Forms.Label
+    Public WithEvents txtAmtRollover As System.Windows.Forms.TextBox
+    Public WithEvents txtFilerName As System.Windows.Forms.TextBox
+    Public WithEvents txtFilerAddressLine1 As System.Windows.Forms.TextBox
+    Public WithEvents txtFilerAddressLine2 As System.Windows.Forms.TextBox
+    Public WithEvents txtFilerAddressCityStateZip As System.Windows.Forms.TextBox
+    Public WithEvents txtFilerPhone As System.Windows.Forms.TextBox
+
+End Class
