@@ -2,7 +2,7 @@ using System.Linq;
 
 namespace LanraNix.Utilities
 {
-    public class QueryBuilder
+    public partial class QueryBuilder
     {
 
         #region 2021 Updated Queries

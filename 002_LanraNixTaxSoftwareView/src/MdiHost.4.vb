@@ -134,12 +134,6 @@ setValue:
         Return retVal
     End Function
 
-    Public Enum UpdaterStatus
-        None
-        Downloaded
-        Downloading
-    End Enum
-
     Public Function CheckUpdater() As UpdaterStatus
         Dim retVal As UpdaterStatus = UpdaterStatus.None
         Try

@@ -50,6 +50,10 @@ Partial Friend Class TutorialOnScreen
     Private Property CurrMdiHostVm As MdiHostVm
     Private Property Vm As New TutorialOnScreenVm
 
+    Public Sub New()
+        Me.New(Nothing)
+    End Sub
+
     Public Sub New(currentMdiHostVm As MdiHostVm, Optional currentFiler As FilerVm = Nothing)
         InitializeComponent()
         CurrMdiHostVm = currentMdiHostVm

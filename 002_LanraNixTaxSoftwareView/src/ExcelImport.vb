@@ -1,0 +1,12 @@
+Imports LanraNix.TaxSoftware.Enums
+Imports LanraNix.TaxSoftware.ViewModel
+
+''' <summary>Placeholder: the utilities issue delivers this form.</summary>
+Public Class ExcelImport
+    Inherits Form
+
+    Public Sub New(currentMdiHostVm As MdiHostVm, filerVm As FilerVm)
+        Throw New NotImplementedException()
+    End Sub
+
+End Class

@@ -1,0 +1,11 @@
+Namespace ViewModel
+
+    Partial Public Class MdiHostVm
+
+        Public Sub CreateExportPayerTable()
+            Throw New NotImplementedException()
+        End Sub
+
+    End Class
+
+End Namespace
