@@ -18,19 +18,20 @@ namespace LanraNix.Utilities
             {
                 return string.Empty;
             }
-            var name = value.ToString();
-            var field = value.GetType().GetField(name);
-            if (field == null)
+            // An enum may give one value several names; the name that carries a description wins.
+            foreach (var field in value.GetType().GetFields(System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.Static))
             {
-                // Combined flags or an undefined number have no field of their own.
-                return name;
+                var attributes = (DescriptionAttribute[])field.GetCustomAttributes(typeof(DescriptionAttribute), false);
+                if (attributes.Length > 0 && Equals(field.GetValue(null), value))
+                {
+                    return attributes[0].Description;
+                }
             }
-            var attributes = (DescriptionAttribute[])field.GetCustomAttributes(typeof(DescriptionAttribute), false);
-            return attributes.Length > 0 ? attributes[0].Description : name;
+            return value.ToString();
         }
 
         /// <summary>
-        /// One pair per enum member in declaration order: Key is the enum value (the ValueMember,
+        /// One pair per enum value in value order: Key is the enum value (the ValueMember,
         /// so SelectedValue is the enum) and Value is its description (the DisplayMember). A new
         /// list is returned on each call so combo boxes do not share a binding position.
         /// </summary>
@@ -39,6 +40,10 @@ namespace LanraNix.Utilities
             var list = new List<KeyValuePair<T, string>>();
             foreach (T item in Enum.GetValues(typeof(T)))
             {
+                if (list.Exists(pair => pair.Key.Equals(item)))
+                {
+                    continue;
+                }
                 list.Add(new KeyValuePair<T, string>(item, GetEnumDescription(item)));
             }
             return list;

@@ -1,3 +1,5 @@
+Imports LanraNix.Utilities.StringUtil
+Imports LanraNix.Utilities.MyMsg
 Imports LanraNix.TaxSoftware.Enums
 Imports LanraNix.TaxSoftware.ViewModel
 Imports LanraNix.Utilities
