@@ -19,12 +19,6 @@ Namespace ViewModel
         Public Property SoftwareVersion As ApplicationPermissionEnum = ApplicationPermissionEnum.LaserLink
         Public Property Filers As New BindingList(Of FilerVm)
 
-        Public ReadOnly Property SoftwareTaxYear As Integer
-            Get
-                Return BaseVm.SoftwareTaxYear
-            End Get
-        End Property
-
 #Region "Edition and forms"
 
         ''' <summary>
