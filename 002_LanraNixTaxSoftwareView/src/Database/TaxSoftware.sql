@@ -1853,4 +1853,38 @@ INSERT INTO lkupState (StateOrProvinceCode, Name) VALUES
     ('PR', 'Puerto Rico'),
     ('VI', 'U.S. Virgin Islands');
 
+-- Utilities: the import error list and the payers and recipients the e-file export sends
+CREATE TABLE ImportError (
+    Id           INTEGER PRIMARY KEY AUTOINCREMENT NOT NULL,
+    FilerId      INT,
+    FormType     VARCHAR(20),
+    RowNumber    INT,
+    Name         VARCHAR(100),
+    ErrorMessage VARCHAR(300),
+    DateImported DATETIME
+);
+
+CREATE TABLE ExportPayerRecipient (
+    Id                     INTEGER PRIMARY KEY AUTOINCREMENT NOT NULL,
+    FilerId                INT,
+    RecipientId            INT,
+    TaxId                  VARCHAR(200),
+    IsTaxIdSSN             BIT,
+    EntityName1            VARCHAR(100),
+    EntityName2            VARCHAR(100),
+    PersNameFirst          VARCHAR(50),
+    PersNameMiddle         VARCHAR(50),
+    PersNameLast           VARCHAR(50),
+    PersNameSuffix         VARCHAR(10),
+    AddressStreetLine1     VARCHAR(100),
+    AddressStreetLine2     VARCHAR(100),
+    AddressCity            VARCHAR(50),
+    AddressStateOrProvince VARCHAR(50),
+    AddressCountryCode     VARCHAR(2),
+    AddressPostalCode      VARCHAR(20),
+    Phone                  VARCHAR(20),
+    Email                  VARCHAR(100),
+    IsExported             BIT DEFAULT 0
+);
+
 COMMIT;
