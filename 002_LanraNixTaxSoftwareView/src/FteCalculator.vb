@@ -6,17 +6,17 @@
 Public Class FteCalculator
     Inherits Form
 
-    Public dgvMonths As New DataGridView With {.Left = 12, .Top = 40, .Width = 616, .Height = 320, .AllowUserToAddRows = False,
+    Public dgvMonths As New DataGridView With {.Left = 12, .Top = 40, .Width = 616, .Height = 288, .AllowUserToAddRows = False,
         .AllowUserToDeleteRows = False, .RowHeadersVisible = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
-    Public lblAverage As New Label With {.Left = 12, .Top = 372, .Width = 400}
-    Public WithEvents cmdCalculate As New Button With {.Text = "Calculate", .Left = 448, .Top = 368, .Width = 85}
-    Public WithEvents cmdClose As New Button With {.Text = "Close", .Left = 543, .Top = 368, .Width = 85}
+    Public lblAverage As New Label With {.Left = 12, .Top = 340, .Width = 400}
+    Public WithEvents cmdCalculate As New Button With {.Text = "Calculate", .Left = 448, .Top = 336, .Width = 85}
+    Public WithEvents cmdClose As New Button With {.Text = "Close", .Left = 543, .Top = 336, .Width = 85}
 
     Public Sub New()
         Text = "FTE Calculator"
         FormBorderStyle = FormBorderStyle.FixedDialog
         StartPosition = FormStartPosition.CenterScreen
-        ClientSize = New Size(640, 405)
+        ClientSize = New Size(640, 373)
         MaximizeBox = False
         MinimizeBox = False
         Controls.Add(New Label With {.Left = 12, .Top = 10, .Width = 616, .Height = 28,
@@ -25,7 +25,7 @@ Public Class FteCalculator
         dgvMonths.Columns.Add("Month", "Month")
         dgvMonths.Columns.Add("FullTime", "Full-Time Employees")
         dgvMonths.Columns.Add("PartTimeHours", "Part-Time Hours")
-        dgvMonths.Columns.Add("Fte", "Full-Time + FTE Employees")
+        dgvMonths.Columns.Add("Fte", "Total FTEs")
         dgvMonths.Columns("Month").ReadOnly = True
         dgvMonths.Columns("Fte").ReadOnly = True
         dgvMonths.Columns("PartTimeHours").FillWeight = 200

@@ -18,6 +18,7 @@ Public Class PayeesErr
         MinimizeBox = False
         Controls.AddRange({dgvErrors, cmdClose})
         dgvErrors.DataSource = If(currentMdiHostVm, New MdiHostVm()).GetImportErrors()
+        If dgvErrors.Columns.Contains("Error") Then dgvErrors.Columns("Error").FillWeight = 300
         CancelButton = cmdClose
     End Sub
 
