@@ -11,4 +11,4 @@ if [ -x /usr/sbin/cupsd ] && ! lpstat -d 2>/dev/null | grep -q PDF; then
   sleep 1
   lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null && lpadmin -d PDF
 fi
-(echo > /dev/tcp/127.0.0.1/5081) 2>/dev/null || { python3 "$STUBS/services.py" 5081 & sleep 1; }
+(echo > /dev/tcp/127.0.0.1/5081) 2>/dev/null || { python3 "$STUBS/services.py" 5081 >/dev/null 2>&1 & sleep 1; }

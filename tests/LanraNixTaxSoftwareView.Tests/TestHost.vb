@@ -43,7 +43,7 @@ Public Module TestHost
     ''' <summary>Starts stubs/services.py on port 5081 unless something already listens there.</summary>
     Public Sub EnsureServices()
         If IsListening(5081) Then Return
-        _services = Process.Start(New ProcessStartInfo("python3", $"""{Path.Combine(RepoRoot, "stubs", "services.py")}"" 5081") With {.UseShellExecute = False})
+        _services = Process.Start(New ProcessStartInfo("python3", $"""{Path.Combine(RepoRoot, "stubs", "services.py")}"" 5081") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
         For i = 1 To 50
             If IsListening(5081) Then Return
             Threading.Thread.Sleep(100)
