@@ -254,7 +254,10 @@ Public Class FilerUc
 #End Region
 
     Private Sub btnDeleteFiler_Click(sender As System.Object, e As System.EventArgs) Handles btnDeleteFiler.Click
-        MsgBox(String.Format("Are you sure you want to delete the Payer/Company '{0}' and all of its Recipient data?", _vm.LocationAndName), MsgBoxStyle.Critical, "Delete Payer and Recipients")
+        If MsgBox(String.Format("Are you sure you want to delete the Payer/Company '{0}' and all of its Recipient data?", _vm.LocationAndName), MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, "Delete Payer and Recipients") = MsgBoxResult.Yes Then
+            _vm.Delete()
+            TryCast(Me.ParentForm, ManagePayersAndRecipients).Rebind()
+        End If
     End Sub
 
 

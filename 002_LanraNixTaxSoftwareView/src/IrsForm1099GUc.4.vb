@@ -138,7 +138,7 @@ Partial Public Class IrsForm1099GUc
             End If
             ' After the dialog, SaveData is called in "return" mode. An empty result list is the
             ' signal to reload the grid and show its first row.
-            Dim nullValue As List(Of Integer)
+            Dim nullValue As List(Of KeyValuePair(Of String, String))
             modFiler.CheckSave = "return"
             nullValue = modFiler.SaveData()
             If nullValue.Count = 0 Then
