@@ -15,8 +15,10 @@ Public Class ManagePayersAndRecipients
     Private ReadOnly _vm As MdiHostVm
     Private _binding As Boolean
 
+    ''' <summary>The default instance that MdiHost names; it is not put into the main window.</summary>
     Public Sub New()
         Me.New(New MdiHostVm)
+        MdiParent = Nothing
     End Sub
 
     Public Sub New(currentMdiHostVm As MdiHostVm)
@@ -35,6 +37,8 @@ Public Class ManagePayersAndRecipients
         ClientSize = New Size(950, 485)
         MdiParent = Application.OpenForms.OfType(Of MdiHost)().FirstOrDefault()
         FilerUc1.CurrentMdiHostVm = _vm
+        ' Mono does not size the grid's AllCells columns to bound data by itself.
+        AddHandler FilerUc1.dgvRecipients.DataBindingComplete, AddressOf SizeGridColumns
         Rebind()
     End Sub
 
@@ -59,6 +63,12 @@ Public Class ManagePayersAndRecipients
         If selected IsNot Nothing Then vm.GetData(selected.Id)
         FilerUc1.CurrentFilerVm = vm
         FilerUc1.btnDeleteFiler.Visible = vm.Id <> 0
+    End Sub
+
+    Private Sub SizeGridColumns(sender As Object, e As EventArgs)
+        For Each c As DataGridViewColumn In FilerUc1.dgvRecipients.Columns
+            If c.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells Then FilerUc1.dgvRecipients.AutoResizeColumn(c.Index, DataGridViewAutoSizeColumnMode.AllCells)
+        Next
     End Sub
 
     Private Sub lstPayers_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstPayers.SelectedIndexChanged

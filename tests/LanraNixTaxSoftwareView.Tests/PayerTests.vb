@@ -64,7 +64,11 @@ Public Class PayerTests
     <Fact>
     Public Sub AddPayerThroughTheDialogListsItAndStoresTheTinEncrypted()
         WithManageWindow(Sub(host, manage, watcher)
-                             Assert.Equal(0, host.CurrMdiHostVm.GetFilers())
+                             host.mnu1099nec.PerformClick()
+                             Assert.Contains(watcher.Seen, Function(s) s.StartsWith(host.mnu1099nec.Text))
+                             ' The Tax Forms menu closed the window; open it again.
+                             host.mnuManageFilersAndRecipients.PerformClick()
+                             manage = host.MdiChildren.OfType(Of ManagePayersAndRecipients)().Single()
                              OnFiler(watcher, Sub(d)
                                                   d.txtTaxId.Text = "12-3456789"
                                                   d.txtName1.Text = "Acme Tools"
