@@ -157,6 +157,21 @@ Public Class PayerTests
                                   End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SearchBoxShowsForLongListsAndFiltersByName()
+        WithManageWindow(Sub(host, manage, watcher)
+                             Dim uc = manage.FilerUc1
+                             Assert.True(uc.txtSearch.Visible)
+                             uc.txtSearch.Text = "young"
+                             Assert.Equal(1, uc.dgvRecipients.RowCount)
+                         End Sub, Sub()
+                                      Dim p = SavedPayer()
+                                      For Each last In {"A", "B", "C", "D", "E", "F", "G", "H", "Young"}
+                                          SavedRecipient(p, last)
+                                      Next
+                                  End Sub)
+    End Sub
+
     ''' <summary>Opens the payer's State IDs from the Filer dialog and saves stateId for Oregon.</summary>
     Private Shared Sub SaveOregonId(manage As ManagePayersAndRecipients, watcher As DialogWatcher, stateId As String)
         OnFiler(watcher, Sub(d) Return, press:="State")
