@@ -52,6 +52,9 @@ Partial Friend Class TutorialOnScreen
 
     Public Sub New()
         Me.New(Nothing)
+        ' Joined to the main window before its handle exists: Mono cannot move a shown window
+        ' into the MDI area, and Load's own assignment then finds it already there.
+        MdiParent = MdiHost
     End Sub
 
     Public Sub New(currentMdiHostVm As MdiHostVm, Optional currentFiler As FilerVm = Nothing)
