@@ -1,17 +1,190 @@
 Imports LanraNix.TaxSoftware.Enums
 Imports LanraNix.TaxSoftware.ViewModel
+Imports LanraNix.Utilities
 
-''' <summary>Placeholder: the tax form entry issue delivers this form.</summary>
-Public Class DataList
+''' <summary>
+''' The entry window of one tax form: the payers, the chosen payer's recipients without a finished
+''' form and its finished forms, and the form's screen. The screen is reached late-bound, since
+''' every screen offers the same members: CurrentMdiHostVm, Vm (with TableName, RecipientId and
+''' TransId), SetNewViewModel, SetViewModel, SetNewViewModelByBtn, ResetWithoutRecipient, Changes
+''' and Save.
+''' </summary>
+Partial Public Class DataList
     Inherits Form
 
-    Public lblCompany As New Label
-    Public lblEmployees As New Label
-    Public lbReadyToFile As New Label
-    Public gbxRecipients As New GroupBox
+    Private ReadOnly _host As MdiHostVm
+    Private ReadOnly _vm As New DataListVm
+    Private _formUc As Object
+    Private _loading As Boolean
+    Private _filerIndex As Integer = -1
+
+    Public Property SelectedIrsForm As IrsFormType
+    ''' <summary>Set by the screens' void flow.</summary>
+    Public Property IsDeleted As Boolean
+
+    Public WithEvents IrsForm1099IntUc1 As IrsForm1099IntUc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
-        Throw New NotImplementedException()
+        InitializeComponent()
+        _host = currentMdiHostVm
+        SelectedIrsForm = formType
+        Text = EnumUtil.GetEnumDescription(formType) & " - Payer and Recipient Selection"
+        _formUc = CreateFormUc()
+        _formUc.CurrentMdiHostVm = _host
+        pnlForm.Controls.Add(_formUc)
+        _loading = True
+        cbGetEfile.Items.AddRange({"All", "Paper", "E-file"})
+        cbGetEfile.SelectedIndex = 0
+        lstFilers.DisplayMember = "EntityName1"
+        lstFilers.DataSource = _host.Filers
+        _loading = False
+        ShowPayer()
+    End Sub
+
+    ''' <summary>The form's screen, under the field name the screen itself uses.</summary>
+    Private Function CreateFormUc() As Control
+        Select Case SelectedIrsForm
+            Case IrsFormType.Form1099_Int
+                IrsForm1099IntUc1 = New IrsForm1099IntUc With {.Name = "IrsForm1099IntUc1"}
+                Return IrsForm1099IntUc1
+            Case Else
+                Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
+        End Select
+    End Function
+
+    Public ReadOnly Property SelectedFiler As FilerVm
+        Get
+            Return TryCast(lstFilers.SelectedItem, FilerVm)
+        End Get
+    End Property
+
+    ''' <summary>Refills both grids for the chosen payer and the paper/e-file choice.</summary>
+    Public Sub CollectingRecipients()
+        _loading = True
+        Try
+            Dim filer = SelectedFiler
+            Dim table As String = _formUc.Vm.TableName
+            dgvRecipFormsNotReadyForFiling.DataSource = If(filer Is Nothing, Nothing, _vm.GetRecipientsNotReady(filer.Id, table))
+            dgvRecipFormsReadyForFiling.DataSource = If(filer Is Nothing, Nothing, _vm.GetRecipientsReady(filer.Id, table, cbGetEfile.Text))
+            For Each grid In {dgvRecipFormsNotReadyForFiling, dgvRecipFormsReadyForFiling}
+                If grid.Columns.Count > 0 Then
+                    grid.Columns(0).Visible = False
+                    grid.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+                End If
+                If grid.Columns.Contains("ClientId") Then grid.Columns("ClientId").Visible = False
+                grid.ClearSelection()
+            Next
+        Finally
+            _loading = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A payer was chosen: its lists, and a blank screen; a payer with no recipient gets the
+    ''' payer-only form, where a click on the recipient boxes adds one.
+    ''' </summary>
+    Private Sub ShowPayer()
+        _filerIndex = lstFilers.SelectedIndex
+        CollectingRecipients()
+        btnSave.Enabled = False
+        If SelectedFiler IsNot Nothing AndAlso dgvRecipFormsNotReadyForFiling.Rows.Count = 0 AndAlso dgvRecipFormsReadyForFiling.Rows.Count = 0 Then
+            Dim filerId = SelectedFiler.Id
+            _formUc.SetNewViewModelByBtn(filerId)
+        Else
+            _formUc.ResetWithoutRecipient()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' True when the screen may show something else: no unsaved edits, or the user saved them
+    ''' (successfully) or dropped them.
+    ''' </summary>
+    Private Function ConfirmLeave() As Boolean
+        If Not _formUc.Changes() Then Return True
+        Select Case MsgBox("Do you want to save the changes to this form?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, Text)
+            Case MsgBoxResult.Yes
+                Return SaveForm()
+            Case MsgBoxResult.No
+                Return True
+            Case Else
+                Return False
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' Saves the screen's form. Save answers Nothing when the screen already said why it did not
+    ''' save, the errors when the form breaks a rule, and an empty list when saved; a saved form is
+    ''' shown again from the ready list.
+    ''' </summary>
+    Private Function SaveForm() As Boolean
+        Dim errors As Dictionary(Of String, String) = _formUc.Save()
+        If errors Is Nothing Then Return False
+        If errors.Count > 0 Then
+            Using presenter As New MessagePresenter(errors)
+                presenter.ShowDialog(Me)
+            End Using
+            Return False
+        End If
+        Dim recipientId As Integer = _formUc.Vm.RecipientId
+        Dim trans As String = _formUc.Vm.TransId
+        Dim filerId = SelectedFiler.Id
+        CollectingRecipients()
+        For Each row As DataGridViewRow In dgvRecipFormsReadyForFiling.Rows
+            If row.Cells("ClientId").Value.ToString() = trans Then
+                dgvRecipFormsReadyForFiling.CurrentCell = row.Cells(1)
+                row.Selected = True
+            End If
+        Next
+        _formUc.SetViewModel(recipientId, filerId, trans)
+        Return True
+    End Function
+
+    Private Sub lstFilers_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstFilers.SelectedIndexChanged
+        If _loading OrElse lstFilers.SelectedIndex = _filerIndex Then Return
+        If Not ConfirmLeave() Then
+            _loading = True
+            lstFilers.SelectedIndex = _filerIndex
+            _loading = False
+            Return
+        End If
+        ShowPayer()
+    End Sub
+
+    Private Sub dgvRecipFormsNotReadyForFiling_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRecipFormsNotReadyForFiling.CellClick
+        If e.RowIndex < 0 Then Return
+        Dim recipientId = CInt(dgvRecipFormsNotReadyForFiling(0, e.RowIndex).Value)
+        If Not ConfirmLeave() Then Return
+        Dim filerId = SelectedFiler.Id
+        dgvRecipFormsReadyForFiling.ClearSelection()
+        _formUc.SetNewViewModel(recipientId, filerId)
+        btnSave.Enabled = True
+    End Sub
+
+    Private Sub dgvRecipFormsReadyForFiling_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRecipFormsReadyForFiling.CellClick
+        If e.RowIndex < 0 Then Return
+        Dim recipientId = CInt(dgvRecipFormsReadyForFiling(0, e.RowIndex).Value)
+        Dim trans = dgvRecipFormsReadyForFiling("ClientId", e.RowIndex).Value.ToString()
+        If Not ConfirmLeave() Then Return
+        Dim filerId = SelectedFiler.Id
+        dgvRecipFormsNotReadyForFiling.ClearSelection()
+        _formUc.SetViewModel(recipientId, filerId, trans)
+        btnSave.Enabled = True
+    End Sub
+
+    Private Sub cbGetEfile_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbGetEfile.SelectedIndexChanged
+        If Not _loading Then CollectingRecipients()
+    End Sub
+
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        SaveForm()
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Close()
+    End Sub
+
+    Private Sub DataList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If Not ConfirmLeave() Then e.Cancel = True
     End Sub
 
 End Class

@@ -29,6 +29,9 @@ Public Class Filer
     Public Enum EntityTypeEnum
         Filer
         Recipient
+        F1099Recipient
+        FFiler
+        Fw2Recipient
     End Enum
 
     Public Sub New(currentMdiHostVm As MdiHostVm, filerVm As FilerVm, recipientVm As RecipientVm, entityType As Filer.EntityTypeEnum)
@@ -40,5 +43,9 @@ Public Class Filer
     Public Sub GetData()
         Throw New NotImplementedException()
     End Sub
+
+    Public Function SaveData() As Object
+        Throw New NotImplementedException()
+    End Function
 
 End Class

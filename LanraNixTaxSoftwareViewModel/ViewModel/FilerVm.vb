@@ -14,6 +14,14 @@ Namespace ViewModel
         Public Property Phone As New PhoneNumberVm
         Public Property Recipients As New BindingList(Of RecipientVm)
         Public Property Reload As Integer
+        Public Property ContactPerson As String = String.Empty
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(currentMdiHostVm As MdiHostVm, filerId As Integer, s As String)
+            Throw New NotImplementedException()
+        End Sub
 
         Public Function GetData(id As Integer) As FilerVm
             Throw New NotImplementedException()
@@ -36,12 +44,30 @@ Namespace ViewModel
         Public Property AvailableCompanyName As String = String.Empty
         Public Property EntityAddress As New AddressInfo
         Public Property Phone As New PhoneNumberVm
+        Public Property ParentFilerVm As FilerVm
+        Public Property ParentCompany As String = String.Empty
+        Public Property PersonNameFirst As String = String.Empty
+        Public Property PersonNameMiddle As String = String.Empty
+        Public Property PersonNameLast As String = String.Empty
+        Public Property PersonNameSuffix As String = String.Empty
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(currentMdiHostVm As MdiHostVm, filerVm As FilerVm, recipientId As Integer)
+            Throw New NotImplementedException()
+        End Sub
     End Class
 
     Public Class AddressInfo
         Public Property AddressLines1And2 As String = String.Empty
         Public Property CountryCode As String = "US"
         Public Property CityProvincePostal As String = String.Empty
+        Public Property AddressLine1 As String = String.Empty
+        Public Property AddressLine2 As String = String.Empty
+        Public Property City As String = String.Empty
+        Public Property StateOrProvince As String = String.Empty
+        Public Property PostalCode As String = String.Empty
     End Class
 
     Public Class PhoneNumberVm
@@ -60,12 +86,15 @@ Namespace ViewModel
         Public Property StateIdErrorTitle As String = String.Empty
         Public Property SId As Integer
 
+        ''' <summary>The payer's state ID rows for a state code (column StateID).</summary>
         Public Function GetStateByStateCode(code As String, filerId As Integer) As DataTable
-            Throw New NotImplementedException()
+            Return GetDetails("SELECT Id, StateCode, StateId AS StateID FROM FilerStateId WHERE FilerId = @f AND StateCode = UPPER(TRIM(@s));",
+                              Params("@f", filerId, "@s", code))
         End Function
 
+        ''' <summary>The payer's state IDs: row id, state code, state ID.</summary>
         Public Function GetStateTaxData() As DataTable
-            Throw New NotImplementedException()
+            Return GetDetails("SELECT Id, StateCode, StateId FROM FilerStateId WHERE FilerId = @f ORDER BY StateCode;", Params("@f", Filerld))
         End Function
 
         Public Function GetStateCode() As DataTable
@@ -92,8 +121,14 @@ Namespace ViewModel
 
     Partial Public Class MdiHostVm
 
+        ''' <summary>Loads Filers (Id and EntityName1 of every payer) and returns their count.</summary>
         Public Function GetFilers() As Integer
-            Throw New NotImplementedException()
+            Filers.Clear()
+            For Each r As DataRow In GetDetails("SELECT f.Id, be.EntityName1 FROM Filer f JOIN BusinessEntity be ON be.Id = f.FilerEntityId
+                    WHERE IFNULL(be.IsDeleted, 0) = 0 ORDER BY be.EntityName1;").Rows
+                Filers.Add(New FilerVm With {.Id = CInt(r("Id")), .EntityName1 = r("EntityName1").ToString()})
+            Next
+            Return Filers.Count
         End Function
 
         Public Sub GetData()
