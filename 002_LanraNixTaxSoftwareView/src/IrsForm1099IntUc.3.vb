@@ -260,8 +260,8 @@ Partial Public Class IrsForm1099IntUc
 
     Private Sub lbInstruction_Click(sender As Object, e As EventArgs) Handles lblInstruction.Click
         ' Opens the instruction file, found under the application folder in Vm.StrFolder, with
-        ' whatever program Windows associates with it.
-        Process.Start(My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.F1099IntInstruction)
+        ' the desktop's PDF viewer.
+        Vm.OpenInstruction(Vm.F1099IntInstruction)
         Cursor = Cursors.Default
     End Sub
 
