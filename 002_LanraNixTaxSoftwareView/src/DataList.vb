@@ -66,14 +66,6 @@ Partial Public Class DataList
             Dim table As String = _formUc.Vm.TableName
             dgvRecipFormsNotReadyForFiling.DataSource = If(filer Is Nothing, Nothing, _vm.GetRecipientsNotReady(filer.Id, table))
             dgvRecipFormsReadyForFiling.DataSource = If(filer Is Nothing, Nothing, _vm.GetRecipientsReady(filer.Id, table, cbGetEfile.Text))
-            For Each grid In {dgvRecipFormsNotReadyForFiling, dgvRecipFormsReadyForFiling}
-                If grid.Columns.Count > 0 Then
-                    grid.Columns(0).Visible = False
-                    grid.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-                End If
-                If grid.Columns.Contains("ClientId") Then grid.Columns("ClientId").Visible = False
-                grid.ClearSelection()
-            Next
         Finally
             _loading = False
         End Try
@@ -169,6 +161,17 @@ Partial Public Class DataList
         dgvRecipFormsNotReadyForFiling.ClearSelection()
         _formUc.SetViewModel(recipientId, filerId, trans)
         btnSave.Enabled = True
+    End Sub
+
+    ''' <summary>Shows the names (and account numbers); the ids stay in hidden columns.</summary>
+    Private Sub Grid_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles dgvRecipFormsNotReadyForFiling.DataBindingComplete, dgvRecipFormsReadyForFiling.DataBindingComplete
+        Dim grid = CType(sender, DataGridView)
+        If grid.Columns.Count > 0 Then
+            grid.Columns(0).Visible = False
+            grid.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        End If
+        If grid.Columns.Contains("ClientId") Then grid.Columns("ClientId").Visible = False
+        grid.ClearSelection()
     End Sub
 
     Private Sub cbGetEfile_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbGetEfile.SelectedIndexChanged

@@ -136,7 +136,7 @@ Partial Class IrsForm1099IntUc
 
         ' State lines: boxes 15, 16 and 17
         Panel26 = New Panel : Label67 = New Label : Label68 = New Label : Label69 = New Label : txtState1 = New TextBox : txtState2 = New TextBox
-        Frame(Panel26, "Panel26", 630, 435, 70, 90)
+        Frame(Panel26, "Panel26", 400, 495, 70, 90)
         Put(Panel26, Label67, "Label67", "15 State", 2, 2, 66, 16)
         Put(Panel26, Label68, "Label68", "1", 2, 23, 10, 16)
         Put(Panel26, Label69, "Label69", "2", 2, 58, 10, 16)
@@ -144,13 +144,13 @@ Partial Class IrsForm1099IntUc
         Entry(Panel26, txtState2, "txtState2", 14, 55, 40, False)
         txtState1.MaxLength = 2 : txtState2.MaxLength = 2
         Panel27 = New Panel : Label66 = New Label : txtStateIDNo1 = New TextBox : txtStateIDNo2 = New TextBox
-        Frame(Panel27, "Panel27", 400, 495, 230, 90)
+        Frame(Panel27, "Panel27", 470, 495, 230, 90)
         Put(Panel27, Label66, "Label66", "16 State identification no.", 2, 2, 224, 16)
         Entry(Panel27, txtStateIDNo1, "txtStateIDNo1", 4, 20, 220, False)
         Entry(Panel27, txtStateIDNo2, "txtStateIDNo2", 4, 55, 220, False)
         Panel32 = New Panel : Label70 = New Label : Label71 = New Label : Label82 = New Label
         txtStateTaxWithheld1 = New TextBox : txtStateTaxWithheld2 = New TextBox
-        Frame(Panel32, "Panel32", 700, 435, 176, 90)
+        Frame(Panel32, "Panel32", 700, 495, 176, 90)
         Put(Panel32, Label70, "Label70", "17 State tax withheld", 2, 2, 170, 16)
         Put(Panel32, Label71, "Label71", "$", 2, 23, 12, 16)
         Put(Panel32, Label82, "Label82", "$", 2, 58, 12, 16)
@@ -160,7 +160,7 @@ Partial Class IrsForm1099IntUc
 
         ' Notice and status lines
         lbNotice = New Label : lblEfileMsg = New Label : lblTaxCount = New Label : Label80 = New Label
-        Put(Me, Label80, "Label80", "Department of the Treasury - Internal Revenue Service", 630, 530, 246, 30)
+        Put(Me, Label80, "Label80", "Department of the Treasury - Internal Revenue Service", 632, 440, 244, 30)
         Put(Me, lbNotice, "lbNotice", "", 4, 590, 872, 30)
         Put(Me, lblEfileMsg, "lblEfileMsg", "", 4, 500, 390, 16)
         Put(Me, lblTaxCount, "lblTaxCount", "", 4, 520, 390, 16)
@@ -191,9 +191,12 @@ Partial Class IrsForm1099IntUc
                           t As TextBox, tName As String, Optional w As Integer = 230)
         Frame(p, pName, x, y, w, 45)
         Put(p, num, numName, numText, 2, 2, 22, 16)
-        Put(p, caption, captionName, captionText, 24, 2, w - 28, 16)
-        Put(p, dollar, dollarName, "$", 2, 22, 12, 16)
-        Entry(p, t, tName, 16, 20, w - 22, False)
+        ' A caption too long for one line takes two lines in a smaller type.
+        Dim twoLines = TextRenderer.MeasureText(captionText, Font).Width > w - 28
+        Put(p, caption, captionName, captionText, 24, 0, w - 26, If(twoLines, 22, 16))
+        If twoLines Then caption.Font = New Font(Font.FontFamily, 6.0F)
+        Put(p, dollar, dollarName, "$", 2, 24, 12, 16)
+        Entry(p, t, tName, 16, If(twoLines, 22, 20), w - 22, False)
         t.TextAlign = HorizontalAlignment.Right
     End Sub
 
