@@ -29,6 +29,9 @@ Partial Public Class DataList
         _host = currentMdiHostVm
         SelectedIrsForm = formType
         Text = EnumUtil.GetEnumDescription(formType) & " - Payer and Recipient Selection"
+        ' 1095-C shares its menu's availability with 1094-C, but its entry screen is not in this
+        ' program: the window answers as MdiHost does for such forms, then closes (Load).
+        If Not MdiHostVm.FormsWithScreen.Contains(EnumUtil.GetEnumDescription(formType)) Then Return
         _formUc = CreateFormUc()
         _formUc.CurrentMdiHostVm = _host
         pnlForm.Controls.Add(_formUc)
@@ -186,8 +189,14 @@ Partial Public Class DataList
         Close()
     End Sub
 
+    Private Sub DataList_Load(sender As Object, e As EventArgs) Handles Me.Load
+        If _formUc IsNot Nothing Then Return
+        MsgBox(_host.FormAvailable, MsgBoxStyle.Information, EnumUtil.GetEnumDescription(SelectedIrsForm))
+        BeginInvoke(New Action(AddressOf Close))
+    End Sub
+
     Private Sub DataList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If Not ConfirmLeave() Then e.Cancel = True
+        If _formUc IsNot Nothing AndAlso Not ConfirmLeave() Then e.Cancel = True
     End Sub
 
 End Class

@@ -278,10 +278,12 @@ Public Class Form1099IntTests
     Public Sub AFormWithoutAScreenAnswersNotAvailable()
         WithInt(Sub() AddPayer("Acme Bank"),
                 Sub(dl, uc, watcher)
-                    _host.mnu1099A.PerformClick()
-                    UiThread.Pump(300)
-                    Assert.Contains(watcher.Seen, Function(s) s.StartsWith("1099-A:"))
-                    Assert.Empty(_host.MdiChildren.OfType(Of DataList)())
+                    For Each item In {_host.mnu1099A, _host.mnu1095C}
+                        item.PerformClick()
+                        UiThread.Pump(300)
+                        Assert.Contains(watcher.Seen, Function(s) s.StartsWith(item.Text & ":"))
+                        Assert.Empty(_host.MdiChildren.OfType(Of DataList)())
+                    Next
                 End Sub)
     End Sub
 
