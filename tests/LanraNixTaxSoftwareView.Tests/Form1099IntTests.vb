@@ -8,14 +8,13 @@ Public Class Form1099IntTests
     Private Shared ReadOnly Db As New BaseVm()
 
     Private Shared Function AddPayer(name As String) As Integer
-        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (EntityName1, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode)
-            VALUES (@n, @t, '1 Main St', 'Austin', 'TX', 'US', '78701'); INSERT INTO Filer (FilerEntityId) VALUES (last_insert_rowid()); SELECT last_insert_rowid();",
+        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (EntityName1, TaxId, AddressCountryCode) VALUES (@n, @t, 'US'); INSERT INTO Filer (FilerEntityId) VALUES (last_insert_rowid()); SELECT last_insert_rowid();",
             BaseVm.Params("@n", name, "@t", DataEncryption.Encrypt("12-3456789"))))
     End Function
 
     Private Shared Function AddRecipient(filerId As Integer, last As String) As Integer
-        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (PersNameFirst, PersNameLast, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode)
-            VALUES ('Ann', @l, @t, '2 Oak Ave', 'Dallas', 'TX', 'US', '75201'); INSERT INTO Recipient (RecipientEntityId, FilerId) VALUES (last_insert_rowid(), @f); SELECT last_insert_rowid();",
+        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (PersNameFirst, PersNameLast, TaxId, AddressStateOrProvince, AddressCountryCode)
+            VALUES ('Ann', @l, @t, 'TX', 'US'); INSERT INTO Recipient (RecipientEntityId, FilerId) VALUES (last_insert_rowid(), @f); SELECT last_insert_rowid();",
             BaseVm.Params("@l", last, "@t", DataEncryption.Encrypt("123-45-6789"), "@f", filerId)))
     End Function
 
