@@ -291,7 +291,7 @@ Namespace ViewModel
         End Property
 
         Public Function GetStateByStateCode(code As String, filerId As Integer) As DataTable
-            Return GetDetails("SELECT Id, StateCode, StateId AS StateID FROM FilerStateId WHERE FilerId = @f AND StateCode = @c;", Params("@f", filerId, "@c", code))
+            Return GetDetails("SELECT Id, StateCode, StateId AS StateID FROM FilerStateId WHERE FilerId = @f AND StateCode = UPPER(TRIM(@c));", Params("@f", filerId, "@c", code))
         End Function
 
         ''' <summary>The payer's IDs: the hidden row id, the state code, the ID.</summary>
