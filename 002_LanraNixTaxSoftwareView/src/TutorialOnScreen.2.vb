@@ -58,7 +58,7 @@ Partial Friend Class TutorialOnScreen
         InitializeComponent()
         CurrMdiHostVm = currentMdiHostVm
     End Sub
-    Private Sub chkDoNotShow_CheckStateChanged(eventSender As Object, eventArgs As EventArgs)
+    Private Sub chkDoNotShow_CheckStateChanged(eventSender As Object, eventArgs As EventArgs) Handles chkDoNotShow.CheckStateChanged
         If chkDoNotShow.CheckState = CheckState.Checked Then
             chkDoNotShow.Font = New Font(chkDoNotShow.Font, FontStyle.Bold)
             chkDoNotShow.ForeColor = Color.Red
@@ -67,7 +67,7 @@ Partial Friend Class TutorialOnScreen
             chkDoNotShow.ForeColor = Color.Black
         End If
     End Sub
-    Private Sub cmdClose_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub cmdClose_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdClose.Click
         Try
 
             ' "1" means show the guide at startup, so the saved value is the inverse of the "do
@@ -87,7 +87,7 @@ Partial Friend Class TutorialOnScreen
         Me.Close()
 
     End Sub
-    Private Sub cmdNext_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub cmdNext_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdNext.Click
         ' Both guides treat page index 4 as the last page. Next is hidden on reaching it, and this
         ' handler never shows it again once hidden.
         If BaseVm.SoftwareTitle.Contains("ACA") Then
@@ -149,12 +149,12 @@ Partial Friend Class TutorialOnScreen
         CheckShowTutorial()
     End Sub
 
-    Private Sub Label21_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub Label21_Click(eventSender As Object, eventArgs As EventArgs) Handles Label21.Click
         ' The registration address is opened with whatever handler the system associates with it.
         Process.Start(Vm.RegisterSite)
     End Sub
 
-    Private Sub lblSupportLink_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub lblSupportLink_Click(eventSender As Object, eventArgs As EventArgs) Handles lblSupportLink.Click
         SupportWebSite()
     End Sub
     ''' <summary>

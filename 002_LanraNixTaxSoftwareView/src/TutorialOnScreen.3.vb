@@ -134,123 +134,123 @@ Partial Friend Class TutorialOnScreen
 
 	End Sub
 
-	Private Sub lblEmployee_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub lblEmployee_Click(eventSender As Object, eventArgs As EventArgs) Handles lblEmployee.Click
 		HowToCreateForm()
 	End Sub
 
 
-	Private Sub lblSupportStep1_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub lblSupportStep1_Click(eventSender As Object, eventArgs As EventArgs) Handles lblSupportStep1.Click
 		SupportWebSite()
 	End Sub
 
-	Private Sub lblSupportStep2_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub lblSupportStep2_Click(eventSender As Object, eventArgs As EventArgs) Handles lblSupportStep2.Click
 		SupportWebSite()
 	End Sub
 
-	Private Sub lblSupportStep3_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub lblSupportStep3_Click(eventSender As Object, eventArgs As EventArgs) Handles lblSupportStep3.Click
 		SupportWebSite()
 	End Sub
 
-	Private Sub lblSupportStep4_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub lblSupportStep4_Click(eventSender As Object, eventArgs As EventArgs) Handles lblSupportStep4.Click
 		SupportWebSite()
 	End Sub
 
-	Private Sub lblVideo_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub lblVideo_Click(eventSender As Object, eventArgs As EventArgs) Handles lblVideo.Click
 		HowToUse()
 	End Sub
 
-	Private Sub msg1_1_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msg1_1_Click(eventSender As Object, eventArgs As EventArgs) Handles msg1_1.Click
 		' Clicking places the caret where the user clicked. This moves it back to the start of the
 		' instruction.
 		msg1_1.SelectionStart = 0
 	End Sub
 
-	Private Sub msg1_2_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msg1_2_Click(eventSender As Object, eventArgs As EventArgs) Handles msg1_2.Click
 		msg1_2.SelectionStart = 0
 	End Sub
 
-	Private Sub msg1_3_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msg1_3_Click(eventSender As Object, eventArgs As EventArgs) Handles msg1_3.Click
 		msg1_3.SelectionStart = 0
 	End Sub
 
-	Private Sub msg1_4_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msg1_4_Click(eventSender As Object, eventArgs As EventArgs) Handles msg1_4.Click
 		msg1_4.SelectionStart = 0
 	End Sub
 
-	Private Sub msg2_1_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msg2_1_Click(eventSender As Object, eventArgs As EventArgs) Handles msg2_1.Click
 		msg2_1.SelectionStart = 0
 	End Sub
 
-	Private Sub msg2_2_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msg2_2_Click(eventSender As Object, eventArgs As EventArgs) Handles msg2_2.Click
 		msg2_2.SelectionStart = 0
 	End Sub
 
-	Private Sub msg2_3_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msg2_3_Click(eventSender As Object, eventArgs As EventArgs) Handles msg2_3.Click
 		msg2_3.SelectionStart = 0
 	End Sub
 
-	Private Sub msg3_1_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msg3_1_Click(eventSender As Object, eventArgs As EventArgs) Handles msg3_1.Click
 		msg3_1.SelectionStart = 0
 	End Sub
 
-	Private Sub msg3_2_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msg3_2_Click(eventSender As Object, eventArgs As EventArgs) Handles msg3_2.Click
 		msg3_2.SelectionStart = 0
 	End Sub
 
-	Private Sub msg3_3_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msg3_3_Click(eventSender As Object, eventArgs As EventArgs) Handles msg3_3.Click
 		msg3_3.SelectionStart = 0
     End Sub
 
-    Private Sub msg3_4_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub msg3_4_Click(eventSender As Object, eventArgs As EventArgs) Handles msg3_4.Click
         msg3_4.SelectionStart = 0
     End Sub
 
-    Private Sub msg3_5_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub msg3_5_Click(eventSender As Object, eventArgs As EventArgs) Handles msg3_5.Click
         msg3_5.SelectionStart = 0
     End Sub
 
 
-    Private Sub msgPrint_1_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub msgPrint_1_Click(eventSender As Object, eventArgs As EventArgs) Handles msgPrint_1.Click
 		msgPrint_1.SelectionStart = 0
 	End Sub
 
-	Private Sub msgPrint_10_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msgPrint_10_Click(eventSender As Object, eventArgs As EventArgs) Handles msgPrint_10.Click
 		msgPrint_10.SelectionStart = 0
 	End Sub
 
-	Private Sub msgPrint_2_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msgPrint_2_Click(eventSender As Object, eventArgs As EventArgs) Handles msgPrint_2.Click
 		msgPrint_2.SelectionStart = 0
 	End Sub
 
-	Private Sub msgPrint_3_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msgPrint_3_Click(eventSender As Object, eventArgs As EventArgs) Handles msgPrint_3.Click
 		msgPrint_3.SelectionStart = 0
 	End Sub
 
-	Private Sub msgPrint_4_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msgPrint_4_Click(eventSender As Object, eventArgs As EventArgs) Handles msgPrint_4.Click
 		msgPrint_4.SelectionStart = 0
 	End Sub
 
-	Private Sub msgPrint_5_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msgPrint_5_Click(eventSender As Object, eventArgs As EventArgs) Handles msgPrint_5.Click
 		msgPrint_5.SelectionStart = 0
 	End Sub
 
-	Private Sub msgPrint_6_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msgPrint_6_Click(eventSender As Object, eventArgs As EventArgs) Handles msgPrint_6.Click
 		msgPrint_6.SelectionStart = 0
 	End Sub
 
-	Private Sub msgPrint_7_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msgPrint_7_Click(eventSender As Object, eventArgs As EventArgs) Handles msgPrint_7.Click
 		msgPrint_7.SelectionStart = 0
 	End Sub
 
-	Private Sub msgPrint_8_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msgPrint_8_Click(eventSender As Object, eventArgs As EventArgs) Handles msgPrint_8.Click
 		msgPrint_8.SelectionStart = 0
 	End Sub
 
-	Private Sub msgPrint_9_Click(eventSender As Object, eventArgs As EventArgs)
+	Private Sub msgPrint_9_Click(eventSender As Object, eventArgs As EventArgs) Handles msgPrint_9.Click
 		msgPrint_9.SelectionStart = 0
 	End Sub
 
-	Private Sub tabTutorial_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs)
+	Private Sub tabTutorial_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs) Handles tabTutorial.SelectedIndexChanged
 		' The fifth page, index 4, hides Next and every other page shows it. The same cmdNext is
 		' also toggled by TabACAguide at its index 4.
 		If tabTutorial.SelectedIndex = 4 Then
@@ -312,13 +312,13 @@ Partial Friend Class TutorialOnScreen
 		System.Diagnostics.Process.Start(site)
 	End Sub
 
-	Private Sub lblVideo_MouseHover(sender As Object, e As EventArgs)
+	Private Sub lblVideo_MouseHover(sender As Object, e As EventArgs) Handles lblVideo.MouseHover
 		' This sets the form's cursor, not the label's. MouseHover fires only after the pointer
 		' rests, so the hand appears after a short pause, and MouseLeave restores it.
 		Cursor = Cursors.Hand
 	End Sub
 
-	Private Sub lblVideo_MouseLeave(sender As Object, e As EventArgs)
+	Private Sub lblVideo_MouseLeave(sender As Object, e As EventArgs) Handles lblVideo.MouseLeave
 		Cursor = Cursors.Default
 	End Sub
 
@@ -326,27 +326,27 @@ Partial Friend Class TutorialOnScreen
 		SupportWebSite()
 	End Sub
 
-	Private Sub lbVideoACA_Click(sender As Object, e As EventArgs)
+	Private Sub lbVideoACA_Click(sender As Object, e As EventArgs) Handles lbVideoACA.Click
 		HowToUse()
 	End Sub
 
-	Private Sub lbSupportACA_Click(sender As Object, e As EventArgs)
+	Private Sub lbSupportACA_Click(sender As Object, e As EventArgs) Handles lbSupportACA.Click
 		SupportWebSite()
 	End Sub
 
-	Private Sub lbSupportACAstep1_Click(sender As Object, e As EventArgs)
+	Private Sub lbSupportACAstep1_Click(sender As Object, e As EventArgs) Handles lbSupportACAstep1.Click
 		SupportWebSite()
 	End Sub
 
-	Private Sub lbSupportACAstep2_Click(sender As Object, e As EventArgs)
+	Private Sub lbSupportACAstep2_Click(sender As Object, e As EventArgs) Handles lbSupportACAstep2.Click
 		SupportWebSite()
 	End Sub
 
-	Private Sub lbSupportACAstep3_Click(sender As Object, e As EventArgs)
+	Private Sub lbSupportACAstep3_Click(sender As Object, e As EventArgs) Handles lbSupportACAstep3.Click
 		SupportWebSite()
 	End Sub
 
-	Private Sub lbEmployeeACA_Click(sender As Object, e As EventArgs)
+	Private Sub lbEmployeeACA_Click(sender As Object, e As EventArgs) Handles lbEmployeeACA.Click
 		HowToCreateForm()
 	End Sub
 
@@ -679,7 +679,7 @@ Partial Friend Class TutorialOnScreen
 	End Sub
 #End Region
 
-    Private Sub TabACAguide_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub TabACAguide_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabACAguide.SelectedIndexChanged
         Static index As Integer = TabACAguide.SelectedIndex
 
         ' This mirrors tabTutorial: index 4 hides the shared Next button and any other index shows
