@@ -42,7 +42,8 @@ Friend Class AboutSoftware
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
-        Dispose()
+        ' Close, not Dispose: under Mono, disposing a dialog inside ShowDialog leaves the main window disabled.
+        Close()
     End Sub
 
     Private Sub PicLogo_MouseUp(sender As Object, e As MouseEventArgs) Handles PicLogo.MouseUp
@@ -53,18 +54,18 @@ Friend Class AboutSoftware
             objUpgradeVersion.Text = Vm.KeyUpdate
             objUpgradeVersion.lbXLkey.Text = Vm.KeyTestEntry
             objUpgradeVersion.ShowDialog
-            ' This form is disposed whatever the dialog result, so it cannot be shown again.
-            Me.Dispose()
+            ' This form closes whatever the dialog result.
+            Me.Close()
         End If
     End Sub
 
     Private Sub lblEmail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblEmail.Click
-        System.Diagnostics.Process.Start("Mailto:" + lblEmail.Text)
+        DesktopShell.Open("Mailto:" + lblEmail.Text)
     End Sub
 
 
     Private Sub lbPartnerSite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbPartnerSite.Click
-        System.Diagnostics.Process.Start("https://" + lbPartnerSite.Text)
+        DesktopShell.Open("https://" + lbPartnerSite.Text)
     End Sub
 
 
@@ -86,7 +87,7 @@ Friend Class AboutSoftware
 
     Private Sub lbSupportSite_Click(sender As Object, e As EventArgs) Handles lbSupportSite.Click
         ' Opens the view model's support address, not the label's text or Tag.
-        System.Diagnostics.Process.Start(CurrMdiHostVm.SupportSite)
+        DesktopShell.Open(CurrMdiHostVm.SupportSite)
     End Sub
     Private Sub lbSupportSite_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbSupportSite.MouseHover
         Me.Cursor = Cursors.Hand

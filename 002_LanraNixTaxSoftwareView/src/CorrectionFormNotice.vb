@@ -30,7 +30,7 @@ Public Class CorrectionFormNotice
     End Sub
 
     Private Sub lbInstructions_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lbInstructions.LinkClicked
-        Process.Start(CurrMdiHostVm.CorrectionOnEfile)
+        DesktopShell.Open(CurrMdiHostVm.CorrectionOnEfile)
     End Sub
 
     Private Sub cmdOK_Click(sender As Object, e As EventArgs) Handles cmdOK.Click

@@ -18,7 +18,7 @@ Public Class DeadLines
         MinimizeBox = False
         ShowInTaskbar = False
         StartPosition = FormStartPosition.CenterParent
-        ClientSize = New Size(560, 470)
+        ClientSize = New Size(560, 480)
         With grdDeadlines
             .SetBounds(10, 10, 540, 370)
             .ReadOnly = True
@@ -30,10 +30,10 @@ Public Class DeadLines
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
             .BackgroundColor = SystemColors.Window
         End With
-        lbNote.SetBounds(10, 386, 540, 40)
+        lbNote.SetBounds(10, 386, 540, 50)
         lbNote.Text = "* and ** mark deadlines with exceptions: see the form's instructions (Help > Tax Form Instructions)." & vbCrLf &
                       "A deadline that falls on a Saturday, Sunday or legal holiday moves to the next business day."
-        cmdClose.SetBounds(470, 434, 80, 26)
+        cmdClose.SetBounds(470, 444, 80, 26)
         cmdClose.Text = "Close"
         AcceptButton = cmdClose
         CancelButton = cmdClose

@@ -13,8 +13,8 @@ Friend Class Instructions
 
     ' Close command
     Private Sub cmdClose_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdClose.Click
-        ' Dispose closes the form, and the same instance cannot be shown again.
-        Dispose()
+        ' Close, not Dispose: under Mono, disposing a dialog inside ShowDialog leaves the main window disabled.
+        Close()
     End Sub
 
     ' View /Print Command
@@ -100,8 +100,8 @@ Friend Class Instructions
         End If
 
         ' With no visible panel or no checked option, sFile is empty and the path ends at the
-        ' Instructions folder. Process.Start throws if the file named is missing.
-        Process.Start(My.Application.Info.DirectoryPath & "\Instructions\" & sFile)
+        ' Instructions folder. On Windows, Process.Start throws if the file named is missing.
+        DesktopShell.Open(My.Application.Info.DirectoryPath & "\Instructions\" & sFile)
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -205,6 +205,6 @@ Friend Class Instructions
     End Sub
 
     Private Sub lbAdobeReader_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lbAdobeReader.LinkClicked
-        Process.Start("http://get.adobe.com/reader")
+        DesktopShell.Open("http://get.adobe.com/reader")
     End Sub
 End Class

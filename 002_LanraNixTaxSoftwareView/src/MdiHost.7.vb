@@ -268,9 +268,9 @@ Partial Friend Class MdiHost
 
   Private Sub mnuVideo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuVideo.Click
     If CurrMdiHostVm.SoftwareVersion = ApplicationPermissionEnum.AcaSoftware Then
-      Process.Start(CurrMdiHostVm.VideoFileAca)
+      DesktopShell.Open(CurrMdiHostVm.VideoFileAca)
     Else
-      Process.Start(CurrMdiHostVm.VideoFile)
+      DesktopShell.Open(CurrMdiHostVm.VideoFile)
     End If
   End Sub
 
@@ -285,7 +285,7 @@ Partial Friend Class MdiHost
   End Sub
 
   Private Sub mnuRequest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRequest.Click
-    Process.Start(CurrMdiHostVm.ExtensionRequest)
+    DesktopShell.Open(CurrMdiHostVm.ExtensionRequest)
   End Sub
   ''' <summary>
   ''' The message appears only when status is None, no Downloading form is open and no update is

@@ -204,7 +204,7 @@ Partial Class MdiHost
     Private Sub picQuickHelp_Click(sender As System.Object, e As System.EventArgs) Handles picQuickHelp.Click
 
         ' QuickHelp is a path relative to the application directory.
-        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\" & CurrMdiHostVm.QuickHelp)
+        DesktopShell.Open(My.Application.Info.DirectoryPath & "\" & CurrMdiHostVm.QuickHelp)
         ' The cursor is reset here because the hover handler set it to a hand.
         Cursor = Cursors.Default
     End Sub
@@ -479,7 +479,7 @@ Partial Class MdiHost
 
 
     Private Sub mnuOnlineHelp_Click(sender As Object, e As EventArgs) Handles mnuOnlineHelp.Click
-        System.Diagnostics.Process.Start(CurrMdiHostVm.SupportSite)
+        DesktopShell.Open(CurrMdiHostVm.SupportSite)
     End Sub
 
     Private Sub mnuW3C_Click(sender As System.Object, e As System.EventArgs) Handles mnuW3C.Click

@@ -56,6 +56,9 @@ Partial Friend Class TutorialOnScreen
 
     Public Sub New(currentMdiHostVm As MdiHostVm, Optional currentFiler As FilerVm = Nothing)
         InitializeComponent()
+        ' Joined to the host before it is shown: under Mono, a child joined only in Load throws
+        ' ObjectDisposedException once the host's CloseForms disposes it.
+        MdiParent = MdiHost
         CurrMdiHostVm = currentMdiHostVm
     End Sub
     Private Sub chkDoNotShow_CheckStateChanged(eventSender As Object, eventArgs As EventArgs) Handles chkDoNotShow.CheckStateChanged
@@ -151,7 +154,7 @@ Partial Friend Class TutorialOnScreen
 
     Private Sub Label21_Click(eventSender As Object, eventArgs As EventArgs) Handles Label21.Click
         ' The registration address is opened with whatever handler the system associates with it.
-        Process.Start(Vm.RegisterSite)
+        DesktopShell.Open(Vm.RegisterSite)
     End Sub
 
     Private Sub lblSupportLink_Click(eventSender As Object, eventArgs As EventArgs) Handles lblSupportLink.Click

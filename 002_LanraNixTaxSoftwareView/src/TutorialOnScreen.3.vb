@@ -279,10 +279,10 @@ Partial Friend Class TutorialOnScreen
 
 
 	Private Sub SupportWebSite()
-		' On .NET Framework, Process.Start with a single string goes through the Windows shell, so
-		' a web address opens in the default browser. Any exception from it reaches the click
+		' DesktopShell.Open hands the address to the desktop's handler, so a web address opens in
+		' the default browser. Any exception from it reaches the click
 		' handler that called this.
-		System.Diagnostics.Process.Start(Vm.SupportSite)
+		DesktopShell.Open(Vm.SupportSite)
 	End Sub
 
 
@@ -296,7 +296,7 @@ Partial Friend Class TutorialOnScreen
 			site = Vm.HowToUseSoftware
 		End If
 
-		System.Diagnostics.Process.Start(site)
+		DesktopShell.Open(site)
 	End Sub
 
 	Private Sub HowToCreateForm()
@@ -309,7 +309,7 @@ Partial Friend Class TutorialOnScreen
 			site = Vm.CreateRecipient
 		End If
 
-		System.Diagnostics.Process.Start(site)
+		DesktopShell.Open(site)
 	End Sub
 
 	Private Sub lblVideo_MouseHover(sender As Object, e As EventArgs) Handles lblVideo.MouseHover

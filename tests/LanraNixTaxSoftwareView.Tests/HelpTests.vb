@@ -11,11 +11,11 @@ Public Class HelpTests
         Return host
     End Function
 
-    ''' <summary>Opens a modal dialog from the menu item and hands it to read before it is closed.</summary>
-    Private Shared Sub ReadDialog(watcher As DialogWatcher, item As ToolStripMenuItem, read As Action(Of Form))
+    ''' <summary>Opens a modal dialog from the menu item, hands it to read, then closes it (by its own button when given).</summary>
+    Private Shared Sub ReadDialog(watcher As DialogWatcher, item As ToolStripMenuItem, read As Action(Of Form), Optional closeButton As Func(Of Form, Button) = Nothing)
         watcher.OnDialog = Sub(f)
                                read(f)
-                               f.BeginInvoke(New Action(AddressOf f.Close))
+                               If closeButton Is Nothing Then f.BeginInvoke(New Action(AddressOf f.Close)) Else f.BeginInvoke(New Action(AddressOf closeButton(f).PerformClick))
                            End Sub
         item.PerformClick()
         watcher.OnDialog = Nothing
@@ -59,12 +59,19 @@ Public Class HelpTests
         UiThread.Run(Sub()
                          TestHost.EnsureServices()
                          TestHost.NewDatabase(edition:=3, registered:=True)
+                         Call New BaseVm().UpdateDetails("UPDATE Preparer SET hasTutorials = 1;")
                          Using watcher As New DialogWatcher()
                              Dim host = StartHost()
+                             Dim tutorial = host.MdiChildren.OfType(Of TutorialOnScreen)().Single()
                              Dim forms As New List(Of String)
+                             Dim seenBefore = watcher.Seen.Count
                              ReadDialog(watcher, host.mnuDeadlines,
                                         Sub(f) forms.AddRange(DirectCast(f, DeadLines).grdDeadlines.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value))))
+                             UiThread.Pump(300)
                              Assert.Equal({"1094-B", "1094-C", "1095-B", "1095-C"}, forms)
+                             ' The menu closed the tutorial first, and nothing failed in doing so.
+                             Assert.True(tutorial.IsDisposed)
+                             Assert.StartsWith("Important Filing Deadlines", Assert.Single(watcher.Seen.Skip(seenBefore)))
                              host.Dispose()
                          End Using
                          ' '12' rows belong to LaserLink and TaxRight, '1' rows to LaserLink alone.
@@ -91,9 +98,41 @@ Public Class HelpTests
                                         Sub(f)
                                             Dim about = DirectCast(f, AboutSoftware)
                                             seen = {about.Text, about.lblTitle.Text, about.lblTaxYear.Text, about.lblVersion.Text, about.lbProductKey.Text, about.lbPartnerSite.Text}
-                                        End Sub)
+                                        End Sub, Function(f) DirectCast(f, AboutSoftware).cmdClose)
+                             UiThread.Pump(300)
                              Assert.Equal({"About 2023 TaxRight Software by LanraNix", "2023 TaxRight Software by LanraNix", "2023", "23.1.0.0",
                                            "1111 2222 TS23", "partner.filing.example"}, seen)
+                             ' Its OK gives the main window back.
+                             Assert.True(host.Enabled)
+                             host.Dispose()
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HelpItemsOpenWhatTheyNameThroughTheDesktop()
+        UiThread.Run(Sub()
+                         TestHost.EnsureServices()
+                         TestHost.NewDatabase(edition:=1, registered:=True)
+                         ' stubs/bin/xdg-open (on the PATH under test.sh) records each address in stubs/opened.log.
+                         Dim log = Path.Combine(TestHost.RepoRoot, "stubs", "opened.log")
+                         Dim before = If(File.Exists(log), File.ReadAllLines(log).Length, 0)
+                         Using watcher As New DialogWatcher()
+                             Dim host = StartHost()
+                             host.mnuVideo.PerformClick()
+                             host.mnuOnlineHelp.PerformClick()
+                             host.mnuRequest.PerformClick()
+                             ReadDialog(watcher, host.mnuInstructions, Sub(f) DirectCast(f, Instructions).cmdDisplay.PerformClick())
+                             Dim opened As String() = {}
+                             For i = 1 To 50
+                                 UiThread.Pump(100)
+                                 opened = If(File.Exists(log), File.ReadAllLines(log).Skip(before).ToArray(), {})
+                                 If opened.Length >= 4 Then Exit For
+                             Next
+                             Dim vm = host.CurrMdiHostVm
+                             Dim pdf = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Instructions", "i1099msc.pdf")
+                             Assert.Equal({vm.VideoFile, vm.SupportSite, vm.ExtensionRequest, pdf}.OrderBy(Function(x) x), opened.OrderBy(Function(x) x))
+                             Assert.True(File.Exists(pdf))
                              host.Dispose()
                          End Using
                      End Sub)
