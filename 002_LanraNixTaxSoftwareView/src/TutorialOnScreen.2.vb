@@ -52,16 +52,16 @@ Partial Friend Class TutorialOnScreen
 
     Public Sub New()
         Me.New(Nothing)
-        ' Joined to the main window before its handle exists: Mono cannot move a shown window
-        ' into the MDI area, and Load's own assignment then finds it already there.
-        MdiParent = MdiHost
     End Sub
 
     Public Sub New(currentMdiHostVm As MdiHostVm, Optional currentFiler As FilerVm = Nothing)
         InitializeComponent()
+        ' Joined to the host before it is shown: under Mono, a child joined only in Load throws
+        ' ObjectDisposedException once the host's CloseForms disposes it.
+        MdiParent = MdiHost
         CurrMdiHostVm = currentMdiHostVm
     End Sub
-    Private Sub chkDoNotShow_CheckStateChanged(eventSender As Object, eventArgs As EventArgs)
+    Private Sub chkDoNotShow_CheckStateChanged(eventSender As Object, eventArgs As EventArgs) Handles chkDoNotShow.CheckStateChanged
         If chkDoNotShow.CheckState = CheckState.Checked Then
             chkDoNotShow.Font = New Font(chkDoNotShow.Font, FontStyle.Bold)
             chkDoNotShow.ForeColor = Color.Red
@@ -70,7 +70,7 @@ Partial Friend Class TutorialOnScreen
             chkDoNotShow.ForeColor = Color.Black
         End If
     End Sub
-    Private Sub cmdClose_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub cmdClose_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdClose.Click
         Try
 
             ' "1" means show the guide at startup, so the saved value is the inverse of the "do
@@ -90,7 +90,7 @@ Partial Friend Class TutorialOnScreen
         Me.Close()
 
     End Sub
-    Private Sub cmdNext_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub cmdNext_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdNext.Click
         ' Both guides treat page index 4 as the last page. Next is hidden on reaching it, and this
         ' handler never shows it again once hidden.
         If BaseVm.SoftwareTitle.Contains("ACA") Then
@@ -152,12 +152,12 @@ Partial Friend Class TutorialOnScreen
         CheckShowTutorial()
     End Sub
 
-    Private Sub Label21_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub Label21_Click(eventSender As Object, eventArgs As EventArgs) Handles Label21.Click
         ' The registration address is opened with whatever handler the system associates with it.
-        Process.Start(Vm.RegisterSite)
+        DesktopShell.Open(Vm.RegisterSite)
     End Sub
 
-    Private Sub lblSupportLink_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub lblSupportLink_Click(eventSender As Object, eventArgs As EventArgs) Handles lblSupportLink.Click
         SupportWebSite()
     End Sub
     ''' <summary>
