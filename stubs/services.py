@@ -1,8 +1,8 @@
 #!/usr/bin/env python3
 """Stand-in for the outside services the program calls: the internet check, the registration
-service (it always refuses, so no key is ever made) and the update service (it serves the
-installers of a folder, named name_version_md5.msi). Listens on 127.0.0.1, the address
-App.config names. Usage: services.py [port]"""
+service (it refuses every registration and key upgrade, so no key is ever made) and the update
+service (it serves the installers of a folder, named name_version_md5.msi). Listens on 127.0.0.1,
+the address App.config names. Usage: services.py [port]"""
 import os, re, sys
 from http.server import ThreadingHTTPServer, BaseHTTPRequestHandler
 from urllib.parse import urlparse, parse_qs, unquote
@@ -55,6 +55,8 @@ class Handler(BaseHTTPRequestHandler):
         self.body()
         if url.path == "/registration/register":
             return self.reply(403, "Refused: this service registers no copy and makes no key.")
+        if url.path == "/registration/upgrade":
+            return self.reply(403, "Refused: this service upgrades no copy and makes no key.")
         return self.reply(404, "not found")
 
     def log_message(self, *args):

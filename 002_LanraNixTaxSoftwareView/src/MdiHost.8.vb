@@ -65,14 +65,14 @@ Partial Class MdiHost
 
 
     ''' <summary>
-    ''' Returns the second underscore-separated section of the name without ".msi", or empty if
-    ''' there is none. For example, "App_2.1.0.msi" gives "2.1.0".
+    ''' Returns the second underscore-separated section of the file name (without its folders) without
+    ''' ".msi", or empty if there is none. For example, "App_2.1.0.msi" gives "2.1.0".
     ''' </summary>
     Private Function GetNewFileVersion(ByRef fileName As String)
         Dim newFileVersion As String = String.Empty
 
         Try
-            Dim pureName As String = fileName.Replace(".msi", "")
+            Dim pureName As String = Path.GetFileName(fileName).Replace(".msi", "")
             If pureName.Split("_"c).Count > 1 Then
                 newFileVersion = pureName.Split("_"c)(1)
             End If
