@@ -25,13 +25,12 @@ Namespace UpdateCheck
             End Get
         End Property
 
-        ''' <summary>Build metadata after a "+" in the current version is ignored.</summary>
         Public Sub CheckNewVersion()
             NewVersionFile = String.Empty
             Using client As New WebClient()
                 Dim latest = client.DownloadString($"{ServiceUrl}/latest?productId={_productId}").Trim()
                 If latest.Split("_"c).Length >= 3 AndAlso
-                   New Version(latest.Split("_"c)(1).TrimStart("v"c)) > New Version(_currentVersion.Split("+"c)(0)) Then
+                   New Version(latest.Split("_"c)(1).TrimStart("v"c)) > New Version(_currentVersion) Then
                     NewVersionFile = latest
                 End If
             End Using
