@@ -72,7 +72,6 @@ Public Class UpdateTests
         Return name
     End Function
 
-
     Private Shared ReadOnly Property Current As Version
         Get
             Return GetType(MdiHost).Assembly.GetName().Version
@@ -85,9 +84,11 @@ Public Class UpdateTests
         End Get
     End Property
 
-    Private Shared Function StartHost() As MdiHost
-        TestHost.NewDatabase()
-        TestHost.UpdateDatabase()
+    Private Shared Function StartHost(Optional newDatabase As Boolean = True) As MdiHost
+        If newDatabase Then
+            TestHost.NewDatabase()
+            TestHost.UpdateDatabase()
+        End If
         Dim host = Global.LanraNix.TaxSoftware.View.My.MyProject.Forms.MdiHost
         host.Show()
         UiThread.Pump(500)
@@ -119,6 +120,26 @@ Public Class UpdateTests
         ' The three old products' uninstalls went to the stand-in; the install was declined.
         Assert.Equal(3, MsiexecCalls().Where(Function(c) c.StartsWith("/x {") AndAlso c.EndsWith("} /q")).Count())
         Assert.DoesNotContain(MsiexecCalls(), Function(c) c.StartsWith("/i"))
+    End Sub
+
+    <Fact>
+    Public Sub InstallerWaitingFromTheLastStartIsOfferedAgainAndCheckForUpdatesSaysNothing()
+        PutInstaller(Newer)
+        UiThread.Run(Sub()
+                         Using watcher As New DialogWatcher("Cancel", "OK", "Continue")
+                             StartHost().Dispose()
+                             Dim downloaded = Directory.GetFiles(BaseVm.UpdateFolderPath).Single()
+                             Dim written = File.GetLastWriteTimeUtc(downloaded)
+                             Dim host = StartHost(newDatabase:=False)
+                             Assert.Equal(2, Offers(watcher))
+                             Assert.Equal(written, File.GetLastWriteTimeUtc(downloaded))
+                             watcher.Seen.Clear()
+                             host.mnuUpdate.PerformClick()
+                             UiThread.Pump(500)
+                             Assert.Equal({"New version found: "}, watcher.Seen)
+                             host.Dispose()
+                         End Using
+                     End Sub)
     End Sub
 
     <Fact>
