@@ -1853,4 +1853,10 @@ INSERT INTO lkupState (StateOrProvinceCode, Name) VALUES
     ('PR', 'Puerto Rico'),
     ('VI', 'U.S. Virgin Islands');
 
+-- e-file
+-- The recipients exported to the e-file site.
+CREATE TABLE EfileExport (
+    RecipientId INTEGER PRIMARY KEY NOT NULL
+);
+
 COMMIT;
