@@ -341,11 +341,11 @@ Public Class EfileForms
             MsgBox("Unable to connect to the Internet." & vbCrLf & "Please check your Internet connection and try again.", MsgBoxStyle.Information, "E-file")
             Exit Sub
         End If
-        If cboForm.SelectedItem Is Nothing Then
+        If cboForm.SelectedItem Is Nothing AndAlso Not Text.Contains("Export") Then
             MsgBox("Please select a tax form type.", MsgBoxStyle.Exclamation, "Efile My Forms")
             Exit Sub
         End If
-        Vm.ResetDataTable(cboForm.SelectedItem.ToString)
+        Vm.ResetDataTable(cboForm.Text)
         Vm.BaseUrl = BaseUrl
         Vm.PartnerSite = PartnerSite
         Dim EfileProgress As New EfileProgress(Vm, Me)

@@ -143,6 +143,7 @@ Partial Friend Class MdiHost
             CleanUpTempFolder()
 
             CheckEfileAvailable()
+            If CurrMdiHostVm.IsEfilePopUpDue() Then Call New EfileMsg With {.StartPosition = FormStartPosition.CenterScreen}.Show()
             CurrMdiHostVm.DefaultPrinter = GetDefaultPrinterName()
             'update title version
             CurrMdiHostVm.UpdateTitleVersion(actualSoftwareVersion)

@@ -346,8 +346,7 @@ Partial Class MdiHost
                                "Please check your Internet connection and try again.", MsgBoxStyle.Information, "Reminder")
                         Exit Sub
                     End If
-
-                Else
+                End If
                     ' The preparer query must return at least one row, because row 0 is read with
                     ' no count check.
                     Dim connStr As String = ConfigurationManager.ConnectionStrings("TaxSoftwareConnection").ToString()
@@ -384,7 +383,6 @@ Partial Class MdiHost
                         createAccnt.ShowDialog()
 
                     End If
-                End If
         End Select
     End Sub
 
@@ -430,7 +428,7 @@ Partial Class MdiHost
     ''' the five filing menus are always in opposite states, except while e-filing is unavailable,
     ''' when all six are off.
     ''' </summary>
-    Private Sub CheckEfileAvailable()
+    Friend Sub CheckEfileAvailable()
         If CurrMdiHostVm.IsEfileAvailable = False Then
             mnuEfileAccount.Enabled = False
             mnuElectronicFiling.Enabled = False
