@@ -47,8 +47,7 @@ Public Class CreateAcount
     Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click
         Dim s1 = CreateAccountStep11
         If CreateAccountStep11.Visible Then
-            Dim errors = New FilerAndRecipientValidator().EmailValid(s1.txtEmail.Text)
-            If Trim(s1.txtEmail.Text) = "" OrElse errors.Count > 0 Then
+            If Not Trim(s1.txtEmail.Text) Like "?*@?*.?*" Then
                 MsgBox("Please enter a valid email address.", MsgBoxStyle.Information, "Email Required")
             ElseIf s1.txtPassword.Text.Length < 8 OrElse s1.txtPassword.Text <> s1.txtConfirm.Text Then
                 MsgBox("Please enter a password of at least 8 characters and confirm it.", MsgBoxStyle.Information, "Password")

@@ -164,13 +164,11 @@ Public Class EfileForms
             ' The flag is 0 for the to-file list, 1 for the filed list and 2 for the payer combo,
             ' as it is used throughout this form.
             Dim _TableList As DataTable = Vm.GetPayersToExport(2)
-            ' DataSource is bound before ValueMember is set, so SelectedValueChanged can fire
-            ' while SelectedValue is still the row itself. The Integer.TryParse check in
-            ' cboPayer_SelectedValueChanged skips that call, and the lists load once Id is in
-            ' place.
-            cboPayer.DataSource = _TableList
+            ' ValueMember is set before DataSource, so the SelectedValueChanged that binding
+            ' raises already carries the Id and loads the lists.
             cboPayer.DisplayMember = "EntityName1"
             cboPayer.ValueMember = "Id"
+            cboPayer.DataSource = _TableList
             ' With no payers, both lists are unbound and the combo text is blanked, so later
             ' handlers see an empty payer.
             If _TableList.Rows.Count = 0 Then
@@ -255,9 +253,9 @@ Public Class EfileForms
         If SinglePayer.Checked Then
             If cboForm.SelectedItem IsNot Nothing Then
                 Dim _TableList As DataTable = Vm.GetFilerByFormType(cboForm.SelectedItem.ToString, 2)
-                cboPayer.DataSource = _TableList
                 cboPayer.DisplayMember = "EntityName1"
                 cboPayer.ValueMember = "Id"
+                cboPayer.DataSource = _TableList
                 If _TableList.Rows.Count = 0 Then
                     RecipientsToEfile.DataSource = Nothing
                     RecipientsEfiled.DataSource = Nothing

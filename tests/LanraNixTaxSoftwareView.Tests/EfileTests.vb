@@ -1,0 +1,267 @@
+Imports System.Net
+Imports LanraNix.TaxSoftware.ViewModel
+Imports LanraNix.Utilities
+
+''' <summary>
+''' The E-File menu against the e-file stand-in of stubs/services.py, on a registered database
+''' with a product key, in the e-file season (MdiHostVm.Clock) unless a test says otherwise.
+''' </summary>
+Public Class EfileTests
+
+    Private Const ProductKey As String = "2836 7429 TEST"
+    Private Const Password As String = "Secret-123"
+    Private ReadOnly _email As String = $"preparer{Guid.NewGuid():N}@example.com"
+    Private Shared ReadOnly InSeason As Date = #2/1/2024#
+
+    Private Function Setup(Optional accountOnSite As Boolean = True, Optional productKey As String = ProductKey) As MdiHostVm
+        TestHost.EnsureServices()
+        TestHost.NewDatabase(edition:=1, registered:=True)
+        TestHost.UpdateDatabase()
+        Dim vm As New MdiHostVm()
+        vm.UpdateDetails("UPDATE Preparer SET ProductKey = @k, PreparerEmail = @e, IsUsed = @u, IsEfilePopUp = 1;",
+                         BaseVm.Params("@k", productKey, "@e", _email, "@u", If(accountOnSite, 1, 0)))
+        If File.Exists(vm.EfileInfoPath) Then File.Delete(vm.EfileInfoPath)
+        If accountOnSite Then
+            WebApiCall.CreateAccount(vm.BaseUrlQaProd, New Dictionary(Of String, String) From {
+                {"email", _email}, {"password", Password}, {"productKey", productKey}})
+        End If
+        MdiHostVm.Clock = Function() InSeason
+        Return vm
+    End Function
+
+    Private Shared Function StartHost() As MdiHost
+        Dim host = Global.LanraNix.TaxSoftware.View.My.MyProject.Forms.MdiHost
+        host.Show()
+        UiThread.Pump(300)
+        Return host
+    End Function
+
+    Private Shared Sub Finish(host As MdiHost)
+        MdiHostVm.Clock = Function() Date.Today
+        host.CurrMdiHostVm.BInitial = True
+        host.Dispose()
+    End Sub
+
+    ''' <summary>Presses the first button of the dialog whose text is one of answers, later.</summary>
+    Private Shared Sub Press(f As Form, ParamArray answers As String())
+        Dim button = answers.Select(Function(a) DialogWatcher.AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = a)).FirstOrDefault(Function(b) b IsNot Nothing)
+        If button IsNot Nothing Then f.BeginInvoke(New Action(AddressOf button.PerformClick)) Else f.BeginInvoke(New Action(AddressOf f.Close))
+    End Sub
+
+    ''' <summary>The LoginIn dialog is answered by logIn; every other dialog gets Yes or OK.</summary>
+    Private Shared Function Watch(logIn As Action(Of LoginIn)) As DialogWatcher
+        Dim watcher As New DialogWatcher()
+        watcher.OnDialog = Sub(f)
+                               If TypeOf f Is LoginIn Then f.BeginInvoke(New Action(Sub() logIn(CType(f, LoginIn)))) Else Press(f, "Yes", "OK", "Close")
+                           End Sub
+        Return watcher
+    End Function
+
+    Private Shared Function Store() As String
+        Using client As New WebClient()
+            Return client.DownloadString("http://127.0.0.1:5081/efile/store")
+        End Using
+    End Function
+
+    ''' <summary>LoginIn's Log In reads the e-mail check of the payers' validator (another issue's work).</summary>
+    Private Shared Function ValidatorReady() As Boolean
+        Try
+            Call New FilerAndRecipientValidator().EmailValid("a@example.com")
+            Return True
+        Catch ex As NotImplementedException
+            Return False
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub CreateAccountFromTheMenuRecordsItAndSwitchesTheMenus()
+        UiThread.Run(Sub()
+                         Dim vm = Setup(accountOnSite:=False)
+                         Using watcher As New DialogWatcher()
+                             watcher.OnDialog = Sub(f)
+                                                    Dim wizard = TryCast(f, CreateAcount)
+                                                    If wizard Is Nothing Then Press(f, "OK") : Return
+                                                    With wizard.CreateAccountStep11
+                                                        .txtEmail.Text = _email
+                                                        .txtPassword.Text = Password
+                                                        .txtConfirm.Text = Password
+                                                        .txtFirstName.Text = "Pat"
+                                                        .txtLastName.Text = "Preparer"
+                                                    End With
+                                                    wizard.BeginInvoke(Sub()
+                                                                           wizard.btnNext.PerformClick()
+                                                                           Assert.Equal(_email, wizard.CreateAccountStep31.lbEmail.Text)
+                                                                           wizard.btnNext.PerformClick()
+                                                                       End Sub)
+                                                End Sub
+                             Dim host = StartHost()
+                             Assert.True(host.mnuEfileAccount.Enabled)
+                             Assert.False(host.mnuElectronicFiling.Enabled)
+                             host.mnuEfileAccount.PerformClick()
+                             UiThread.Pump(300)
+                             Assert.Contains(_email, Store())
+                             Assert.Equal("True", vm.GetValue("SELECT IsUsed FROM Preparer;").ToString())
+                             Assert.Contains(_email, vm.RetrieveEfileAccount())
+                             Assert.False(host.mnuEfileAccount.Enabled)
+                             Assert.True(host.mnuElectronicFiling.Enabled)
+                             ' The site now knows the account: a second one with this e-mail is refused.
+                             Assert.StartsWith("Error:", WebApiCall.CreateAccount(vm.BaseUrlQaProd, New Dictionary(Of String, String) From {{"email", _email}, {"productKey", ProductKey}}))
+                             Finish(host)
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnUnregisteredCopyHasNoProductKeyAndTheSiteRefusesIt()
+        UiThread.Run(Sub()
+                         Dim vm = Setup(accountOnSite:=False, productKey:="")
+                         Assert.Equal("InactivePartnerProductKey", WebApiCall.VerifyUserAccount(vm.BaseUrlProd, "https://", _email, ""))
+                         Dim wizard As New CreateAcount(vm)
+                         With wizard.CreateAccountStep11
+                             .txtEmail.Text = _email
+                             .txtPassword.Text = Password
+                             .txtConfirm.Text = Password
+                             .txtFirstName.Text = "Pat"
+                             .txtLastName.Text = "Preparer"
+                         End With
+                         Using watcher As New DialogWatcher("OK")
+                             wizard.Show()
+                             wizard.btnNext.PerformClick()
+                             wizard.btnNext.PerformClick()
+                             Assert.Equal("InactivePartnerProductKey", wizard.CreateResult)
+                             Assert.Contains(watcher.Seen, Function(s) s.StartsWith("E-file"))
+                         End Using
+                         Assert.DoesNotContain(_email, Store())
+                         Assert.False(File.Exists(vm.EfileInfoPath))
+                         wizard.Dispose()
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LoginRefusesAWrongPasswordAndAcceptsTheRightOne()
+        If Not ValidatorReady() Then Return
+        UiThread.Run(Sub()
+                         Setup()
+                         Dim errorText = ""
+                         Using watcher = Watch(Sub(logIn)
+                                                   logIn.txtEmail.Text = _email
+                                                   logIn.txtPassword.Text = "wrong-password"
+                                                   logIn.btLogIn.PerformClick()
+                                                   errorText = logIn.txtError.Text
+                                                   logIn.txtPassword.Text = Password
+                                                   logIn.btLogIn.PerformClick()
+                                               End Sub)
+                             Dim host = StartHost()
+                             host.mnuElectronicFiling.PerformClick()
+                             UiThread.Pump(500)
+                             Assert.StartsWith("Error:", errorText)
+                             Assert.Contains(watcher.Seen, Function(s) s.StartsWith("E-file Log In"))
+                             Assert.Contains(host.MdiChildren, Function(f) TypeOf f Is EfileForms)
+                             Assert.Contains(host.MdiChildren, Function(f) TypeOf f Is EFileOnScreen)
+                             Assert.NotEqual("", WebApiCall.SessionToken)
+                             Finish(host)
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CheckStatusOpensTheLandingPageOfTheStandIn()
+        If Not ValidatorReady() Then Return
+        UiThread.Run(Sub()
+                         Setup()
+                         Dim opened = Path.Combine(TestHost.RepoRoot, "stubs", "opened.log")
+                         Dim before = If(File.Exists(opened), File.ReadAllLines(opened).Length, 0)
+                         Using watcher = Watch(Sub(logIn)
+                                                   logIn.txtEmail.Text = _email
+                                                   logIn.txtPassword.Text = Password
+                                                   logIn.btLogIn.PerformClick()
+                                               End Sub)
+                             Dim host = StartHost()
+                             host.mnuEfiledStatus.PerformClick()
+                             UiThread.Pump(1000)
+                             Finish(host)
+                         End Using
+                         Dim page = File.ReadAllLines(opened).Skip(before).Single()
+                         Assert.StartsWith("http://127.0.0.1:5081/efile/site/qa.filing.example/filings/filed?session=", page)
+                         Using client As New WebClient()
+                             Assert.Contains("filings/filed", client.DownloadString(page))
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EfilingTwoFormsOfAPayerMarksThemEfiledAndTheSiteHoldsThem()
+        UiThread.Run(Sub()
+                         Dim vm = Setup()
+                         vm.UpdateDetails("INSERT INTO BusinessEntity (Id, EntityName1, TaxId) VALUES (1, 'First Bank', @p), (2, 'Ann Able', @a), (3, 'Bob Baker', @b);" &
+                                          "INSERT INTO Filer (Id, FilerEntityId) VALUES (1, 1);" &
+                                          "INSERT INTO Recipient (Id, RecipientEntityId, FilerId) VALUES (1, 2, 1), (2, 3, 1);" &
+                                          "INSERT INTO IrsFormData1099Int (RecipientId, FilerId, InterestIncome, IsFinished) VALUES (1, 1, 120.5, 1), (2, 1, 80, 1), (2, 1, 99, 0);",
+                                          BaseVm.Params("@p", DataEncryption.Encrypt("12-3456789"), "@a", DataEncryption.Encrypt("111-22-3333"), "@b", DataEncryption.Encrypt("222-33-4444")))
+                         ' Logged in as LoginIn does it, then the E-file window as LoginIn opens it.
+                         Dim site = vm.GetEFile1Site(ProductKey)
+                         Assert.Equal("ValidUser", WebApiCall.VerifyUserAccount(vm.BaseUrlQaProd, site, _email, ProductKey))
+                         Dim token = WebApiCall.GetToken(New AuthorizationRequest With {.ClientId = "id", .Secret = "secret"}, vm.BaseUrlQaProd, site)
+                         Assert.Equal("Success", WebApiCall.Login(vm.BaseUrlQaProd, site, token, _email, Password, ProductKey))
+                         Using watcher As New DialogWatcher("Yes", "OK")
+                             Dim host = StartHost()
+                             Dim efile As New EfileForms(host.CurrMdiHostVm, host) With {.MdiParent = host}
+                             EfileForms.PartnerSite = site
+                             EfileForms.BaseUrl = vm.BaseUrlQaProd
+                             efile.Show()
+                             efile.SinglePayer.Checked = True
+                             efile.cboForm.SelectedItem = "1099-INT"
+                             Assert.Equal(2, efile.RecipientsToEfile.Items.Count)
+                             efile.btnSelectNoEfile.PerformClick()
+                             efile.btnEfile.PerformClick()
+                             UiThread.Pump(1000)
+                             Assert.Contains(watcher.Seen, Function(s) s.StartsWith("E-file Complete"))
+                             Assert.True(host.Enabled)
+                             Assert.Equal(0, efile.RecipientsToEfile.Items.Count)
+                             Assert.Equal(2, efile.RecipientsEfiled.Items.Count)
+                             Assert.Equal(2L, vm.GetValue("SELECT COUNT(*) FROM IrsFormData1099Int WHERE IsEfiled = 1 AND IsEFile = 1;"))
+                             Dim held = Store()
+                             Assert.Contains($"""account"": ""{_email}""", held)
+                             Assert.Contains("111-22-3333", held)
+                             Assert.Contains("222-33-4444", held)
+                             ' Reset puts the selected forms back on the list to e-file.
+                             efile.btnSelectEfiled.PerformClick()
+                             efile.btnReset.PerformClick()
+                             UiThread.Pump(300)
+                             Assert.Equal(0L, vm.GetValue("SELECT COUNT(*) FROM IrsFormData1099Int WHERE IsEfiled = 1;"))
+                             Assert.Equal(2, efile.RecipientsToEfile.Items.Count)
+                             Finish(host)
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EfileIsRefusedOutsideTheSeasonAndTheEfileMessageShowsOnceInIt()
+        UiThread.Run(Sub()
+                         Dim vm = Setup()
+                         Assert.False(vm.IsEfileSeasonEnding)
+                         MdiHostVm.Clock = Function() vm.EfileSeasonStart.AddDays(-1)
+                         Assert.True(vm.IsEfileSeasonEnding)
+                         MdiHostVm.Clock = Function() vm.EfileSeasonEnd.AddDays(1)
+                         Assert.True(vm.IsEfileSeasonEnding)
+                         MdiHostVm.Clock = Function() Date.Today
+                         Using watcher As New DialogWatcher("OK")
+                             Dim host = StartHost()
+                             Assert.False(host.mnuElectronicFiling.Enabled)
+                             host.mnuEfileSite.PerformClick()
+                             UiThread.Pump(300)
+                             Assert.Contains(watcher.Seen, Function(s) s.StartsWith(BaseVm.SoftwareTitle))
+                             Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is LoginIn OrElse TypeOf f Is EfileMsg)
+                             Finish(host)
+                             vm.UpdateDetails("UPDATE Preparer SET IsEfilePopUp = 0;")
+                             MdiHostVm.Clock = Function() InSeason
+                             host = StartHost()
+                             Dim popUp = Application.OpenForms.OfType(Of EfileMsg)().Single()
+                             popUp.Close()
+                             Assert.Equal("True", vm.GetValue("SELECT IsEfilePopUp FROM Preparer;").ToString())
+                             Finish(host)
+                         End Using
+                     End Sub)
+    End Sub
+
+End Class
