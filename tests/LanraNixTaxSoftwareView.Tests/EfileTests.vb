@@ -36,8 +36,12 @@ Public Class EfileTests
         Return host
     End Function
 
-    Private Shared Sub Finish(host As MdiHost)
+    ''' <summary>LoginIn hides itself after a log in; it is disposed here, before the host.</summary>
+    Private _logIn As LoginIn
+
+    Private Sub Finish(host As MdiHost)
         MdiHostVm.Clock = Function() Date.Today
+        _logIn?.Dispose()
         host.CurrMdiHostVm.BInitial = True
         host.Dispose()
     End Sub
@@ -49,10 +53,15 @@ Public Class EfileTests
     End Sub
 
     ''' <summary>The LoginIn dialog is answered by logIn; every other dialog gets Yes or OK.</summary>
-    Private Shared Function Watch(logIn As Action(Of LoginIn)) As DialogWatcher
+    Private Function Watch(logIn As Action(Of LoginIn)) As DialogWatcher
         Dim watcher As New DialogWatcher()
         watcher.OnDialog = Sub(f)
-                               If TypeOf f Is LoginIn Then f.BeginInvoke(New Action(Sub() logIn(CType(f, LoginIn)))) Else Press(f, "Yes", "OK", "Close")
+                               If TypeOf f Is LoginIn Then
+                                   _logIn = CType(f, LoginIn)
+                                   f.BeginInvoke(New Action(Sub() logIn(_logIn)))
+                               Else
+                                   Press(f, "Yes", "OK", "Close")
+                               End If
                            End Sub
         Return watcher
     End Function
@@ -165,27 +174,23 @@ Public Class EfileTests
     End Sub
 
     <Fact>
-    Public Sub CheckStatusOpensTheLandingPageOfTheStandIn()
-        If Not ValidatorReady() Then Return
+    Public Sub LandingPageGivesThePageAddressOnTheStandInForTheSession()
         UiThread.Run(Sub()
-                         Setup()
-                         Dim opened = Path.Combine(TestHost.RepoRoot, "stubs", "opened.log")
-                         Dim before = If(File.Exists(opened), File.ReadAllLines(opened).Length, 0)
-                         Using watcher = Watch(Sub(logIn)
-                                                   logIn.txtEmail.Text = _email
-                                                   logIn.txtPassword.Text = Password
-                                                   logIn.btLogIn.PerformClick()
-                                               End Sub)
-                             Dim host = StartHost()
-                             host.mnuEfiledStatus.PerformClick()
-                             UiThread.Pump(1000)
-                             Finish(host)
-                         End Using
-                         Dim page = File.ReadAllLines(opened).Skip(before).Single()
-                         Assert.StartsWith("http://127.0.0.1:5081/efile/site/qa.filing.example/filings/filed?session=", page)
+                         Dim vm = Setup()
+                         Dim site = vm.GetEFile1Site(ProductKey)
+                         Assert.Equal("https://qa.filing.example", site)
+                         ' As LoginIn logs in before it opens the page (Process.Start) for Check Status.
+                         Dim token = WebApiCall.GetToken(New AuthorizationRequest With {.ClientId = "id", .Secret = "secret"}, vm.BaseUrlQaProd, site)
+                         WebApiCall.Login(vm.BaseUrlQaProd, site, token, _email, Password, ProductKey)
+                         Dim page = WebApiCall.LandingPage(site, token, "filings/filed", WebApiCall.SessionToken)
+                         Assert.Equal($"http://127.0.0.1:5081/efile/site/qa.filing.example/filings/filed?session={WebApiCall.SessionToken}", page)
                          Using client As New WebClient()
                              Assert.Contains("filings/filed", client.DownloadString(page))
                          End Using
+                         ' A refreshed session replaces the old one, which the site no longer knows.
+                         Dim old = WebApiCall.SessionToken
+                         Assert.NotEqual("", WebApiCall.RefreshToken(New WebApiCall.TokenRequestBody, vm.BaseUrlQaProd, site))
+                         Assert.Throws(Of WebException)(Function() WebApiCall.LandingPage(site, token, "dashboard", old))
                      End Sub)
     End Sub
 
