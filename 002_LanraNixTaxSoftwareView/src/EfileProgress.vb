@@ -29,6 +29,8 @@ Public Class EfileProgress
     End Sub
 
     Private Sub EfileProgress_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' The export window is opened without the shared BaseUrl; the log in's address serves then.
+        If String.IsNullOrEmpty(_vm.BaseUrl) Then _vm.BaseUrl = WebApiCall.ApiBase
         Application.DoEvents()
         Try
             If _vm.SelectedItem = "Payers_Recipients" Then SendPayers() Else SendForms()

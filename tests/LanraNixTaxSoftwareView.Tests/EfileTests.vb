@@ -7,6 +7,7 @@ Imports LanraNix.Utilities
 ''' with a product key, in the e-file season (MdiHostVm.Clock) unless a test says otherwise.
 ''' </summary>
 Public Class EfileTests
+    Implements IDisposable
 
     Private Const ProductKey As String = "2836 7429 TEST"
     Private Const Password As String = "Secret-123"
@@ -39,8 +40,11 @@ Public Class EfileTests
     ''' <summary>LoginIn hides itself after a log in; it is disposed here, before the host.</summary>
     Private _logIn As LoginIn
 
-    Private Sub Finish(host As MdiHost)
+    Public Sub Dispose() Implements IDisposable.Dispose
         MdiHostVm.Clock = Function() Date.Today
+    End Sub
+
+    Private Sub Finish(host As MdiHost)
         _logIn?.Dispose()
         host.CurrMdiHostVm.BInitial = True
         host.Dispose()
@@ -51,20 +55,6 @@ Public Class EfileTests
         Dim button = answers.Select(Function(a) DialogWatcher.AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = a)).FirstOrDefault(Function(b) b IsNot Nothing)
         If button IsNot Nothing Then f.BeginInvoke(New Action(AddressOf button.PerformClick)) Else f.BeginInvoke(New Action(AddressOf f.Close))
     End Sub
-
-    ''' <summary>The LoginIn dialog is answered by logIn; every other dialog gets Yes or OK.</summary>
-    Private Function Watch(logIn As Action(Of LoginIn)) As DialogWatcher
-        Dim watcher As New DialogWatcher()
-        watcher.OnDialog = Sub(f)
-                               If TypeOf f Is LoginIn Then
-                                   _logIn = CType(f, LoginIn)
-                                   f.BeginInvoke(New Action(Sub() logIn(_logIn)))
-                               Else
-                                   Press(f, "Yes", "OK", "Close")
-                               End If
-                           End Sub
-        Return watcher
-    End Function
 
     Private Shared Function Store() As String
         Using client As New WebClient()
@@ -152,14 +142,19 @@ Public Class EfileTests
         UiThread.Run(Sub()
                          Setup()
                          Dim errorText = ""
-                         Using watcher = Watch(Sub(logIn)
-                                                   logIn.txtEmail.Text = _email
-                                                   logIn.txtPassword.Text = "wrong-password"
-                                                   logIn.btLogIn.PerformClick()
-                                                   errorText = logIn.txtError.Text
-                                                   logIn.txtPassword.Text = Password
-                                                   logIn.btLogIn.PerformClick()
-                                               End Sub)
+                         Using watcher As New DialogWatcher()
+                             watcher.OnDialog = Sub(f)
+                                                    If TypeOf f IsNot LoginIn Then Press(f, "OK") : Return
+                                                    _logIn = CType(f, LoginIn)
+                                                    _logIn.txtEmail.Text = _email
+                                                    _logIn.txtPassword.Text = "wrong-password"
+                                                    _logIn.BeginInvoke(Sub()
+                                                                           _logIn.btLogIn.PerformClick()
+                                                                           errorText = _logIn.txtError.Text
+                                                                           _logIn.txtPassword.Text = Password
+                                                                           _logIn.btLogIn.PerformClick()
+                                                                       End Sub)
+                                                End Sub
                              Dim host = StartHost()
                              host.mnuElectronicFiling.PerformClick()
                              UiThread.Pump(500)
