@@ -56,6 +56,19 @@ Public Class EfileTests
         If button IsNot Nothing Then f.BeginInvoke(New Action(AddressOf button.PerformClick)) Else f.BeginInvoke(New Action(AddressOf f.Close))
     End Sub
 
+    ''' <summary>A payer with two recipients and their 1099-INTs (two finished), then a log in as LoginIn makes it.</summary>
+    Private Sub AddPayerAndLogIn(vm As MdiHostVm)
+        vm.UpdateDetails("INSERT INTO BusinessEntity (Id, EntityName1, TaxId) VALUES (1, 'First Bank', @p), (2, 'Ann Able', @a), (3, 'Bob Baker', @b);" &
+                         "INSERT INTO Filer (Id, FilerEntityId) VALUES (1, 1);" &
+                         "INSERT INTO Recipient (Id, RecipientEntityId, FilerId) VALUES (1, 2, 1), (2, 3, 1);" &
+                         "INSERT INTO IrsFormData1099Int (RecipientId, FilerId, InterestIncome, IsFinished) VALUES (1, 1, 120.5, 1), (2, 1, 80, 1), (2, 1, 99, 0);",
+                         BaseVm.Params("@p", DataEncryption.Encrypt("12-3456789"), "@a", DataEncryption.Encrypt("111-22-3333"), "@b", DataEncryption.Encrypt("222-33-4444")))
+        Dim site = vm.GetEFile1Site(ProductKey)
+        Assert.Equal("ValidUser", WebApiCall.VerifyUserAccount(vm.BaseUrlQaProd, site, _email, ProductKey))
+        Dim token = WebApiCall.GetToken(New AuthorizationRequest With {.ClientId = "id", .Secret = "secret"}, vm.BaseUrlQaProd, site)
+        Assert.Equal("Success", WebApiCall.Login(vm.BaseUrlQaProd, site, token, _email, Password, ProductKey))
+    End Sub
+
     Private Shared Function Store() As String
         Using client As New WebClient()
             Return client.DownloadString("http://127.0.0.1:5081/efile/store")
@@ -193,16 +206,8 @@ Public Class EfileTests
     Public Sub EfilingTwoFormsOfAPayerMarksThemEfiledAndTheSiteHoldsThem()
         UiThread.Run(Sub()
                          Dim vm = Setup()
-                         vm.UpdateDetails("INSERT INTO BusinessEntity (Id, EntityName1, TaxId) VALUES (1, 'First Bank', @p), (2, 'Ann Able', @a), (3, 'Bob Baker', @b);" &
-                                          "INSERT INTO Filer (Id, FilerEntityId) VALUES (1, 1);" &
-                                          "INSERT INTO Recipient (Id, RecipientEntityId, FilerId) VALUES (1, 2, 1), (2, 3, 1);" &
-                                          "INSERT INTO IrsFormData1099Int (RecipientId, FilerId, InterestIncome, IsFinished) VALUES (1, 1, 120.5, 1), (2, 1, 80, 1), (2, 1, 99, 0);",
-                                          BaseVm.Params("@p", DataEncryption.Encrypt("12-3456789"), "@a", DataEncryption.Encrypt("111-22-3333"), "@b", DataEncryption.Encrypt("222-33-4444")))
-                         ' Logged in as LoginIn does it, then the E-file window as LoginIn opens it.
+                         AddPayerAndLogIn(vm)
                          Dim site = vm.GetEFile1Site(ProductKey)
-                         Assert.Equal("ValidUser", WebApiCall.VerifyUserAccount(vm.BaseUrlQaProd, site, _email, ProductKey))
-                         Dim token = WebApiCall.GetToken(New AuthorizationRequest With {.ClientId = "id", .Secret = "secret"}, vm.BaseUrlQaProd, site)
-                         Assert.Equal("Success", WebApiCall.Login(vm.BaseUrlQaProd, site, token, _email, Password, ProductKey))
                          Using watcher As New DialogWatcher("Yes", "OK")
                              Dim host = StartHost()
                              Dim efile As New EfileForms(host.CurrMdiHostVm, host) With {.MdiParent = host}
@@ -230,6 +235,30 @@ Public Class EfileTests
                              UiThread.Pump(300)
                              Assert.Equal(0L, vm.GetValue("SELECT COUNT(*) FROM IrsFormData1099Int WHERE IsEfiled = 1;"))
                              Assert.Equal(2, efile.RecipientsToEfile.Items.Count)
+                             Finish(host)
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExportingARecipientOfAPayerSendsItAndMovesItToTheExportedList()
+        UiThread.Run(Sub()
+                         Dim vm = Setup()
+                         AddPayerAndLogIn(vm)
+                         Using watcher As New DialogWatcher("OK")
+                             Dim host = StartHost()
+                             ' As LoginIn opens it for Export Payers & Recipients.
+                             Dim export As New EfileForms(host.CurrMdiHostVm, host) With {.MdiParent = host, .Text = "Export Payers & Recipients to E-file Site"}
+                             export.Show()
+                             export.SinglePayer.Checked = True
+                             Assert.Equal(2, export.RecipientsToEfile.Items.Count)
+                             export.RecipientsToEfile.SetSelected(0, True)
+                             export.btnEfile.PerformClick()
+                             UiThread.Pump(500)
+                             Assert.Contains(watcher.Seen, Function(s) s.StartsWith("Export Complete"))
+                             Assert.Equal(1, export.RecipientsEfiled.Items.Count)
+                             Assert.Equal(1L, vm.GetValue("SELECT COUNT(*) FROM EfileExport;"))
+                             Assert.Contains("111-22-3333", Store())
                              Finish(host)
                          End Using
                      End Sub)
