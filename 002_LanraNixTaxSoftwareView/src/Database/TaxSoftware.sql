@@ -1885,6 +1885,11 @@ CREATE TABLE ExportPayerRecipient (
     Phone                  VARCHAR(20),
     Email                  VARCHAR(100),
     IsExported             BIT DEFAULT 0
+
+-- e-file
+-- The recipients exported to the e-file site.
+CREATE TABLE EfileExport (
+    RecipientId INTEGER PRIMARY KEY NOT NULL
 );
 
 COMMIT;
