@@ -77,7 +77,7 @@ Public Class TaxPrint
 
     Private Sub lstPayers_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles lstPayers.ItemCheck
         ' ItemCheck comes before the check changes.
-        BeginInvoke(New Action(AddressOf LoadForms))
+        If IsHandleCreated Then BeginInvoke(New Action(AddressOf LoadForms))
     End Sub
 
     Private Sub optChosenForms_CheckedChanged(sender As Object, e As EventArgs) Handles optChosenForms.CheckedChanged
@@ -103,7 +103,8 @@ Public Class TaxPrint
     ''' <summary>The forms to print: all listed, or the checked ones.</summary>
     Private Function FormsToPrint() As List(Of DataRow)
         If _forms Is Nothing Then Return New List(Of DataRow)
-        Dim ids = If(optAllForms.Checked, lstForms.Items, lstForms.CheckedItems).Cast(Of Choice)().Select(Function(c) c.Id).ToList()
+        Dim items As IEnumerable = If(optAllForms.Checked, CType(lstForms.Items, IEnumerable), lstForms.CheckedItems)
+        Dim ids = items.Cast(Of Choice)().Select(Function(c) c.Id).ToList()
         Return _forms.Rows.Cast(Of DataRow)().Where(Function(r) ids.Contains(CInt(r("Id")))).ToList()
     End Function
 

@@ -103,7 +103,7 @@ Namespace ViewModel
             For Each r As DataRow In dt.Rows
                 r("P_TIN") = DataEncryption.Decrypt(Convert.ToString(r("P_TIN")))
                 r("R_TIN") = DataEncryption.Decrypt(Convert.ToString(r("R_TIN")))
-                r("R_NAME") = If(Convert.ToString(r("R_PERSON")) <> "", r("R_PERSON"), r("R_NAME1"))
+                r("R_NAME") = If(Convert.ToString(r("R_PERSON")) <> "", Regex.Replace(CStr(r("R_PERSON")), " +", " "), r("R_NAME1"))
             Next
             Return dt
         End Function
@@ -140,6 +140,7 @@ Namespace ViewModel
                 FROM Recipient r JOIN BusinessEntity re ON re.Id = r.RecipientEntityId WHERE IFNULL(re.IsDeleted, 0) = 0;")
             For Each r As DataRow In dt.Rows
                 r("TaxId") = DataEncryption.Decrypt(Convert.ToString(r("TaxId")))
+                r("Name") = Regex.Replace(Convert.ToString(r("Name")), " +", " ")
             Next
             Return dt
         End Function
