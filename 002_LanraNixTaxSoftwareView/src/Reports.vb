@@ -142,20 +142,19 @@ Public Class Reports
         _pageNo += 1
         Dim area = e.MarginBounds
         Dim g = e.Graphics
-        Using normal As New Font(FontFamily.GenericSansSerif, 8), bold As New Font(FontFamily.GenericSansSerif, 8, FontStyle.Bold),
-              title As New Font(FontFamily.GenericSansSerif, 14, FontStyle.Bold)
-            Dim fit As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap}
+        Dim toPaper = TaxPrint.UseHundredthsOfAnInch(g, Document)
+        Using normal = TaxPrint.PrintFont(toPaper, 8), bold = TaxPrint.PrintFont(toPaper, 8, FontStyle.Bold), title = TaxPrint.PrintFont(toPaper, 14, FontStyle.Bold)
             g.DrawString(_report.Title, title, Brushes.Black, area.Left, area.Top)
             g.DrawString($"{BaseVm.SoftwareTitle}    {Date.Now:d}    Page {_pageNo}", normal, Brushes.Black, area.Left, area.Top + 28)
             Dim widths = Enumerable.Range(0, _report.Headers.Length).Select(Function(c) Math.Min(40, Math.Max(_report.Headers(c).Length,
                 _report.Rows.Select(Function(r) r(c).Length).DefaultIfEmpty(0).Max()))).ToArray()
             Dim lefts = widths.Select(Function(wd, c) area.Left + CInt(area.Width * widths.Take(c).Sum() / widths.Sum())).ToArray()
-            Dim lineH = normal.GetHeight(g) + 4
+            Dim lineH = 16.0F
             Dim y = area.Top + 50.0F
             Dim drawRow = Sub(cells As String(), f As Font)
                               For c = 0 To cells.Length - 1
                                   Dim right = If(c < cells.Length - 1, lefts(c + 1), area.Right)
-                                  g.DrawString(cells(c), f, Brushes.Black, New RectangleF(lefts(c), y, right - lefts(c) - 4, lineH), fit)
+                                  TaxPrint.DrawFitted(g, cells(c), f, lefts(c), y, right - lefts(c) - 4)
                               Next
                               y += lineH
                           End Sub

@@ -120,9 +120,12 @@ Public Class TaxPrint
 
     Private Sub cmdPreview_Click(sender As Object, e As EventArgs) Handles cmdPreview.Click
         If Not Ready() Then Return
+        ' Mono's preview leaves its own controller on the document; Print needs the one it had.
+        Dim controller = Document.PrintController
         Using preview As New PrintPreviewDialog With {.Document = Document, .Width = 900, .Height = 700}
             preview.ShowDialog(Me)
         End Using
+        Document.PrintController = controller
     End Sub
 
     Private Sub cmdPrint_Click(sender As Object, e As EventArgs) Handles cmdPrint.Click
@@ -160,8 +163,8 @@ Public Class TaxPrint
 
     ''' <summary>Draws one form plainly: title, payer and recipient blocks, then the form's boxes.</summary>
     Private Sub DrawForm(g As Graphics, area As Rectangle, row As DataRow)
-        Using small As New Font(FontFamily.GenericSansSerif, 7), normal As New Font(FontFamily.GenericSansSerif, 9),
-              title As New Font(FontFamily.GenericSansSerif, 16, FontStyle.Bold)
+        Dim toPaper = UseHundredthsOfAnInch(g, Document)
+        Using small = PrintFont(toPaper, 7), normal = PrintFont(toPaper, 9), title = PrintFont(toPaper, 16, FontStyle.Bold)
             Dim pen = Pens.Black
             Dim x = area.Left, y = area.Top, w = area.Width, half = area.Width \ 2
             If CBool(If(IsDBNull(row("IsCorrected")), False, row("IsCorrected"))) Then g.DrawString("CORRECTED", normal, Brushes.Black, x + half - 40, y)
@@ -171,9 +174,13 @@ Public Class TaxPrint
             y += 70
             Dim block = Sub(label As String, lines As String(), bx As Integer, by As Integer, bw As Integer, bh As Integer)
                             g.DrawRectangle(pen, bx, by, bw, bh)
-                            g.DrawString(label, small, Brushes.Black, bx + 3, by + 2)
-                            g.DrawString(String.Join(vbLf, lines.Where(Function(l) l.Trim(" "c, ",") <> "")), normal, Brushes.Black,
-                                         New RectangleF(bx + 3, by + 14, bw - 6, bh - 16))
+                            DrawFitted(g, label, small, bx + 3, by + 2, bw - 6)
+                            Dim ly = by + 14.0F
+                            For Each l In lines.Where(Function(t) t.Trim(" "c, ",") <> "")
+                                If ly + 12 > by + bh Then Exit For
+                                DrawFitted(g, l, normal, bx + 3, ly, bw - 6)
+                                ly += 15
+                            Next
                         End Sub
             block("PAYER'S name, street address, city or town, state or province, country, ZIP or foreign postal code, and telephone no.",
                   {$"{row("P_NAME")}", $"{row("P_NAME2")}", $"{row("P_ADDR1")}", $"{row("P_ADDR2")}", $"{row("P_CITY")}, {row("P_STATE")} {row("P_ZIP")}", $"{row("P_PHONE")}"},
@@ -194,6 +201,32 @@ Public Class TaxPrint
                 block(boxes(i).Key, {BoxText(row(boxes(i).Value))}, x + (i Mod columns) * (w \ columns), y + (i \ columns) * boxH, w \ columns, boxH)
             Next
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Mono draws text on a printer page in points while lines follow the page unit (its preview
+    ''' draws both in the page unit). On paper, drawing in points scaled to hundredths of an inch,
+    ''' with fonts sized in those units (PrintFont), puts both right. Returns whether it is paper.
+    ''' </summary>
+    Friend Shared Function UseHundredthsOfAnInch(g As Graphics, doc As PrintDocument) As Boolean
+        If doc.PrintController.IsPreview Then Return False
+        g.PageUnit = GraphicsUnit.Point
+        ' Mono keeps one Graphics for all the pages of a print job, so the scale is set, not added.
+        g.ResetTransform()
+        g.ScaleTransform(0.72F, 0.72F)
+        Return True
+    End Function
+
+    Friend Shared Function PrintFont(toPaper As Boolean, points As Single, Optional style As FontStyle = FontStyle.Regular) As Font
+        Return If(toPaper, New Font(FontFamily.GenericSansSerif, points * 100 / 72, style, GraphicsUnit.World), New Font(FontFamily.GenericSansSerif, points, style))
+    End Function
+
+    ''' <summary>Draws text from a point, cut to the width: text in a layout rectangle is lost in Mono's preview.</summary>
+    Friend Shared Sub DrawFitted(g As Graphics, text As String, f As Font, x As Single, y As Single, width As Single)
+        While text.Length > 0 AndAlso g.MeasureString(text, f).Width > width
+            text = text.Substring(0, text.Length - 1)
+        End While
+        g.DrawString(text, f, Brushes.Black, x, y)
     End Sub
 
     Private Shared Function BoxText(value As Object) As String
