@@ -236,7 +236,7 @@ Namespace ViewModel
                     forms += g.Count()
                     Dim first = True
                     For Each b In amounts
-                        Dim total = g.Sum(Function(r) If(IsDBNull(r(b.Value)), 0D, CDec(r(b.Value))))
+                        Dim total = g.Sum(Function(r) If(IsDBNull(r(b.Value)) OrElse Convert.ToString(r(b.Value)) = "", 0D, CDec(r(b.Value))))
                         If total = 0D Then Continue For
                         rep.Rows.Add({If(first, Convert.ToString(g.First()("P_NAME")), ""), If(first, f, ""), If(first, g.Count().ToString(), ""), b.Key, total.ToString("N2")})
                         first = False
