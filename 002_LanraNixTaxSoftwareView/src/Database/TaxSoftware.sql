@@ -1885,6 +1885,7 @@ CREATE TABLE ExportPayerRecipient (
     Phone                  VARCHAR(20),
     Email                  VARCHAR(100),
     IsExported             BIT DEFAULT 0
+);
 
 -- e-file
 -- The recipients exported to the e-file site.
