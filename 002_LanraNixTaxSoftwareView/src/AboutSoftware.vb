@@ -60,12 +60,12 @@ Friend Class AboutSoftware
     End Sub
 
     Private Sub lblEmail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblEmail.Click
-        DesktopShell.Open("Mailto:" + lblEmail.Text)
+        ViewModel.DesktopShell.Open("Mailto:" + lblEmail.Text)
     End Sub
 
 
     Private Sub lbPartnerSite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbPartnerSite.Click
-        DesktopShell.Open("https://" + lbPartnerSite.Text)
+        ViewModel.DesktopShell.Open("https://" + lbPartnerSite.Text)
     End Sub
 
 
@@ -87,7 +87,7 @@ Friend Class AboutSoftware
 
     Private Sub lbSupportSite_Click(sender As Object, e As EventArgs) Handles lbSupportSite.Click
         ' Opens the view model's support address, not the label's text or Tag.
-        DesktopShell.Open(CurrMdiHostVm.SupportSite)
+        ViewModel.DesktopShell.Open(CurrMdiHostVm.SupportSite)
     End Sub
     Private Sub lbSupportSite_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbSupportSite.MouseHover
         Me.Cursor = Cursors.Hand

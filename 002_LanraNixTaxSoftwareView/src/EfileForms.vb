@@ -113,9 +113,9 @@ Public Class EfileForms
 
     Private Sub cmdVideo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdVideo.Click
         If _currMdiHostVm.SoftwareVersion = Enums.ApplicationPermissionEnum.AncoraCorrupt Then
-            Process.Start(StrUrlAca)
+            ViewModel.DesktopShell.Open(StrUrlAca)
         Else
-            Process.Start(StrUrl)
+            ViewModel.DesktopShell.Open(StrUrl)
         End If
 
     End Sub

@@ -3,7 +3,7 @@ Imports LanraNix.TaxSoftware.ViewModel
 Public Class EfileNote
     Public Property TaxTitle As String
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Process.Start(New MdiHostVm().CorrectionOnEfile)
+        DesktopShell.Open(New MdiHostVm().CorrectionOnEfile)
     End Sub
     Public Sub New()
 

@@ -165,10 +165,10 @@ Public Class LoginIn
                                 Case "EfileProgress"
                                     Try
                                         Vm.Wait(2000)
-                                        ' LandingPage returns a URL, which Process.Start opens in
+                                        ' LandingPage returns a URL, which DesktopShell.Open opens in
                                         ' the default browser.
                                         Dim sessionResult = LandingPage(efileSite, usertoken, "filings/inprogress", SessionToken)
-                                        System.Diagnostics.Process.Start(sessionResult)
+                                        DesktopShell.Open(sessionResult)
                                     Catch ex As TimeoutException
                                         MsgBox("Your forms are in import queue. Visit " + efileSite + " to check their status.", , "Time Out")
                                     Catch ex As Exception
@@ -197,7 +197,7 @@ Public Class LoginIn
                                     Try
                                         Vm.Wait(2000)
                                         Dim sessionResult = LandingPage(efileSite, usertoken, "filings/filed", SessionToken)
-                                        System.Diagnostics.Process.Start(sessionResult)
+                                        DesktopShell.Open(sessionResult)
                                     Catch ex As Exception
                                         Dim message As String = "Unknown Efile Error." + vbCrLf + ex.Message
                                         Using sw As StreamWriter = File.AppendText(BaseVm.EfileFolderPath & "\efile.log")
@@ -218,7 +218,7 @@ Public Class LoginIn
                                     Try
                                         Vm.Wait(2000)
                                         Dim sessionResult = LandingPage(efileSite, usertoken, "dashboard", SessionToken)
-                                        System.Diagnostics.Process.Start(sessionResult)
+                                        DesktopShell.Open(sessionResult)
                                     Catch ex As Exception
                                         Dim message As String = "Unknown Efile Error." + vbCrLf + ex.Message
                                         Using sw As StreamWriter = File.AppendText(BaseVm.EfileFolderPath & "\efile.log")
@@ -239,7 +239,7 @@ Public Class LoginIn
                                     Try
                                         Vm.Wait(2000)
                                         Dim sessionResult = LandingPage(efileSite, usertoken, "account/user", SessionToken)
-                                        System.Diagnostics.Process.Start(sessionResult)
+                                        DesktopShell.Open(sessionResult)
                                     Catch ex As Exception
                                         Dim message As String = "Unknown Efile Error." + vbCrLf + ex.Message
                                         Using sw As StreamWriter = File.AppendText(BaseVm.EfileFolderPath & "\efile.log")
@@ -379,9 +379,9 @@ Public Class LoginIn
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lbForgetPass.LinkClicked
-        ' ForgotPasswordLink is set in the constructor; Process.Start opens it in the default
+        ' ForgotPasswordLink is set in the constructor; DesktopShell.Open opens it in the default
         ' browser.
-        Process.Start(ForgotPasswordLink)
+        DesktopShell.Open(ForgotPasswordLink)
     End Sub
 
     Private Sub txtPassword_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPassword.KeyPress

@@ -129,12 +129,7 @@ Namespace ViewModel
 
         ''' <summary>Opens an instructions PDF from StrFolder with the desktop's viewer.</summary>
         Public Sub OpenInstruction(fileName As String)
-            Dim file = Path.Combine(AppFolder, StrFolder, fileName)
-            If Environment.OSVersion.Platform = PlatformID.Unix Then
-                Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdg-open", """" & file & """") With {.UseShellExecute = False})
-            Else
-                Diagnostics.Process.Start(file)
-            End If
+            DesktopShell.Open(Path.Combine(AppFolder, StrFolder, fileName))
         End Sub
 
     End Class
