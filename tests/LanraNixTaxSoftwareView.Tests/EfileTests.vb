@@ -75,16 +75,6 @@ Public Class EfileTests
         End Using
     End Function
 
-    ''' <summary>LoginIn's Log In reads the e-mail check of the payers' validator (another issue's work).</summary>
-    Private Shared Function ValidatorReady() As Boolean
-        Try
-            Call New FilerAndRecipientValidator().EmailValid("a@example.com")
-            Return True
-        Catch ex As NotImplementedException
-            Return False
-        End Try
-    End Function
-
     Private Sub FillDetails(wizard As CreateAcount)
         With wizard.CreateAccountStep11
             .txtEmail.Text = _email
@@ -147,7 +137,6 @@ Public Class EfileTests
 
     <Fact>
     Public Sub LoginRefusesAWrongPasswordAndAcceptsTheRightOne()
-        If Not ValidatorReady() Then Return
         UiThread.Run(Sub()
                          Setup()
                          Dim errorText = ""
