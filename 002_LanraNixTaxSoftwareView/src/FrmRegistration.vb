@@ -1,5 +1,4 @@
 Imports System.Collections.Specialized
-Imports System.Net
 Imports LanraNix.TaxSoftware.ViewModel
 
 ''' <summary>
@@ -33,21 +32,12 @@ Public Class FrmRegistration
 
     ''' <summary>The service's answer: "Registered", or why it refused.</summary>
     Public Function Register() As String
-        Using client As New WebClient()
-            Dim answer = client.UploadValues(BaseVm.Setting("RegistrationServiceUrl") & "/register",
-                New NameValueCollection From {{"name", txtName.Text}, {"email", txtEmail.Text}, {"productKey", txtProductKey.Text}})
-            Return System.Text.Encoding.UTF8.GetString(answer).Trim()
-        End Using
+        Return BaseVm.PostToRegistrationService("/register",
+            New NameValueCollection From {{"name", txtName.Text}, {"email", txtEmail.Text}, {"productKey", txtProductKey.Text}})
     End Function
 
     Private Sub cmdRegister_Click(sender As Object, e As EventArgs) Handles cmdRegister.Click
-        Dim answer As String
-        Try
-            answer = Register()
-        Catch ex As WebException
-            Dim reader = If(ex.Response Is Nothing, Nothing, New IO.StreamReader(ex.Response.GetResponseStream()))
-            answer = If(reader Is Nothing, ex.Message, reader.ReadToEnd())
-        End Try
+        Dim answer = Register()
         If answer = "Registered" Then
             Call New BaseVm().UpdateDetails("UPDATE Preparer SET IsRegistered = 1, ProductKey = @key, PreparerEmail = @email;",
                                             BaseVm.Params("@key", txtProductKey.Text, "@email", txtEmail.Text))

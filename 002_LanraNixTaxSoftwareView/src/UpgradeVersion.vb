@@ -1,5 +1,4 @@
 Imports System.Collections.Specialized
-Imports System.Net
 Imports LanraNix.TaxSoftware.ViewModel
 
 ''' <summary>
@@ -33,21 +32,11 @@ Public Class UpgradeVersion
     ''' <summary>The service's answer: "Upgraded", or why it refused.</summary>
     Public Function RequestKey() As String
         Dim current = Convert.ToString(_vm.GetValue("SELECT ProductKey FROM Preparer ORDER BY Id LIMIT 1;"))
-        Using client As New WebClient()
-            Dim answer = client.UploadValues(BaseVm.Setting("RegistrationServiceUrl") & "/upgrade",
-                New NameValueCollection From {{"productKey", current}, {"newKey", txtKey.Text}})
-            Return System.Text.Encoding.UTF8.GetString(answer).Trim()
-        End Using
+        Return BaseVm.PostToRegistrationService("/upgrade", New NameValueCollection From {{"productKey", current}, {"newKey", txtKey.Text}})
     End Function
 
     Private Sub cmdUpgrade_Click(sender As Object, e As EventArgs) Handles cmdUpgrade.Click
-        Dim answer As String
-        Try
-            answer = RequestKey()
-        Catch ex As WebException
-            Dim reader = If(ex.Response Is Nothing, Nothing, New IO.StreamReader(ex.Response.GetResponseStream()))
-            answer = If(reader Is Nothing, ex.Message, reader.ReadToEnd())
-        End Try
+        Dim answer = RequestKey()
         If answer = "Upgraded" Then
             _vm.UpdateDetails("UPDATE Preparer SET ProductKey = @key;", BaseVm.Params("@key", txtKey.Text))
             MsgBox("Your product key is updated.", MsgBoxStyle.Information, Text)

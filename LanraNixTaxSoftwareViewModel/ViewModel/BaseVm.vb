@@ -65,6 +65,23 @@ Namespace ViewModel
             Return If(String.IsNullOrEmpty(value), defaultValue, value)
         End Function
 
+        ''' <summary>
+        ''' Posts a form to the registration service (appSettings RegistrationServiceUrl) and returns its
+        ''' answer, or the reason it refused.
+        ''' </summary>
+        Public Shared Function PostToRegistrationService(path As String, values As Specialized.NameValueCollection) As String
+            Try
+                Using client As New Net.WebClient()
+                    Return Text.Encoding.UTF8.GetString(client.UploadValues(Setting("RegistrationServiceUrl") & path, values)).Trim()
+                End Using
+            Catch ex As Net.WebException
+                If ex.Response Is Nothing Then Return ex.Message
+                Using reader As New StreamReader(ex.Response.GetResponseStream())
+                    Return reader.ReadToEnd()
+                End Using
+            End Try
+        End Function
+
         Protected Shared Function EnsureFolder(folder As String) As String
             Directory.CreateDirectory(folder)
             Return folder
