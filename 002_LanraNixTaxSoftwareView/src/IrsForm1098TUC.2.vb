@@ -65,7 +65,6 @@ Partial Public Class IrsForm1098Tuc
 
             txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number.ToString
             Vm.CurrRecipientVm.ParentFilerVm.ContactPerson = BaseIrsFormVm.DtFiler.Rows(0)("CompContactName").ToString
-            chkIsSsnRecipient.Text = If(Vm.CurrRecipientVm.ParentFilerVm.IsTaxIdSsn, 1, 0)
 
             ' This replaces the Id set from the "Id" column above, so the filer keeps filerId.
             ' CInt throws if the cell is empty or not a whole number.
@@ -207,10 +206,9 @@ Partial Public Class IrsForm1098Tuc
 
     Private Sub lbInstruction_Click(sender As Object, e As EventArgs) Handles lblInstruction.Click
 
-        ' The path is built from the program folder, and the file opens in whatever program
-        ' Windows associates with it. A missing file makes Process.Start throw before the cursor
-        ' is reset.
-        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.F1098TInstruction)
+        ' The file is found under the application folder in Vm.StrFolder and opens in the
+        ' desktop's PDF viewer.
+        Vm.OpenInstruction(Vm.F1098TInstruction)
         Me.Cursor = Cursors.Default
     End Sub
 

@@ -292,8 +292,6 @@ Partial Public Class IrsForm1098Tuc
             txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City + ", " + Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince + " " + countryZip + Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
             txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number.ToString
             Vm.CurrRecipientVm.ParentFilerVm.ContactPerson = BaseIrsFormVm.DtFiler.Rows(0).Item("CompContactName").ToString
-            'Recipient
-            chkIsSsnRecipient.Text = If(Vm.CurrRecipientVm.ParentFilerVm.IsTaxIdSsn, 1, 0)
             ' This overwrites the Id set from the "Id" column above, so the filer Id ends up taken
             ' from the "filerId" column.
             Vm.CurrRecipientVm.ParentFilerVm.Id = BaseIrsFormVm.DtFiler.Rows(0).Item("filerId").ToString

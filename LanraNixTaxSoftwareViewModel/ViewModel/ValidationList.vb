@@ -32,6 +32,17 @@ Namespace ViewModel
             Return Decimal.TryParse(TrimCommaSeparator(value), d) AndAlso d > 0
         End Function
 
+        ''' <summary>
+        ''' Adds an error for each amount box whose text is not an amount, and one when no amount is above
+        ''' zero on a form that is not a correction.
+        ''' </summary>
+        Public Shared Sub CheckAmounts(errors As Dictionary(Of String, String), amounts As IEnumerable(Of (Column As String, Box As String, Value As String)), isCorrected As Boolean)
+            For Each a In amounts
+                If Not IsAmount(a.Value) Then errors(a.Column) = $"{a.Box}: enter an amount from 0 to 9,999,999,999.99."
+            Next
+            If Not isCorrected AndAlso Not amounts.Any(Function(a) IsPositive(a.Value)) Then errors("Amounts") = "Enter at least one amount."
+        End Sub
+
     End Class
 
 End Namespace

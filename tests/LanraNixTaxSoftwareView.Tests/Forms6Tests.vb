@@ -1,0 +1,120 @@
+Imports System.Reflection
+Imports LanraNix.TaxSoftware.ViewModel
+Imports LanraNix.Utilities
+
+''' <summary>Forms 1098-T, 1098, 1099-R, 5498 and 1099-PATR through the Tax Forms menu, DataList and their screens.</summary>
+Public Class Forms6Tests
+
+    Private Shared ReadOnly Db As New BaseVm()
+    Private Shared _host As MdiHost
+
+    Private Shared Function AddPayer(name As String) As Integer
+        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (EntityName1, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode)
+            VALUES (@n, @t, '1 Main St', 'Austin', 'TX', 'US', '78701'); INSERT INTO Filer (FilerEntityId) VALUES (last_insert_rowid()); SELECT last_insert_rowid();",
+            BaseVm.Params("@n", name, "@t", DataEncryption.Encrypt("12-3456789"))))
+    End Function
+
+    Private Shared Sub AddRecipient(filerId As Integer, last As String)
+        Db.UpdateDetails("INSERT INTO BusinessEntity (PersNameFirst, PersNameLast, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode)
+            VALUES ('Ann', @l, @t, '2 Oak Ave', 'Dallas', 'TX', 'US', '75201'); INSERT INTO Recipient (RecipientEntityId, FilerId) VALUES (last_insert_rowid(), @f);",
+            BaseVm.Params("@l", last, "@t", DataEncryption.Encrypt("123-45-6789"), "@f", filerId))
+    End Sub
+
+    ''' <summary>A new LaserLink database with a payer and one recipient, the program started, the form opened from its menu item, then body.</summary>
+    Private Shared Sub WithForm(menu As String, body As Action(Of DataList, Control, DialogWatcher))
+        UiThread.Run(Sub()
+                         TestHost.EnsureServices()
+                         TestHost.NewDatabase(edition:=1)
+                         AddRecipient(AddPayer("Acme Bank"), "Baker")
+                         Using watcher As New DialogWatcher("OK", "No", "Cancel")
+                             _host = Global.LanraNix.TaxSoftware.View.My.MyProject.Forms.MdiHost
+                             _host.Show()
+                             UiThread.Pump(500)
+                             CType(CallByName(_host, menu, CallType.Get), ToolStripMenuItem).PerformClick()
+                             UiThread.Pump(300)
+                             Dim dl = _host.MdiChildren.OfType(Of DataList)().Single()
+                             body(dl, dl.pnlForm.Controls(0), watcher)
+                             _host.CurrMdiHostVm.BInitial = False
+                             _host.Dispose()
+                         End Using
+                     End Sub)
+    End Sub
+
+    Private Shared Sub Raise(c As Control, method As String, Optional e As EventArgs = Nothing)
+        e = If(e, EventArgs.Empty)
+        c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    Private Shared Sub ClickRow(grid As DataGridView, row As Integer)
+        grid.GetType().GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        UiThread.Pump(300)
+    End Sub
+
+    ''' <summary>Presses DataList's Save; returns the messages the refusal listed (none when saved).</summary>
+    Private Shared Function Save(dl As DataList, watcher As DialogWatcher) As List(Of String)
+        Dim listed As New List(Of String)
+        watcher.OnDialog = Sub(f)
+                               If TypeOf f Is MessagePresenter Then listed.AddRange(CType(f, MessagePresenter).lstMessages.Items.Cast(Of String)())
+                               f.BeginInvoke(New Action(AddressOf f.Close))
+                           End Sub
+        dl.btnSave.PerformClick()
+        watcher.OnDialog = Nothing
+        Return listed
+    End Function
+
+    ''' <summary>A control of the screen, found by its Name.</summary>
+    Private Shared Function Find(uc As Control, name As String) As Object
+        Return uc.Controls.Find(name, True).Single()
+    End Function
+
+    Private Shared Function Rows(table As String) As DataRow()
+        Return Db.GetDetails($"SELECT * FROM {table};").Rows.Cast(Of DataRow)().ToArray()
+    End Function
+
+    ''' <summary>
+    ''' The jobs every form shares, as a user does them: the recipient picked from the not-ready grid,
+    ''' enter (with fill) and a bad amount refused with its message, then saved; reopened from the ready
+    ''' grid; corrected (amounts cleared, the new amount saved as corrected); voided (deleted after
+    ''' "Delete Form", the recipient back in the not-ready grid).
+    ''' </summary>
+    Private Shared Sub EnterSaveReopenCorrectVoid(dl As DataList, uc As Control, watcher As DialogWatcher, table As String,
+                                                  amount As TextBox, column As String, box As String, Optional fill As Action = Nothing)
+        ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+        Assert.Equal("Baker", Find(uc, "txtRecipientNameLast").Text)
+        fill?.Invoke()
+        amount.Text = "12.345"
+        Assert.Equal({box & ": enter an amount from 0 to 9,999,999,999.99."}, Save(dl, watcher))
+        Assert.Empty(Rows(table))
+        amount.Text = "1234.5"
+        Assert.Empty(Save(dl, watcher))
+        Assert.Equal(1234.5D, Rows(table).Single()(column))
+        ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+        Assert.Equal("1,234.50", amount.Text)
+        Raise(Find(uc, "chkIsCorrected"), "OnClick")
+        Assert.Equal("", amount.Text)
+        amount.Text = "99"
+        Assert.Empty(Save(dl, watcher))
+        Assert.Equal(99D, Rows(table).Single()(column))
+        Assert.True(CBool(Rows(table).Single()("IsCorrected")))
+        Db.UpdateDetails($"UPDATE {table} SET IsCorrected = 0;")
+        ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+        MyMsg.AutoAnswer = Function(prompt, title) MsgBoxResult.No
+        Try
+            Find(uc, "chkIsVoid").Checked = True
+        Finally
+            MyMsg.AutoAnswer = Nothing
+        End Try
+        Assert.Empty(Rows(table))
+        Assert.Equal(1, dl.dgvRecipFormsNotReadyForFiling.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Form1098TIsEnteredSavedReopenedCorrectedAndVoided()
+        WithForm("mnu1098T", Sub(dl, uc, watcher)
+                                 EnterSaveReopenCorrectVoid(dl, uc, watcher, "IrsFormData1098t", Find(uc, "txtQualifiledReceived"), "AmtTuition", "Box 1",
+                                                            Sub() Find(uc, "chkHalfTime").Checked = True)
+                                 Assert.Contains(watcher.Seen, Function(s) s.StartsWith("Corrected Form"))
+                             End Sub)
+    End Sub
+
+End Class
