@@ -24,6 +24,7 @@ Partial Public Class DataList
 
     Public WithEvents IrsForm1099IntUc1 As IrsForm1099IntUc
     Public WithEvents IrsForm1098Tuc1 As IrsForm1098Tuc
+    Public WithEvents IrsForm1098Uc1 As IrsForm1098Uc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -51,6 +52,9 @@ Partial Public Class DataList
             Case IrsFormType.Form1098_T
                 IrsForm1098Tuc1 = New IrsForm1098Tuc With {.Name = "IrsForm1098Tuc1"}
                 Return IrsForm1098Tuc1
+            Case IrsFormType.Form1098
+                IrsForm1098Uc1 = New IrsForm1098Uc With {.Name = "IrsForm1098Uc1"}
+                Return IrsForm1098Uc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select

@@ -197,9 +197,9 @@ Partial Public Class IrsForm1098Uc
 #Region "Instruction Document"
 
     Private Sub lbInstruction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblInstruction.Click
-        ' The path is the application folder, then Vm.StrFolder, then the file name. Process.Start
-        ' opens it with the program Windows associates with that file type.
-        Process.Start(My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.F1098Instruction)
+        ' The file is found under the application folder in Vm.StrFolder and opens in the
+        ' desktop's PDF viewer.
+        Vm.OpenInstruction(Vm.F1098Instruction)
         Me.Cursor = Cursors.Default
     End Sub
 

@@ -110,6 +110,12 @@ Namespace ViewModel
             Return CDec(value)
         End Function
 
+        ''' <summary>A blank date is stored as NULL; a date is typed as MM/DD/YYYY.</summary>
+        Protected Shared Function DateValue(value As String) As Object
+            If String.IsNullOrWhiteSpace(value) Then Return Nothing
+            Return DateTime.ParseExact(value.Trim(), "MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+        End Function
+
         ''' <summary>
         ''' Deletes the stored form. The void flow calls it a second time after the screen has reset
         ''' TransId to "", and then there is nothing left to delete.

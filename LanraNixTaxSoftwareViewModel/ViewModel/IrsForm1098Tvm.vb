@@ -41,7 +41,7 @@ Namespace ViewModel
                 {"AccountNumber", AccountNumber}, {"IsVoid", IsVoid}, {"IsCorrected", IsCorrected}, {"IsAcademicPeriod", IsBegininJanuary},
                 {"IsHalfTime", IsHalfTime}, {"IsGraduate", IsGraduate}, {"IsSolicitedTIN", IsSolicitedTin}}
             For Each a In Amounts()
-                values(a.Column) = Amount(a.Value)
+                values(a.Column) = Amount(ValidationList.TrimCommaSeparator(a.Value))
             Next
             Return SaveTaxRow(values)
         End Function

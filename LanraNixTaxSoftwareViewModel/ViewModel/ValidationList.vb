@@ -32,6 +32,11 @@ Namespace ViewModel
             Return Decimal.TryParse(TrimCommaSeparator(value), d) AndAlso d > 0
         End Function
 
+        ''' <summary>True for a blank or a date typed as MM/DD/YYYY.</summary>
+        Public Shared Function IsDate(value As String) As Boolean
+            Return String.IsNullOrWhiteSpace(value) OrElse DateTime.TryParseExact(value.Trim(), "MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing)
+        End Function
+
         ''' <summary>
         ''' Adds an error for each amount box whose text is not an amount, and one when no amount is above
         ''' zero on a form that is not a correction.

@@ -117,4 +117,42 @@ Public Class Forms6Tests
                              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Form1098IsEnteredSavedReopenedCorrectedAndVoided()
+        WithForm("mnu1098", Sub(dl, uc, watcher) EnterSaveReopenCorrectVoid(dl, uc, watcher, "IrsFormData1098", Find(uc, "txtMortage"), "AmtMortgageInterest", "Box 1"))
+    End Sub
+
+    ''' <summary>
+    ''' A date box shows a grey MM/DD/YYYY until clicked, adds the slashes as the digits come, and a
+    ''' date that is not one is refused; the saved date comes back as typed.
+    ''' </summary>
+    Private Shared Sub DateEntry(dl As DataList, uc As Control, watcher As DialogWatcher, table As String, dateBox As String, column As String, refusal As String, fill As Action)
+        ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+        Dim box As TextBox = Find(uc, dateBox)
+        Assert.Equal("MM/DD/YYYY", box.Text)
+        Assert.Equal(Drawing.Color.Gray, box.ForeColor)
+        Raise(box, "OnClick")
+        Assert.Equal("", box.Text)
+        box.Text = "01"
+        Assert.Equal("01/", box.Text)
+        box.Text &= "15"
+        Assert.Equal("01/15/", box.Text)
+        box.Text &= "2024"
+        fill()
+        Dim typed = box.Text
+        box.Text = "13/45/2024"
+        Assert.Equal({refusal}, Save(dl, watcher))
+        box.Text = typed
+        Assert.Empty(Save(dl, watcher))
+        Assert.Equal(New Date(2024, 1, 15), CDate(Rows(table).Single()(column)))
+        ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+        Assert.Equal("01/15/2024", box.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Form1098DateBoxesTakeMmDdYyyyWithAutoSlashes()
+        WithForm("mnu1098", Sub(dl, uc, watcher) DateEntry(dl, uc, watcher, "IrsFormData1098", "dtpOrigination", "OriginationDate",
+                                                            "Box 3: enter the mortgage origination date as MM/DD/YYYY.", Sub() Find(uc, "txtMortage").Text = "500"))
+    End Sub
+
 End Class
