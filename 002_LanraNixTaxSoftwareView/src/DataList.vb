@@ -25,6 +25,7 @@ Partial Public Class DataList
     Public WithEvents IrsForm1099IntUc1 As IrsForm1099IntUc
     Public WithEvents IrsForm1098Tuc1 As IrsForm1098Tuc
     Public WithEvents IrsForm1098Uc1 As IrsForm1098Uc
+    Public WithEvents IrsForm1099Ruc1 As IrsForm1099Ruc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -55,6 +56,9 @@ Partial Public Class DataList
             Case IrsFormType.Form1098
                 IrsForm1098Uc1 = New IrsForm1098Uc With {.Name = "IrsForm1098Uc1"}
                 Return IrsForm1098Uc1
+            Case IrsFormType.Form1099_R
+                IrsForm1099Ruc1 = New IrsForm1099Ruc With {.Name = "IrsForm1099Ruc1"}
+                Return IrsForm1099Ruc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select

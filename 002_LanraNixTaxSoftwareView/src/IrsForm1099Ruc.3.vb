@@ -274,10 +274,9 @@ Partial Public Class IrsForm1099Ruc
 
 
     Private Sub lbInstruction_Click(sender As Object, e As EventArgs) Handles lblInstruction.Click
-        ' Opens the instruction file with the program Windows associates with it, using a path
-        ' under the application folder. Process.Start throws if the file is missing, so the
-        ' cursor line is then skipped.
-        Process.Start(My.Application.Info.DirectoryPath + "\" + Vm.StrFolder + "\" + Vm.F1099RInstruction)
+        ' The file is found under the application folder in Vm.StrFolder and opens in the
+        ' desktop's PDF viewer.
+        Vm.OpenInstruction(Vm.F1099RInstruction)
         Me.Cursor = Cursors.Default
     End Sub
 

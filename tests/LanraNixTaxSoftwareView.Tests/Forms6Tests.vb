@@ -92,6 +92,7 @@ Public Class Forms6Tests
         Assert.Equal("1,234.50", amount.Text)
         Raise(Find(uc, "chkIsCorrected"), "OnClick")
         Assert.Equal("", amount.Text)
+        fill?.Invoke()
         amount.Text = "99"
         Assert.Empty(Save(dl, watcher))
         Assert.Equal(99D, Rows(table).Single()(column))
@@ -153,6 +154,63 @@ Public Class Forms6Tests
     Public Sub Form1098DateBoxesTakeMmDdYyyyWithAutoSlashes()
         WithForm("mnu1098", Sub(dl, uc, watcher) DateEntry(dl, uc, watcher, "IrsFormData1098", "dtpOrigination", "OriginationDate",
                                                             "Box 3: enter the mortgage origination date as MM/DD/YYYY.", Sub() Find(uc, "txtMortage").Text = "500"))
+    End Sub
+
+    <Fact>
+    Public Sub Form1099RIsEnteredSavedReopenedCorrectedAndVoided()
+        WithForm("mnu1099R", Sub(dl, uc, watcher) EnterSaveReopenCorrectVoid(dl, uc, watcher, "IrsFormData1099R", Find(uc, "txtAmtGrossDistribution"),
+                                                                           "AmtGrossDistribution", "Box 1", Sub() Find(uc, "txtDistributionCode").Text = "7"))
+    End Sub
+
+    <Fact>
+    Public Sub Form1099RDateBoxTakesMmDdYyyyWithAutoSlashes()
+        WithForm("mnu1099R", Sub(dl, uc, watcher) DateEntry(dl, uc, watcher, "IrsFormData1099R", "dtpPaymentDate", "PaymentDate", "Box 13: enter the date of payment as MM/DD/YYYY.",
+                                                             Sub()
+                                                                 Find(uc, "txtAmtGrossDistribution").Text = "500"
+                                                                 Find(uc, "txtDistributionCode").Text = "7"
+                                                             End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub Form1099RNotDeterminedAndTotalDistributionExcludeEachOther()
+        WithForm("mnu1099R", Sub(dl, uc, watcher)
+                                 ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                                 Dim notDetermined As CheckBox = Find(uc, "chkIsNotDetermined"), total As CheckBox = Find(uc, "chkIsTotalDistribution")
+                                 Raise(notDetermined, "OnClick")
+                                 Assert.True(notDetermined.Checked)
+                                 Raise(total, "OnClick")
+                                 Assert.Equal({False, True}, {notDetermined.Checked, total.Checked})
+                                 Raise(notDetermined, "OnClick")
+                                 Assert.Equal({True, False}, {notDetermined.Checked, total.Checked})
+                             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Form1099RStateIdComesFromThePayersListAndTheStateAndLocalLinesAreSaved()
+        WithForm("mnu1099R", Sub(dl, uc, watcher)
+                                 Db.UpdateDetails("INSERT INTO FilerStateId (FilerId, StateCode, StateId) SELECT Id, 'TX', '12345678901' FROM Filer;")
+                                 ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                                 Assert.Equal("TX 12345678901", Find(uc, "txtState1").Text & " " & Find(uc, "txtStateIdNo1").Text)
+                                 Dim state2 As TextBox = Find(uc, "txtState2")
+                                 state2.Text = "NY"
+                                 Raise(state2, "OnLeave")
+                                 UiThread.Pump(300)
+                                 Assert.Contains(watcher.Seen, Function(s) s.StartsWith("State ID List:"))
+                                 Assert.Equal("", state2.Text & Find(uc, "txtStateIdNo2").Text)
+                                 state2.Text = "tx"
+                                 Raise(state2, "OnKeyUp", New KeyEventArgs(Keys.X))
+                                 Raise(state2, "OnLeave")
+                                 Assert.Equal("TX 12345678901", state2.Text & " " & Find(uc, "txtStateIdNo2").Text)
+                                 For Each v In {("txtAmtGrossDistribution", "500"), ("txtDistributionCode", "7"), ("txtStateTaxWithheld1", "20"),
+                                                ("txtStateDistribution1", "500"), ("txtLocal1", "Dallas"), ("txtLocalTaxWithheld1", "5"), ("txtLocalDistribution2", "100")}
+                                     Find(uc, v.Item1).Text = v.Item2
+                                 Next
+                                 Assert.Empty(Save(dl, watcher))
+                                 Dim row = Rows("IrsFormData1099R").Single()
+                                 Assert.Equal({"TX", "12345678901", "TX", "Dallas", "20", "500", "5", "100"},
+                                              {row("State1"), row("StateIDNo1"), row("State2"), row("Local1"), CDec(row("StateTaxWithheld1")).ToString("0"),
+                                               CDec(row("StateDistribution1")).ToString("0"), CDec(row("LocalTaxWithheld1")).ToString("0"), CDec(row("LocalDistribution2")).ToString("0")})
+                             End Sub)
     End Sub
 
 End Class
