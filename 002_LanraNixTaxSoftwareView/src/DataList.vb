@@ -26,6 +26,7 @@ Partial Public Class DataList
     Public WithEvents IrsForm1098Tuc1 As IrsForm1098Tuc
     Public WithEvents IrsForm1098Uc1 As IrsForm1098Uc
     Public WithEvents IrsForm1099Ruc1 As IrsForm1099Ruc
+    Public WithEvents IrsForm5498Uc1 As IrsForm5498Uc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -59,6 +60,9 @@ Partial Public Class DataList
             Case IrsFormType.Form1099_R
                 IrsForm1099Ruc1 = New IrsForm1099Ruc With {.Name = "IrsForm1099Ruc1"}
                 Return IrsForm1099Ruc1
+            Case IrsFormType.Form5498
+                IrsForm5498Uc1 = New IrsForm5498Uc With {.Name = "IrsForm5498Uc1"}
+                Return IrsForm5498Uc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select

@@ -217,9 +217,9 @@ Partial Public Class IrsForm5498Uc
         txtCodeAsset.Text = String.Empty
     End Sub
     Private Sub lbInstruction_Click(sender As Object, e As EventArgs) Handles lblInstruction.Click
-        ' Opens the instruction file from a folder under the application directory, using the
-        ' file's associated program.
-        Call System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath + "\" + Vm.StrFolder + "\" + Vm.F1099RInstruction)
+        ' Opens the 5498 instructions from the folder under the application directory in the
+        ' desktop's PDF viewer.
+        Vm.OpenInstruction(Vm.F5498Instruction)
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub TextBox_TextChanged(sender As Object, e As EventArgs)

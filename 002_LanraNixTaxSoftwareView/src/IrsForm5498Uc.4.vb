@@ -211,29 +211,6 @@ Partial Public Class IrsForm5498Uc
 
 
     ''' <summary>
-    ''' Also wired to TextChanged, so the slash appended below raises this handler again. The
-    ''' re-entry stops because the text then ends in "/". sender is Object, so Text, ForeColor and
-    ''' SelectionStart resolve at run time.
-    ''' </summary>
-    Private Sub dptDateRMD_KeyUp(sender As Object, e As KeyEventArgs) Handles _
-        dptDateRMD.KeyUp, dptDateRMD.TextChanged
-
-        ' Skips formatting when _changeCode is 8 or the box is empty.
-        If _changeCode = 8 Or String.IsNullOrEmpty(sender.text) Then
-            Return
-        End If
-        sender.ForeColor = System.Drawing.Color.Black
-        ' The last test reads as (last character = "/") = False, meaning the text does not already
-        ' end in a slash. Counting digits without slashes, typing "12" gives "12/", and typing
-        ' "12/34" gives "12/34/".
-        If (Replace(sender.text, "/", "").Length = 2 Or Replace(sender.text, "/", "").Length = 4) _
-               AndAlso sender.text.Substring(sender.Text.Length - 1) = "/" = False Then
-            sender.Text += "/"
-            ' Moves the caret past the added slash so typing continues after it.
-            sender.SelectionStart = Len(sender.Text)
-        End If
-    End Sub
-    ''' <summary>
     ''' Returns True only on a Delete Form choice, and Delete has already run by then. Every refusal
     ''' unchecks chkIsVoid and sets IsDeleted to False.
     ''' </summary>

@@ -213,4 +213,60 @@ Public Class Forms6Tests
                              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Form5498IsEnteredSavedReopenedCorrectedAndVoided()
+        WithForm("mnu5498", Sub(dl, uc, watcher) EnterSaveReopenCorrectVoid(dl, uc, watcher, "IrsFormData5498", Find(uc, "txtAmtIraContributions"), "AmtIraContributions", "Box 1"))
+    End Sub
+
+    <Fact>
+    Public Sub Form5498RmdDateTakesMmDdYyyyWithAutoSlashes()
+        WithForm("mnu5498", Sub(dl, uc, watcher) DateEntry(dl, uc, watcher, "IrsFormData5498", "dptDateRMD", "DateRMD", "Box 12a: enter the RMD date as MM/DD/YYYY.",
+                                                            Sub() Find(uc, "txtAmtRMD").Text = "500"))
+    End Sub
+
+    <Fact>
+    Public Sub Form5498IraSepSimpleAndRothExcludeEachOther()
+        WithForm("mnu5498", Sub(dl, uc, watcher)
+                                ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                                Dim boxes = {"chkIsIRA", "chkIsSEP", "chkIsSIMPLE", "chkIsRothIRA"}.Select(Function(n) CType(Find(uc, n), CheckBox)).ToArray()
+                                For Each box In boxes
+                                    box.Checked = True
+                                    Assert.Equal(boxes.Select(Function(b) b Is box), boxes.Select(Function(b) b.Checked))
+                                Next
+                                boxes(3).Checked = False
+                                Assert.DoesNotContain(boxes, Function(b) b.Checked)
+                            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Form5498CodeBoxesAreArrangedShowTheirHintsAndABadCodeIsRefused()
+        WithForm("mnu5498", Sub(dl, uc, watcher)
+                                ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                                Dim postponed As TextBox = Find(uc, "txtCodePostponed"), repayments As TextBox = Find(uc, "txtCodeRepayments")
+                                Raise(postponed, "OnEnter")
+                                Assert.True(Find(uc, "insPostponed").Visible)
+                                postponed.Text = "df"
+                                Raise(postponed, "OnLeave")
+                                Assert.Equal("FD", postponed.Text)
+                                Assert.False(Find(uc, "insPostponed").Visible)
+                                repayments.Text = "rq"
+                                Raise(repayments, "OnLeave")
+                                Assert.Equal("QR", repayments.Text)
+                                Dim key As New KeyPressEventArgs("x"c)
+                                Raise(repayments, "OnKeyPress", key)
+                                Assert.True(key.Handled)
+                                For Each v In {("txtAmtPostponed", "300"), ("txtYearPostponed", "2022"), ("txtAmtRepayments", "200"), ("txtAmtAssetFairMarket", "100"), ("txtCodeAsset", "")}
+                                    Find(uc, v.Item1).Text = v.Item2
+                                Next
+                                Assert.Equal({"Box 15b: enter one or two asset codes from A to H."}, Save(dl, watcher))
+                                Find(uc, "txtCodeAsset").Text = "AB"
+                                repayments.Text = "XY"
+                                Assert.Equal({"Box 14b: enter the repayment code QR, DD or BA."}, Save(dl, watcher))
+                                repayments.Text = "QR"
+                                Assert.Empty(Save(dl, watcher))
+                                Dim row = Rows("IrsFormData5498").Single()
+                                Assert.Equal({"FD", "2022", "QR", "AB"}, {row("CodePostponed"), row("YearPostponed"), row("CodeRepayments"), row("CodeAsset")})
+                            End Sub)
+    End Sub
+
 End Class
