@@ -27,6 +27,7 @@ Partial Public Class DataList
     Public WithEvents IrsForm1098Uc1 As IrsForm1098Uc
     Public WithEvents IrsForm1099Ruc1 As IrsForm1099Ruc
     Public WithEvents IrsForm5498Uc1 As IrsForm5498Uc
+    Public WithEvents IrsForm1099PatrUc1 As IrsForm1099PatrUc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -63,6 +64,9 @@ Partial Public Class DataList
             Case IrsFormType.Form5498
                 IrsForm5498Uc1 = New IrsForm5498Uc With {.Name = "IrsForm5498Uc1"}
                 Return IrsForm5498Uc1
+            Case IrsFormType.Form1099_Patr
+                IrsForm1099PatrUc1 = New IrsForm1099PatrUc With {.Name = "IrsForm1099PatrUc1"}
+                Return IrsForm1099PatrUc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select

@@ -231,9 +231,9 @@ Partial Public Class IrsForm1099PatrUc
 #Region "Events"
 
     Private Sub lbInstruction_Click(sender As Object, e As EventArgs) Handles lblInstruction.Click
-        ' The instructions file is opened with its associated program. The path is the application
-        ' folder, then StrFolder, then the file name.
-        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.F1099PatrInstruction)
+        ' The instructions file is found under the application folder in StrFolder and opens in
+        ' the desktop's PDF viewer.
+        Vm.OpenInstruction(Vm.F1099PatrInstruction)
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>

@@ -111,7 +111,7 @@ Partial Public Class IrsForm1099PatrUc
             ' SaveData runs after the dialog closes whatever button was pressed. Only an empty
             ' error list goes on to select the first recipient row.
             recipFrm.CheckSave = "return"
-            Dim retErrArr As List(Of ErrInfo) = recipFrm.SaveData()
+            Dim retErrArr As List(Of KeyValuePair(Of String, String)) = recipFrm.SaveData()
             If retErrArr.Count = 0 Then
 
                 datalistform.CollectingRecipients()

@@ -217,9 +217,9 @@ Partial Public Class IrsForm5498Uc
         txtCodeAsset.Text = String.Empty
     End Sub
     Private Sub lbInstruction_Click(sender As Object, e As EventArgs) Handles lblInstruction.Click
-        ' Opens the 5498 instructions from the folder under the application directory in the
-        ' desktop's PDF viewer.
-        Vm.OpenInstruction(Vm.F5498Instruction)
+        ' Opens the instructions (one file for Forms 1099-R and 5498) from the folder under the
+        ' application directory in the desktop's PDF viewer.
+        Vm.OpenInstruction(Vm.F1099RInstruction)
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub TextBox_TextChanged(sender As Object, e As EventArgs)

@@ -14,7 +14,8 @@ Namespace ViewModel
             End Get
         End Property
 
-        Public ReadOnly Property F5498Instruction As String = "i5498.pdf"
+        ''' <summary>The instructions for Forms 1099-R and 5498 are one file.</summary>
+        Public ReadOnly Property F1099RInstruction As String = "i1099r.pdf"
 
         Public Property IsVoid As Boolean
         Public Property IsCorrected As Boolean

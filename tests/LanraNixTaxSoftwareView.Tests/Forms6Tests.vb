@@ -269,4 +269,47 @@ Public Class Forms6Tests
                             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Form1099PatrIsEnteredSavedReopenedCorrectedAndVoided()
+        WithForm("mnu1099Patr", Sub(dl, uc, watcher) EnterSaveReopenCorrectVoid(dl, uc, watcher, "IrsFormData1099Patr", Find(uc, "txtAmtPatronage"), "AmtPatronage", "Box 1",
+                                                                              Sub() Find(uc, "chkIsCoop").Checked = True))
+    End Sub
+
+    <Fact>
+    Public Sub Form1099PatrOtherCreditsNeedTheirKindAndTheTextIsKept()
+        WithForm("mnu1099Patr", Sub(dl, uc, watcher)
+                                    ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                                    Dim amount As TextBox = Find(uc, "txtAmtOtherCredits"), kind As TextBox = Find(uc, "txtOtherCredits")
+                                    amount.Text = "75"
+                                    Assert.Equal({"Box 12: enter the kind of the other credits and deductions."}, Save(dl, watcher))
+                                    amount.Text = ""
+                                    kind.Text = "Energy credit"
+                                    Assert.Equal({"Enter at least one amount.", "Box 12: enter the amount of the other credits and deductions."}, Save(dl, watcher))
+                                    amount.Text = "75"
+                                    Assert.Empty(Save(dl, watcher))
+                                    Assert.Equal("Energy credit", Rows("IrsFormData1099Patr").Single()("OtherCredits"))
+                                    ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+                                    Assert.Equal("Energy credit 75.00", kind.Text & " " & amount.Text)
+                                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheInstructionsLinkOfEachFormOpensItsPdf()
+        Dim log = Path.Combine(TestHost.RepoRoot, "stubs", "opened.log")
+        Dim opened As New List(Of String)
+        For Each menu In {"mnu1098T", "mnu1098", "mnu1099R", "mnu5498", "mnu1099Patr"}
+            File.Delete(log)
+            WithForm(menu, Sub(dl, uc, watcher)
+                               Raise(Find(uc, "lblInstruction"), "OnClick")
+                               For i = 1 To 50
+                                   If File.Exists(log) Then Exit For
+                                   UiThread.Pump(100)
+                               Next
+                           End Sub)
+            opened.Add(Path.GetFileName(File.ReadAllText(log).Trim()))
+        Next
+        File.Delete(log)
+        Assert.Equal({"i1098et.pdf", "i1098.pdf", "i1099r.pdf", "i1099r.pdf", "i1099ptr.pdf"}, opened)
+    End Sub
+
 End Class
