@@ -26,8 +26,8 @@ Friend Module FormLayout
 
     ''' <summary>A caption in a panel: the box number (when given) and its text.</summary>
     Public Sub Caption(p As Panel, ByRef num As Label, numName As String, numText As String, ByRef cap As Label, capName As String, capText As String, Optional h As Integer = 16)
-        If numName <> "" Then Put(p, num, numName, numText, 2, 2, 22, 16)
-        Put(p, cap, capName, capText, If(numName = "", 2, 24), 2, p.Width - If(numName = "", 6, 28), h)
+        If numName <> "" Then Put(p, num, numName, numText, 2, 2, 26, 16)
+        Put(p, cap, capName, capText, If(numName = "", 2, 28), 2, p.Width - If(numName = "", 6, 32), h)
     End Sub
 
     ''' <summary>An amount box: a panel with its number, caption, "$" and the right-aligned amount.</summary>

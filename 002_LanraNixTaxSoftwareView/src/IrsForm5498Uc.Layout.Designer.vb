@@ -65,8 +65,8 @@ Partial Class IrsForm5498Uc
         AmountBox(Me, Panel13, "Panel13", 384, 145, 200, Label26, "Label26", "3", Label27, "Label27", "Roth IRA conversion amount", Label28, "Label28", txtAmtRothIraConversion, "txtAmtRothIraConversion")
         AmountBox(Me, Panel14, "Panel14", 384, 190, 200, Label29, "Label29", "4", Label30, "Label30", "Recharacterized contributions", Label31, "Label31", txtAmtRecharacterized, "txtAmtRecharacterized")
         AmountBox(Me, Panel15, "Panel15", 384, 235, 200, Label32, "Label32", "5", Label33, "Label33", "Fair market value of account", Label34, "Label34", txtAmtFairMarket, "txtAmtFairMarket")
-        AmountBox(Me, Panel16, "Panel16", 384, 280, 200, Label35, "Label35", "6", Label36, "Label36", "Life insurance cost included in box 1", Label37, "Label37", txtAmtLifeInsurance, "txtAmtLifeInsurance")
-        Frame(Me, Panel17, "Panel17", 384, 325, 200, 45)
+        AmountBox(Me, Panel16, "Panel16", 384, 280, 200, Label35, "Label35", "6", Label36, "Label36", "Life insurance cost included in box 1", Label37, "Label37", txtAmtLifeInsurance, "txtAmtLifeInsurance", 60)
+        Frame(Me, Panel17, "Panel17", 384, 340, 200, 45)
         Put(Panel17, Label38, "Label38", "7", 2, 2, 22, 16)
         Put(Panel17, chkIsIRA, "chkIsIRA", "", 24, 20, 18, 20)
         Put(Panel17, Label39, "Label39", "IRA", 42, 22, 28, 16)
@@ -76,9 +76,9 @@ Partial Class IrsForm5498Uc
         Put(Panel17, Label41, "Label41", "SIMPLE", 136, 22, 60, 16)
         Put(Panel17, chkIsRothIRA, "chkIsRothIRA", "", 24, 2, 18, 18)
         Put(Panel17, Label42, "Label42", "Roth IRA", 42, 3, 80, 16)
-        AmountBox(Me, Panel18, "Panel18", 384, 370, 200, Label43, "Label43", "8", Label44, "Label44", "SEP contributions", Label45, "Label45", txtAmtSEP, "txtAmtSEP")
-        AmountBox(Me, Panel19, "Panel19", 384, 415, 200, Label46, "Label46", "9", Label47, "Label47", "SIMPLE contributions", Label48, "Label48", txtAmtSIMPLE, "txtAmtSIMPLE")
-        AmountBox(Me, Panel20, "Panel20", 384, 460, 200, Label49, "Label49", "10", Label50, "Label50", "Roth IRA contributions", Label51, "Label51", txtAmtRothIRA, "txtAmtRothIRA")
+        AmountBox(Me, Panel18, "Panel18", 384, 385, 200, Label43, "Label43", "8", Label44, "Label44", "SEP contributions", Label45, "Label45", txtAmtSEP, "txtAmtSEP")
+        AmountBox(Me, Panel19, "Panel19", 384, 430, 200, Label46, "Label46", "9", Label47, "Label47", "SIMPLE contributions", Label48, "Label48", txtAmtSIMPLE, "txtAmtSIMPLE")
+        AmountBox(Me, Panel20, "Panel20", 384, 475, 200, Label49, "Label49", "10", Label50, "Label50", "Roth IRA contributions", Label51, "Label51", txtAmtRothIRA, "txtAmtRothIRA")
 
         ' The form's title, boxes 13a to 15b
         Frame(Me, Panel21, "Panel21", 584, 30, 192, 150)
@@ -103,19 +103,19 @@ Partial Class IrsForm5498Uc
         Caption(Panel26, Label68, "Label68", "14b", Label69, "Label69", "Code")
         Entry(Panel26, txtCodeRepayments, "txtCodeRepayments", 4, 20, 60)
         txtCodeRepayments.MaxLength = 2
-        AmountBox(Me, Panel27, "Panel27", 584, 360, 192, Label70, "Label70", "15a", Label71, "Label71", "FMV of certain specified assets", Label72, "Label72", txtAmtAssetFairMarket, "txtAmtAssetFairMarket")
-        Frame(Me, Panel28, "Panel28", 584, 405, 192, 45)
+        AmountBox(Me, Panel27, "Panel27", 584, 360, 192, Label70, "Label70", "15a", Label71, "Label71", "FMV of certain specified assets", Label72, "Label72", txtAmtAssetFairMarket, "txtAmtAssetFairMarket", 60)
+        Frame(Me, Panel28, "Panel28", 584, 420, 192, 45)
         Caption(Panel28, Label73, "Label73", "15b", Label74, "Label74", "Code(s)")
         Entry(Panel28, txtCodeAsset, "txtCodeAsset", 4, 20, 60)
         txtCodeAsset.MaxLength = 2
 
         ' Code hints, shown while their box has the focus
-        Put(Me, Panel29, "Panel29", "", 584, 452, 192, 60)
-        Put(Panel29, insPostponed, "insPostponed", "13c: PO (postponed), FD (federally designated disaster), EO (executive order), SC (special contribution), or the law's number", 0, 0, 192, 60)
-        Put(Me, Panel30, "Panel30", "", 584, 452, 192, 60)
-        Put(Panel30, insRepayments, "insRepayments", "14b: QR (qualified reservist), DD (qualified disaster distribution), BA (qualified birth or adoption distribution)", 0, 0, 192, 60)
-        Put(Me, Panel31, "Panel31", "", 584, 452, 192, 60)
-        Put(Panel31, insAsset, "insAsset", "15b: one or two codes from A to H (see the instructions)", 0, 0, 192, 60)
+        Put(Me, Panel29, "Panel29", "", 584, 467, 192, 70)
+        Put(Panel29, insPostponed, "insPostponed", "13c: PO (postponed), FD (federally designated disaster), EO (executive order), SC (special contribution), or the law's number", 0, 0, 192, 70)
+        Put(Me, Panel30, "Panel30", "", 584, 467, 192, 70)
+        Put(Panel30, insRepayments, "insRepayments", "14b: QR (qualified reservist), DD (qualified disaster distribution), BA (qualified birth or adoption distribution)", 0, 0, 192, 70)
+        Put(Me, Panel31, "Panel31", "", 584, 467, 192, 70)
+        Put(Panel31, insAsset, "insAsset", "15b: one or two codes from A to H (see the instructions)", 0, 0, 192, 70)
         For Each hint In {insPostponed, insRepayments, insAsset}
             hint.ForeColor = Color.DarkBlue
             hint.Visible = False
