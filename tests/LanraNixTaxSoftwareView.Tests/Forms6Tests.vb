@@ -8,16 +8,13 @@ Public Class Forms6Tests
     Private Shared ReadOnly Db As New BaseVm()
     Private Shared _host As MdiHost
 
-    Private Shared Function AddPayer(name As String) As Integer
-        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (EntityName1, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode)
-            VALUES (@n, @t, '1 Main St', 'Austin', 'TX', 'US', '78701'); INSERT INTO Filer (FilerEntityId) VALUES (last_insert_rowid()); SELECT last_insert_rowid();",
-            BaseVm.Params("@n", name, "@t", DataEncryption.Encrypt("12-3456789"))))
-    End Function
-
-    Private Shared Sub AddRecipient(filerId As Integer, last As String)
-        Db.UpdateDetails("INSERT INTO BusinessEntity (PersNameFirst, PersNameLast, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode)
-            VALUES ('Ann', @l, @t, '2 Oak Ave', 'Dallas', 'TX', 'US', '75201'); INSERT INTO Recipient (RecipientEntityId, FilerId) VALUES (last_insert_rowid(), @f);",
-            BaseVm.Params("@l", last, "@t", DataEncryption.Encrypt("123-45-6789"), "@f", filerId))
+    ''' <summary>Payer Acme Bank (1) with recipient Ann Baker, TINs stored encrypted as the program stores them.</summary>
+    Private Shared Sub AddPayerAndRecipient()
+        Db.UpdateDetails("INSERT INTO BusinessEntity (EntityName1, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode)
+            VALUES ('Acme Bank', @p, '1 Main St', 'Austin', 'TX', 'US', '78701'); INSERT INTO Filer (Id, FilerEntityId) VALUES (1, last_insert_rowid());
+            INSERT INTO BusinessEntity (PersNameFirst, PersNameLast, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode)
+            VALUES ('Ann', 'Baker', @r, '2 Oak Ave', 'Dallas', 'TX', 'US', '75201'); INSERT INTO Recipient (RecipientEntityId, FilerId) VALUES (last_insert_rowid(), 1);",
+            BaseVm.Params("@p", DataEncryption.Encrypt("12-3456789"), "@r", DataEncryption.Encrypt("123-45-6789")))
     End Sub
 
     ''' <summary>A new LaserLink database with a payer and one recipient, the program started, the form opened from its menu item, then body.</summary>
@@ -25,7 +22,7 @@ Public Class Forms6Tests
         UiThread.Run(Sub()
                          TestHost.EnsureServices()
                          TestHost.NewDatabase(edition:=1)
-                         AddRecipient(AddPayer("Acme Bank"), "Baker")
+                         AddPayerAndRecipient()
                          Using watcher As New DialogWatcher("OK", "No", "Cancel")
                              _host = Global.LanraNix.TaxSoftware.View.My.MyProject.Forms.MdiHost
                              _host.Show()
@@ -111,11 +108,12 @@ Public Class Forms6Tests
 
     <Fact>
     Public Sub Form1098TIsEnteredSavedReopenedCorrectedAndVoided()
-        WithForm("mnu1098T", Sub(dl, uc, watcher)
-                                 EnterSaveReopenCorrectVoid(dl, uc, watcher, "IrsFormData1098t", Find(uc, "txtQualifiledReceived"), "AmtTuition", "Box 1",
-                                                            Sub() Find(uc, "chkHalfTime").Checked = True)
-                                 Assert.Contains(watcher.Seen, Function(s) s.StartsWith("Corrected Form"))
-                             End Sub)
+        WithForm("mnu1098T",
+            Sub(dl, uc, watcher)
+                EnterSaveReopenCorrectVoid(dl, uc, watcher, "IrsFormData1098t", Find(uc, "txtQualifiledReceived"), "AmtTuition", "Box 1",
+                                           Sub() Find(uc, "chkHalfTime").Checked = True)
+                Assert.Contains(watcher.Seen, Function(s) s.StartsWith("Corrected Form"))
+            End Sub)
     End Sub
 
     <Fact>
@@ -173,44 +171,46 @@ Public Class Forms6Tests
 
     <Fact>
     Public Sub Form1099RNotDeterminedAndTotalDistributionExcludeEachOther()
-        WithForm("mnu1099R", Sub(dl, uc, watcher)
-                                 ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
-                                 Dim notDetermined As CheckBox = Find(uc, "chkIsNotDetermined"), total As CheckBox = Find(uc, "chkIsTotalDistribution")
-                                 Raise(notDetermined, "OnClick")
-                                 Assert.True(notDetermined.Checked)
-                                 Raise(total, "OnClick")
-                                 Assert.Equal({False, True}, {notDetermined.Checked, total.Checked})
-                                 Raise(notDetermined, "OnClick")
-                                 Assert.Equal({True, False}, {notDetermined.Checked, total.Checked})
-                             End Sub)
+        WithForm("mnu1099R",
+            Sub(dl, uc, watcher)
+                ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                Dim notDetermined As CheckBox = Find(uc, "chkIsNotDetermined"), total As CheckBox = Find(uc, "chkIsTotalDistribution")
+                Raise(notDetermined, "OnClick")
+                Assert.True(notDetermined.Checked)
+                Raise(total, "OnClick")
+                Assert.Equal({False, True}, {notDetermined.Checked, total.Checked})
+                Raise(notDetermined, "OnClick")
+                Assert.Equal({True, False}, {notDetermined.Checked, total.Checked})
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub Form1099RStateIdComesFromThePayersListAndTheStateAndLocalLinesAreSaved()
-        WithForm("mnu1099R", Sub(dl, uc, watcher)
-                                 Db.UpdateDetails("INSERT INTO FilerStateId (FilerId, StateCode, StateId) SELECT Id, 'TX', '12345678901' FROM Filer;")
-                                 ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
-                                 Assert.Equal("TX 12345678901", Find(uc, "txtState1").Text & " " & Find(uc, "txtStateIdNo1").Text)
-                                 Dim state2 As TextBox = Find(uc, "txtState2")
-                                 state2.Text = "NY"
-                                 Raise(state2, "OnLeave")
-                                 UiThread.Pump(300)
-                                 Assert.Contains(watcher.Seen, Function(s) s.StartsWith("State ID List:"))
-                                 Assert.Equal("", state2.Text & Find(uc, "txtStateIdNo2").Text)
-                                 state2.Text = "tx"
-                                 Raise(state2, "OnKeyUp", New KeyEventArgs(Keys.X))
-                                 Raise(state2, "OnLeave")
-                                 Assert.Equal("TX 12345678901", state2.Text & " " & Find(uc, "txtStateIdNo2").Text)
-                                 For Each v In {("txtAmtGrossDistribution", "500"), ("txtDistributionCode", "7"), ("txtStateTaxWithheld1", "20"),
-                                                ("txtStateDistribution1", "500"), ("txtLocal1", "Dallas"), ("txtLocalTaxWithheld1", "5"), ("txtLocalDistribution2", "100")}
-                                     Find(uc, v.Item1).Text = v.Item2
-                                 Next
-                                 Assert.Empty(Save(dl, watcher))
-                                 Dim row = Rows("IrsFormData1099R").Single()
-                                 Assert.Equal({"TX", "12345678901", "TX", "Dallas", "20", "500", "5", "100"},
-                                              {row("State1"), row("StateIDNo1"), row("State2"), row("Local1"), CDec(row("StateTaxWithheld1")).ToString("0"),
-                                               CDec(row("StateDistribution1")).ToString("0"), CDec(row("LocalTaxWithheld1")).ToString("0"), CDec(row("LocalDistribution2")).ToString("0")})
-                             End Sub)
+        WithForm("mnu1099R",
+            Sub(dl, uc, watcher)
+                Db.UpdateDetails("INSERT INTO FilerStateId (FilerId, StateCode, StateId) VALUES (1, 'TX', '12345678901');")
+                ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                Assert.Equal("TX 12345678901", Find(uc, "txtState1").Text & " " & Find(uc, "txtStateIdNo1").Text)
+                Dim state2 As TextBox = Find(uc, "txtState2")
+                state2.Text = "NY"
+                Raise(state2, "OnLeave")
+                UiThread.Pump(300)
+                Assert.Contains(watcher.Seen, Function(s) s.StartsWith("State ID List:"))
+                Assert.Equal("", state2.Text & Find(uc, "txtStateIdNo2").Text)
+                state2.Text = "tx"
+                Raise(state2, "OnKeyUp", New KeyEventArgs(Keys.X))
+                Raise(state2, "OnLeave")
+                Assert.Equal("TX 12345678901", state2.Text & " " & Find(uc, "txtStateIdNo2").Text)
+                For Each v In {("txtAmtGrossDistribution", "500"), ("txtDistributionCode", "7"), ("txtStateTaxWithheld1", "20"),
+                               ("txtStateDistribution1", "500"), ("txtLocal1", "Dallas"), ("txtLocalTaxWithheld1", "5"), ("txtLocalDistribution2", "100")}
+                    Find(uc, v.Item1).Text = v.Item2
+                Next
+                Assert.Empty(Save(dl, watcher))
+                Dim row = Rows("IrsFormData1099R").Single()
+                Assert.Equal({"TX", "12345678901", "TX", "Dallas", "20", "500", "5", "100"},
+                             {row("State1"), row("StateIDNo1"), row("State2"), row("Local1"), CDec(row("StateTaxWithheld1")).ToString("0"),
+                              CDec(row("StateDistribution1")).ToString("0"), CDec(row("LocalTaxWithheld1")).ToString("0"), CDec(row("LocalDistribution2")).ToString("0")})
+            End Sub)
     End Sub
 
     <Fact>
@@ -226,47 +226,49 @@ Public Class Forms6Tests
 
     <Fact>
     Public Sub Form5498IraSepSimpleAndRothExcludeEachOther()
-        WithForm("mnu5498", Sub(dl, uc, watcher)
-                                ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
-                                Dim boxes = {"chkIsIRA", "chkIsSEP", "chkIsSIMPLE", "chkIsRothIRA"}.Select(Function(n) CType(Find(uc, n), CheckBox)).ToArray()
-                                For Each box In boxes
-                                    box.Checked = True
-                                    Assert.Equal(boxes.Select(Function(b) b Is box), boxes.Select(Function(b) b.Checked))
-                                Next
-                                boxes(3).Checked = False
-                                Assert.DoesNotContain(boxes, Function(b) b.Checked)
-                            End Sub)
+        WithForm("mnu5498",
+            Sub(dl, uc, watcher)
+                ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                Dim boxes = {"chkIsIRA", "chkIsSEP", "chkIsSIMPLE", "chkIsRothIRA"}.Select(Function(n) CType(Find(uc, n), CheckBox)).ToArray()
+                For Each box In boxes
+                    box.Checked = True
+                    Assert.Equal(boxes.Select(Function(b) b Is box), boxes.Select(Function(b) b.Checked))
+                Next
+                boxes(3).Checked = False
+                Assert.DoesNotContain(boxes, Function(b) b.Checked)
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub Form5498CodeBoxesAreArrangedShowTheirHintsAndABadCodeIsRefused()
-        WithForm("mnu5498", Sub(dl, uc, watcher)
-                                ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
-                                Dim postponed As TextBox = Find(uc, "txtCodePostponed"), repayments As TextBox = Find(uc, "txtCodeRepayments")
-                                Raise(postponed, "OnEnter")
-                                Assert.True(Find(uc, "insPostponed").Visible)
-                                postponed.Text = "df"
-                                Raise(postponed, "OnLeave")
-                                Assert.Equal("FD", postponed.Text)
-                                Assert.False(Find(uc, "insPostponed").Visible)
-                                repayments.Text = "rq"
-                                Raise(repayments, "OnLeave")
-                                Assert.Equal("QR", repayments.Text)
-                                Dim key As New KeyPressEventArgs("x"c)
-                                Raise(repayments, "OnKeyPress", key)
-                                Assert.True(key.Handled)
-                                For Each v In {("txtAmtPostponed", "300"), ("txtYearPostponed", "2022"), ("txtAmtRepayments", "200"), ("txtAmtAssetFairMarket", "100"), ("txtCodeAsset", "")}
-                                    Find(uc, v.Item1).Text = v.Item2
-                                Next
-                                Assert.Equal({"Box 15b: enter one or two asset codes from A to H."}, Save(dl, watcher))
-                                Find(uc, "txtCodeAsset").Text = "AB"
-                                repayments.Text = "XY"
-                                Assert.Equal({"Box 14b: enter the repayment code QR, DD or BA."}, Save(dl, watcher))
-                                repayments.Text = "QR"
-                                Assert.Empty(Save(dl, watcher))
-                                Dim row = Rows("IrsFormData5498").Single()
-                                Assert.Equal({"FD", "2022", "QR", "AB"}, {row("CodePostponed"), row("YearPostponed"), row("CodeRepayments"), row("CodeAsset")})
-                            End Sub)
+        WithForm("mnu5498",
+            Sub(dl, uc, watcher)
+                ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                Dim postponed As TextBox = Find(uc, "txtCodePostponed"), repayments As TextBox = Find(uc, "txtCodeRepayments")
+                Raise(postponed, "OnEnter")
+                Assert.True(Find(uc, "insPostponed").Visible)
+                postponed.Text = "df"
+                Raise(postponed, "OnLeave")
+                Assert.Equal("FD", postponed.Text)
+                Assert.False(Find(uc, "insPostponed").Visible)
+                repayments.Text = "rq"
+                Raise(repayments, "OnLeave")
+                Assert.Equal("QR", repayments.Text)
+                Dim key As New KeyPressEventArgs("x"c)
+                Raise(repayments, "OnKeyPress", key)
+                Assert.True(key.Handled)
+                For Each v In {("txtAmtPostponed", "300"), ("txtYearPostponed", "2022"), ("txtAmtRepayments", "200"), ("txtAmtAssetFairMarket", "100"), ("txtCodeAsset", "")}
+                    Find(uc, v.Item1).Text = v.Item2
+                Next
+                Assert.Equal({"Box 15b: enter one or two asset codes from A to H."}, Save(dl, watcher))
+                Find(uc, "txtCodeAsset").Text = "AB"
+                repayments.Text = "XY"
+                Assert.Equal({"Box 14b: enter the repayment code QR, DD or BA."}, Save(dl, watcher))
+                repayments.Text = "QR"
+                Assert.Empty(Save(dl, watcher))
+                Dim row = Rows("IrsFormData5498").Single()
+                Assert.Equal({"FD", "2022", "QR", "AB"}, {row("CodePostponed"), row("YearPostponed"), row("CodeRepayments"), row("CodeAsset")})
+            End Sub)
     End Sub
 
     <Fact>
@@ -277,20 +279,21 @@ Public Class Forms6Tests
 
     <Fact>
     Public Sub Form1099PatrOtherCreditsNeedTheirKindAndTheTextIsKept()
-        WithForm("mnu1099Patr", Sub(dl, uc, watcher)
-                                    ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
-                                    Dim amount As TextBox = Find(uc, "txtAmtOtherCredits"), kind As TextBox = Find(uc, "txtOtherCredits")
-                                    amount.Text = "75"
-                                    Assert.Equal({"Box 12: enter the kind of the other credits and deductions."}, Save(dl, watcher))
-                                    amount.Text = ""
-                                    kind.Text = "Energy credit"
-                                    Assert.Equal({"Enter at least one amount.", "Box 12: enter the amount of the other credits and deductions."}, Save(dl, watcher))
-                                    amount.Text = "75"
-                                    Assert.Empty(Save(dl, watcher))
-                                    Assert.Equal("Energy credit", Rows("IrsFormData1099Patr").Single()("OtherCredits"))
-                                    ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
-                                    Assert.Equal("Energy credit 75.00", kind.Text & " " & amount.Text)
-                                End Sub)
+        WithForm("mnu1099Patr",
+            Sub(dl, uc, watcher)
+                ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                Dim amount As TextBox = Find(uc, "txtAmtOtherCredits"), kind As TextBox = Find(uc, "txtOtherCredits")
+                amount.Text = "75"
+                Assert.Equal({"Box 12: enter the kind of the other credits and deductions."}, Save(dl, watcher))
+                amount.Text = ""
+                kind.Text = "Energy credit"
+                Assert.Equal({"Enter at least one amount.", "Box 12: enter the amount of the other credits and deductions."}, Save(dl, watcher))
+                amount.Text = "75"
+                Assert.Empty(Save(dl, watcher))
+                Assert.Equal("Energy credit", Rows("IrsFormData1099Patr").Single()("OtherCredits"))
+                ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+                Assert.Equal("Energy credit 75.00", kind.Text & " " & amount.Text)
+            End Sub)
     End Sub
 
     <Fact>
@@ -299,13 +302,14 @@ Public Class Forms6Tests
         Dim opened As New List(Of String)
         For Each menu In {"mnu1098T", "mnu1098", "mnu1099R", "mnu5498", "mnu1099Patr"}
             File.Delete(log)
-            WithForm(menu, Sub(dl, uc, watcher)
-                               Raise(Find(uc, "lblInstruction"), "OnClick")
-                               For i = 1 To 50
-                                   If File.Exists(log) Then Exit For
-                                   UiThread.Pump(100)
-                               Next
-                           End Sub)
+            WithForm(menu,
+                Sub(dl, uc, watcher)
+                    Raise(Find(uc, "lblInstruction"), "OnClick")
+                    For i = 1 To 50
+                        If File.Exists(log) Then Exit For
+                        UiThread.Pump(100)
+                    Next
+                End Sub)
             opened.Add(Path.GetFileName(File.ReadAllText(log).Trim()))
         Next
         File.Delete(log)
