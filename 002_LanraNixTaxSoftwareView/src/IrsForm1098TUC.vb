@@ -82,10 +82,9 @@ Partial Public Class IrsForm1098Tuc
     End Function
 
     Public Function Save() As Dictionary(Of String, String)
-        ' If both names are empty, no recipient is loaded. In that case Nothing is returned, not
-        ' an empty dictionary, so callers must check for both.
-        If String.IsNullOrEmpty(txtRecipientNameLast.Text) AndAlso
-            String.IsNullOrEmpty(txtFilerName.Text) Then
+        ' Without the student's last name no student is loaded (the payer-only form shows the
+        ' filer alone). Nothing is returned then, not an empty dictionary.
+        If String.IsNullOrEmpty(txtRecipientNameLast.Text) Then
             MsgBox("Please select a recipient first.", MsgBoxStyle.Information, "1098-T")
             Return Nothing
         End If

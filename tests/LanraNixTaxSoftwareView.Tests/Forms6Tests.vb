@@ -17,12 +17,13 @@ Public Class Forms6Tests
             BaseVm.Params("@p", DataEncryption.Encrypt("12-3456789"), "@r", DataEncryption.Encrypt("123-45-6789")))
     End Sub
 
-    ''' <summary>A new LaserLink database with a payer and one recipient, the program started, the form opened from its menu item, then body.</summary>
-    Private Shared Sub WithForm(menu As String, body As Action(Of DataList, Control, DialogWatcher))
+    ''' <summary>A new LaserLink database with a payer and one recipient (then seed), the program started, the form opened from its menu item, then body.</summary>
+    Private Shared Sub WithForm(menu As String, body As Action(Of DataList, Control, DialogWatcher), Optional seed As String = ";")
         UiThread.Run(Sub()
                          TestHost.EnsureServices()
                          TestHost.NewDatabase(edition:=1)
                          AddPayerAndRecipient()
+                         Db.UpdateDetails(seed)
                          Using watcher As New DialogWatcher("OK", "No", "Cancel")
                              _host = Global.LanraNix.TaxSoftware.View.My.MyProject.Forms.MdiHost
                              _host.Show()
@@ -114,6 +115,19 @@ Public Class Forms6Tests
                                            Sub() Find(uc, "chkHalfTime").Checked = True)
                 Assert.Contains(watcher.Seen, Function(s) s.StartsWith("Corrected Form"))
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Form1098TIsNotSavedWithoutAStudent()
+        WithForm("mnu1098T",
+            Sub(dl, uc, watcher)
+                Assert.True(uc.Enabled)
+                Assert.Equal("Acme Bank ", Find(uc, "txtFilerName").Text)
+                Find(uc, "txtQualifiledReceived").Text = "100"
+                Assert.Null(CType(uc, IrsForm1098Tuc).Save())
+                Assert.Contains(watcher.Seen, Function(s) s.StartsWith("1098-T:"))
+                Assert.Empty(Rows("IrsFormData1098t"))
+            End Sub, "DELETE FROM Recipient;")
     End Sub
 
     <Fact>
