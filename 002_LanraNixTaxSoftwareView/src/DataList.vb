@@ -23,6 +23,11 @@ Partial Public Class DataList
     Public Property IsDeleted As Boolean
 
     Public WithEvents IrsForm1099IntUc1 As IrsForm1099IntUc
+    Public WithEvents IrsForm1098Tuc1 As IrsForm1098Tuc
+    Public WithEvents IrsForm1098Uc1 As IrsForm1098Uc
+    Public WithEvents IrsForm1099Ruc1 As IrsForm1099Ruc
+    Public WithEvents IrsForm5498Uc1 As IrsForm5498Uc
+    Public WithEvents IrsForm1099PatrUc1 As IrsForm1099PatrUc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -50,6 +55,21 @@ Partial Public Class DataList
             Case IrsFormType.Form1099_Int
                 IrsForm1099IntUc1 = New IrsForm1099IntUc With {.Name = "IrsForm1099IntUc1"}
                 Return IrsForm1099IntUc1
+            Case IrsFormType.Form1098_T
+                IrsForm1098Tuc1 = New IrsForm1098Tuc With {.Name = "IrsForm1098Tuc1"}
+                Return IrsForm1098Tuc1
+            Case IrsFormType.Form1098
+                IrsForm1098Uc1 = New IrsForm1098Uc With {.Name = "IrsForm1098Uc1"}
+                Return IrsForm1098Uc1
+            Case IrsFormType.Form1099_R
+                IrsForm1099Ruc1 = New IrsForm1099Ruc With {.Name = "IrsForm1099Ruc1"}
+                Return IrsForm1099Ruc1
+            Case IrsFormType.Form5498
+                IrsForm5498Uc1 = New IrsForm5498Uc With {.Name = "IrsForm5498Uc1"}
+                Return IrsForm5498Uc1
+            Case IrsFormType.Form1099_Patr
+                IrsForm1099PatrUc1 = New IrsForm1099PatrUc With {.Name = "IrsForm1099PatrUc1"}
+                Return IrsForm1099PatrUc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select
