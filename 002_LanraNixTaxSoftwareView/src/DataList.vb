@@ -23,6 +23,7 @@ Partial Public Class DataList
     Public Property IsDeleted As Boolean
 
     Public WithEvents IrsForm1099IntUc1 As IrsForm1099IntUc
+    Public WithEvents UcIrsFormW2 As IrsFormw2Uc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -47,6 +48,9 @@ Partial Public Class DataList
             Case IrsFormType.Form1099_Int
                 IrsForm1099IntUc1 = New IrsForm1099IntUc With {.Name = "IrsForm1099IntUc1"}
                 Return IrsForm1099IntUc1
+            Case IrsFormType.FormW2
+                UcIrsFormW2 = New IrsFormw2Uc With {.Name = "UcIrsFormW2"}
+                Return UcIrsFormW2
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select

@@ -39,12 +39,13 @@ Public Class Filer
     End Sub
 
     Public Property CheckSave As String
+    Public Property FormLink As Boolean
 
     Public Sub GetData()
         Throw New NotImplementedException()
     End Sub
 
-    Public Function SaveData() As Object
+    Public Function SaveData() As List(Of KeyValuePair(Of String, String))
         Throw New NotImplementedException()
     End Function
 

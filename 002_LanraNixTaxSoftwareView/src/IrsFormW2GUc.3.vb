@@ -237,7 +237,7 @@ Partial Public Class IrsFormW2GUc
             ' This runs whatever the dialog returned. An empty result list leads to selecting the
             ' first not-ready row and loading that recipient.
             f.CheckSave = "return"
-            Dim returnValue As List(Of String) = f.SaveData()
+            Dim returnValue As List(Of KeyValuePair(Of String, String)) = f.SaveData()
             If returnValue.Count = 0 Then
                 dl.CollectingRecipients()
                 If dl.dgvRecipFormsNotReadyForFiling.Rows.Count > 0 Then

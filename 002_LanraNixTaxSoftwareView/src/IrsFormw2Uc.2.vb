@@ -214,10 +214,8 @@ Partial Public Class IrsFormw2Uc
   End Sub
 
   'W-2 instruction updated as per task #684
-  Private Sub lbInstruction_Click(ByVal sender As Object, ByVal e As EventArgs)
-    ' Opens the instruction file from the application folder with its associated program. A
-    ' missing file makes Process.Start throw.
-    System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.Fw2Instruction)
+  Private Sub lbInstruction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblInstruction.Click
+    Vm.OpenInstruction(Vm.Fw2Instruction)
     Me.Cursor = Cursors.Default
   End Sub
 

@@ -140,7 +140,7 @@ Partial Public Class IrsFormw2Uc
     ''' Unchecking the box inside this handler raises CheckedChanged again. That nested call does
     ''' nothing because Checked is then False.
     ''' </summary>
-    Private Sub cbIsVoid_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbIsVoid_CheckedChanged(sender As Object, e As EventArgs) Handles cbIsVoid.CheckedChanged
         ' Set before CanDelete so the Vm checks run against this payer.
         Vm.CurrFilerId = _payerId
         If cbIsVoid.Checked Then
@@ -152,7 +152,7 @@ Partial Public Class IrsFormw2Uc
         End If
     End Sub
 
-    Private Sub txtStateCode1_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub txtStateCode1_KeyUp(sender As Object, e As KeyEventArgs) Handles txtStateCode1.KeyUp
 
         ' Runs on every keystroke, so a direct-filing choice never carries over to a different
         ' state code.
@@ -168,7 +168,7 @@ Partial Public Class IrsFormw2Uc
 
     End Sub
 
-    Private Sub txtStateCode2_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub txtStateCode2_KeyUp(sender As Object, e As KeyEventArgs) Handles txtStateCode2.KeyUp
 
         chkStateFiling2.CheckState = CheckState.Unchecked
         Dim stateBzl As New ViewModel.StateCodeVm
@@ -180,7 +180,7 @@ Partial Public Class IrsFormw2Uc
 
     End Sub
 
-    Private Sub txtStateCode1_Leave(sender As Object, e As EventArgs)
+    Private Sub txtStateCode1_Leave(sender As Object, e As EventArgs) Handles txtStateCode1.Leave
 
         ' A blank code clears its ID and returns before the filing checkbox is re-evaluated.
         If txtStateCode1.Text.Trim = "" Then
@@ -217,7 +217,7 @@ Partial Public Class IrsFormw2Uc
 
     End Sub
 
-    Private Sub txtStateId1_Leave(sender As Object, e As EventArgs)
+    Private Sub txtStateId1_Leave(sender As Object, e As EventArgs) Handles txtStateId1.Leave
 
         Dim stateBzl As New ViewModel.StateCodeVm
         If stateBzl.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
@@ -233,7 +233,7 @@ Partial Public Class IrsFormw2Uc
 
     End Sub
 
-    Private Sub txtStateCode2_Leave(sender As Object, e As EventArgs)
+    Private Sub txtStateCode2_Leave(sender As Object, e As EventArgs) Handles txtStateCode2.Leave
         If txtStateCode2.Text.Trim = "" Then
             txtStateId2.Text = String.Empty
             Exit Sub
@@ -261,7 +261,7 @@ Partial Public Class IrsFormw2Uc
 
     End Sub
 
-    Private Sub txtStateId2_Leave(sender As Object, e As EventArgs)
+    Private Sub txtStateId2_Leave(sender As Object, e As EventArgs) Handles txtStateId2.Leave
 
         ' Unlike slot 1, this slot skips the check when the code is empty, with no trimming.
         If _

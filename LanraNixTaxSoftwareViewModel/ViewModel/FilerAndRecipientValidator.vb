@@ -87,6 +87,15 @@ Namespace ViewModel
             Throw New NotImplementedException()
         End Function
 
+        ''' <summary>
+        ''' True for a state the W-2 is filed with directly: the states of DirectStateFilingList but
+        ''' Delaware, whose direct filing QueryBuilder.RemoveDirectStateFiling withdraws.
+        ''' </summary>
+        Public Function StateFilingDirectForW2(code As String) As Boolean
+            If code = "DE" Then Return False
+            Return [Enum].GetValues(GetType(Enums.DirectStateFilingList)).Cast(Of Enums.DirectStateFilingList)().Any(Function(s) LanraNix.Utilities.EnumUtil.GetEnumDescription(s) = code)
+        End Function
+
     End Class
 
 End Namespace

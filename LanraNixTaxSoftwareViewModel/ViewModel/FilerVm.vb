@@ -15,6 +15,8 @@ Namespace ViewModel
         Public Property Recipients As New BindingList(Of RecipientVm)
         Public Property Reload As Integer
         Public Property ContactPerson As String = String.Empty
+        Public Property KindOfPayer As String = String.Empty
+        Public Property KindOfEmployer As String = String.Empty
 
         Public Sub New()
         End Sub
@@ -50,6 +52,7 @@ Namespace ViewModel
         Public Property PersonNameMiddle As String = String.Empty
         Public Property PersonNameLast As String = String.Empty
         Public Property PersonNameSuffix As String = String.Empty
+        Public Property IsTaxIdSsn As Boolean
 
         Public Sub New()
         End Sub

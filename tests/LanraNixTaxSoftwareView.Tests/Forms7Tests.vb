@@ -1,0 +1,187 @@
+Imports System.Reflection
+Imports LanraNix.TaxSoftware.Enums
+Imports LanraNix.TaxSoftware.ViewModel
+Imports LanraNix.Utilities
+
+''' <summary>W-2, W-3, 1096, W-2G and 1094-C through the Tax Forms menu, DataList and the form screens.</summary>
+Public Class Forms7Tests
+
+    Private Shared ReadOnly Db As New BaseVm()
+
+    Private Shared Function AddPayer(name As String) As Integer
+        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (EntityName1, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode, CompKindOfPayer, CompKindOfEmployer)
+            VALUES (@n, @t, '1 Main St', 'Austin', 'TX', 'US', '78701', '941', 'None apply'); INSERT INTO Filer (FilerEntityId) VALUES (last_insert_rowid()); SELECT last_insert_rowid();",
+            BaseVm.Params("@n", name, "@t", DataEncryption.Encrypt("12-3456789"))))
+    End Function
+
+    Private Shared Function AddRecipient(filerId As Integer, last As String) As Integer
+        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (PersNameFirst, PersNameLast, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode, IsTaxIdSSN)
+            VALUES ('Ann', @l, @t, '2 Oak Ave', 'Dallas', 'TX', 'US', '75201', 1); INSERT INTO Recipient (RecipientEntityId, FilerId) VALUES (last_insert_rowid(), @f); SELECT last_insert_rowid();",
+            BaseVm.Params("@l", last, "@t", DataEncryption.Encrypt("123-45-6789"), "@f", filerId)))
+    End Function
+
+    Private Shared _host As MdiHost
+
+    Private Shared Function Open(menu As ToolStripMenuItem) As DataList
+        menu.PerformClick()
+        UiThread.Pump(300)
+        Return _host.MdiChildren.OfType(Of DataList)().Single()
+    End Function
+
+    ''' <summary>A new database seeded by seed, the program started, then body with the watcher.</summary>
+    Private Shared Sub WithHost(seed As Action, body As Action(Of MdiHost, DialogWatcher), Optional edition As Integer = 1, Optional answers As String() = Nothing)
+        UiThread.Run(Sub()
+                         TestHost.EnsureServices()
+                         TestHost.NewDatabase(edition:=edition)
+                         seed()
+                         Using watcher As New DialogWatcher(If(answers, {"Cancel", "OK", "No", "Continue"}))
+                             _host = Global.LanraNix.TaxSoftware.View.My.MyProject.Forms.MdiHost
+                             _host.Show()
+                             UiThread.Pump(500)
+                             body(_host, watcher)
+                             _host.CurrMdiHostVm.BInitial = False
+                             _host.Dispose()
+                         End Using
+                     End Sub)
+    End Sub
+
+    Private Shared Sub Raise(c As Control, method As String, Optional e As EventArgs = Nothing)
+        e = If(e, EventArgs.Empty)
+        c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    Private Shared Sub Type(t As TextBox, text As String)
+        t.Text = text
+        Raise(t, "OnLeave")
+    End Sub
+
+    Private Shared Sub ClickRow(grid As DataGridView, row As Integer)
+        grid.GetType().GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        UiThread.Pump(300)
+    End Sub
+
+    Private Shared Function Rows(table As String) As DataRow()
+        Return Db.GetDetails($"SELECT * FROM {table};").Rows.Cast(Of DataRow)().ToArray()
+    End Function
+
+    ' ---- W-2 ----
+
+    <Fact>
+    Public Sub W2IsEnteredWithBoxes4And6ComputedSavedAndReopened()
+        WithHost(Sub() AddRecipient(AddPayer("Acme Co"), "Baker"),
+                 Sub(host, watcher)
+                     Dim dl = Open(host.mnuW2)
+                     Dim uc = dl.UcIrsFormW2
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Type(uc.txtWages, "50000")
+                     Type(uc.txtSSWages, "50000")
+                     Type(uc.txtMedicareWagesTips, "50000")
+                     Assert.Equal("3,100.00", uc.txtSSTWH.Text)
+                     Assert.Equal("725.00", uc.txtMedicareTWH.Text)
+                     Assert.Equal("(none)", uc.cbbCodeA.Text)
+                     uc.cbbCodeA.SelectedValue = W2Box12CodesEnum.DD
+                     Type(uc.txtAmtA, "1200")
+                     dl.btnSave.PerformClick()
+                     UiThread.Pump(200)
+                     Dim row = Rows("IrsFormDataW2").Single()
+                     Assert.Equal({3100D, 725D, 1200D}, {CDec(row("AmtSSTWH")), CDec(row("AmtMedicareTWH")), CDec(row("AmtA"))})
+                     Assert.Equal("DD", row("CodeA"))
+                     uc.txtWages.Text = ""
+                     ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+                     Assert.Equal("50,000.00", uc.txtWages.Text)
+                     Assert.StartsWith("DD ", uc.cbbCodeA.Text)
+                     Assert.False(uc.Changes())
+                 End Sub, answers:={"No", "OK"})
+    End Sub
+
+    <Fact>
+    Public Sub W2WarnsAtTheSocialSecurityLimitsAndCapsBox3AtTheWageBase()
+        WithHost(Sub() AddRecipient(AddPayer("Acme Co"), "Baker"),
+                 Sub(host, watcher)
+                     Dim dl = Open(host.mnuW2)
+                     Dim uc = dl.UcIrsFormW2
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Dim reminders = Function() watcher.Seen.Where(Function(s) s.StartsWith("Reminder")).Count()
+                     Type(uc.txtSSWages, "200000")
+                     Assert.Equal(1, reminders())
+                     Assert.Equal("160,200.00", uc.txtSSWages.Text)
+                     Assert.Equal("9,932.40", uc.txtSSTWH.Text)
+                     Type(uc.txtSSTWH, "9999")
+                     Assert.Equal(2, reminders())
+                     Type(uc.txtSSTips, "10")
+                     Assert.Equal(3, reminders())
+                     uc.txtSSTWH.Text = "9,932.40"
+                     Dim errors = uc.Save()
+                     Assert.Equal({"AmtSSWages"}, errors.Keys)
+                     Assert.Empty(Rows("IrsFormDataW2"))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub W2StateCodeFillsTheStateIdAndOffersDirectFilingForItsStates()
+        WithHost(Sub()
+                     Dim filerId = AddPayer("Acme Co")
+                     AddRecipient(filerId, "Baker")
+                     Db.UpdateDetails("INSERT INTO FilerStateId (FilerId, StateCode, StateId) VALUES (@f, 'GA', '1234567AB'), (@f, 'DE', '7654321');", BaseVm.Params("@f", filerId))
+                 End Sub,
+                 Sub(host, watcher)
+                     Dim dl = Open(host.mnuW2)
+                     Dim uc = dl.UcIrsFormW2
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     uc.txtStateCode1.Text = "ga"
+                     Raise(uc.txtStateCode1, "OnKeyUp", New KeyEventArgs(Keys.A))
+                     Assert.Equal("1234567AB", uc.txtStateId1.Text)
+                     Assert.True(uc.chkStateFiling1.Enabled)
+                     uc.txtStateCode2.Text = "DE"
+                     Raise(uc.txtStateCode2, "OnKeyUp", New KeyEventArgs(Keys.E))
+                     Assert.False(uc.chkStateFiling2.Enabled)
+                     uc.txtStateId1.Text = "999"
+                     Raise(uc.txtStateId1, "OnLeave")
+                     Assert.Contains(watcher.Seen, Function(s) s.StartsWith("State ID:"))
+                     uc.txtStateId1.Text = "1234567AB"
+                     uc.chkStateFiling1.Checked = True
+                     Type(uc.txtWages, "100")
+                     Type(uc.txtStateWages1, "100")
+                     dl.btnSave.PerformClick()
+                     UiThread.Pump(200)
+                     Dim row = Rows("IrsFormDataW2").Single()
+                     Assert.Equal({"GA", "1234567AB", "DE", "7654321"}, {row("StateCode1"), row("StateId1"), row("StateCode2"), row("StateId2")})
+                     Assert.True(CBool(row("IsStateFiling1")))
+                     uc.txtStateCode2.Text = "NY"
+                     Raise(uc.txtStateCode2, "OnLeave")
+                     UiThread.Pump(300)
+                     Assert.Contains(watcher.Seen, Function(s) s.StartsWith("State ID List:"))
+                     Assert.Equal("", uc.txtStateCode2.Text)
+                 End Sub, answers:={"OK", "Close"})
+    End Sub
+
+    <Fact>
+    Public Sub VoidingAW2DeletesIt()
+        WithHost(Sub()
+                     Dim r = AddRecipient(AddPayer("Acme Co"), "Baker")
+                     Db.UpdateDetails("INSERT INTO IrsFormDataW2 (RecipientId, FilerId, ClientId, AmtWages, IsStatutoryEmployee, IsRetirementPlan, IsThirdPartySickPay, IsStateFiling1, IsStateFiling2, IsFinished)
+                         SELECT Id, FilerId, 1, 500, 0, 0, 0, 0, 0, 1 FROM Recipient WHERE Id = @r;", BaseVm.Params("@r", r))
+                 End Sub,
+                 Sub(host, watcher)
+                     Dim dl = Open(host.mnuW2)
+                     Dim uc = dl.UcIrsFormW2
+                     ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+                     Assert.Equal("500.00", uc.txtWages.Text)
+                     Dim asked As New List(Of String)
+                     MyMsg.AutoAnswer = Function(prompt, title)
+                                            asked.Add(prompt)
+                                            Return MsgBoxResult.No
+                                        End Function
+                     Try
+                         uc.cbIsVoid.Checked = True
+                     Finally
+                         MyMsg.AutoAnswer = Nothing
+                     End Try
+                     Assert.Equal({BaseIrsFormVm.VoidRegularForm}, asked)
+                     Assert.Empty(Rows("IrsFormDataW2"))
+                     Assert.Equal(1, dl.dgvRecipFormsNotReadyForFiling.Rows.Count)
+                     Assert.False(uc.Enabled)
+                 End Sub)
+    End Sub
+
+End Class
