@@ -24,6 +24,7 @@ Partial Public Class DataList
 
     Public WithEvents IrsForm1099IntUc1 As IrsForm1099IntUc
     Public WithEvents UcIrsFormW2 As IrsFormw2Uc
+    Public WithEvents IrsFormw3Uc1 As IrsFormw3Uc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -39,6 +40,9 @@ Partial Public Class DataList
         lstFilers.DisplayMember = "EntityName1"
         lstFilers.DataSource = _host.Filers
         _loading = False
+        For Each c As Control In {dgvRecipFormsNotReadyForFiling, dgvRecipFormsReadyForFiling, lblEmployees, lbReadyToFile}
+            c.Visible = Not IsPayerForm
+        Next
         ShowPayer()
     End Sub
 
@@ -51,10 +55,23 @@ Partial Public Class DataList
             Case IrsFormType.FormW2
                 UcIrsFormW2 = New IrsFormw2Uc With {.Name = "UcIrsFormW2"}
                 Return UcIrsFormW2
+            Case IrsFormType.Form1096_Gw2
+                IrsFormw3Uc1 = New IrsFormw3Uc With {.Name = "IrsFormw3Uc1"}
+                Return IrsFormw3Uc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select
     End Function
+
+    ''' <summary>
+    ''' A payer-level form (W-3): the screen shows the chosen payer's form, with SetViewModel(filerId,
+    ''' paper/e-file choice: 0 all, 1 paper, 2 e-file), and no recipient lists.
+    ''' </summary>
+    Private ReadOnly Property IsPayerForm As Boolean
+        Get
+            Return SelectedIrsForm = IrsFormType.Form1096_Gw2
+        End Get
+    End Property
 
     Public ReadOnly Property SelectedFiler As FilerVm
         Get
@@ -64,6 +81,7 @@ Partial Public Class DataList
 
     ''' <summary>Refills both grids for the chosen payer and the paper/e-file choice.</summary>
     Public Sub CollectingRecipients()
+        If IsPayerForm Then Return
         _loading = True
         Try
             Dim filer = SelectedFiler
@@ -91,6 +109,17 @@ Partial Public Class DataList
         _filerIndex = lstFilers.SelectedIndex
         CollectingRecipients()
         btnSave.Enabled = False
+        If IsPayerForm Then
+            If SelectedFiler Is Nothing Then
+                _formUc.ResetWithoutRecipient()
+            Else
+                Dim filerId = SelectedFiler.Id
+                Dim filing = cbGetEfile.SelectedIndex
+                _formUc.SetViewModel(filerId, filing)
+                btnSave.Enabled = True
+            End If
+            Return
+        End If
         If SelectedFiler IsNot Nothing AndAlso dgvRecipFormsNotReadyForFiling.Rows.Count = 0 AndAlso dgvRecipFormsReadyForFiling.Rows.Count = 0 Then
             Dim filerId = SelectedFiler.Id
             _formUc.SetNewViewModelByBtn(filerId)
@@ -128,6 +157,10 @@ Partial Public Class DataList
                 presenter.ShowDialog(Me)
             End Using
             Return False
+        End If
+        If IsPayerForm Then
+            ShowPayer()
+            Return True
         End If
         Dim recipientId As Integer = _formUc.Vm.RecipientId
         Dim trans As String = _formUc.Vm.TransId
@@ -176,7 +209,12 @@ Partial Public Class DataList
     End Sub
 
     Private Sub cbGetEfile_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbGetEfile.SelectedIndexChanged
-        If Not _loading Then CollectingRecipients()
+        If _loading Then Return
+        If IsPayerForm Then
+            If ConfirmLeave() Then ShowPayer()
+        Else
+            CollectingRecipients()
+        End If
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click

@@ -352,7 +352,7 @@ Partial Public Class IrsFormw3Uc
         End If
     End Sub
 
-    Private Sub txtOtherEIN_Leave(sender As Object, e As EventArgs)
+    Private Sub txtOtherEIN_Leave(sender As Object, e As EventArgs) Handles txtOtherEIN.Leave
         txtOtherEIN.Text = StringUtil.GetFormattedTaxId(txtOtherEIN.Text, False)
     End Sub
 

@@ -230,10 +230,8 @@ Partial Public Class IrsFormw3Uc
         End Try
     End Sub
 
-    Private Sub lblInstruction_Click(sender As Object, e As EventArgs)
-        ' The instructions file opens with whatever program the system associates with it, from a
-        ' folder under the application directory.
-        Process.Start(My.Application.Info.DirectoryPath & "\" & vm.StrFolder & "\" & vm.Fw2Instruction)
+    Private Sub lblInstruction_Click(sender As Object, e As EventArgs) Handles lblInstruction.Click
+        Vm.OpenInstruction(Vm.Fw2Instruction)
         Cursor = Cursors.Default
     End Sub
 

@@ -17,6 +17,7 @@ Namespace ViewModel
         Public Property ContactPerson As String = String.Empty
         Public Property KindOfPayer As String = String.Empty
         Public Property KindOfEmployer As String = String.Empty
+        Public Property ContactEmail As String = String.Empty
 
         Public Sub New()
         End Sub

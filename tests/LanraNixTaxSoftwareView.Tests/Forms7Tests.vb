@@ -184,4 +184,55 @@ Public Class Forms7Tests
                  End Sub)
     End Sub
 
+    ' ---- W-3 ----
+
+    ''' <summary>A finished W-2 as the program stores it: wages in boxes 1, 3, 5 and 16, its tax at 6.2% and 1.45%.</summary>
+    Private Shared Sub AddW2(recipientId As Integer, clientId As Integer, wages As Decimal, state As String)
+        Db.UpdateDetails("INSERT INTO IrsFormDataW2 (RecipientId, FilerId, ClientId, AmtWages, AmtSSWages, AmtSSTWH, AmtMedicareWagesTips, AmtMedicareTWH,
+                CodeA, AmtA, StateCode1, StateId1, AmtStateWages1, IsStatutoryEmployee, IsRetirementPlan, IsThirdPartySickPay, IsStateFiling1, IsStateFiling2, IsFinished)
+            SELECT Id, FilerId, @c, @w, @w, @w * 0.062, @w, @w * 0.0145, 'D', 100, @s, @s || '-1', @w, 0, 0, 0, 0, 0, 1 FROM Recipient WHERE Id = @r;",
+            BaseVm.Params("@r", recipientId, "@c", clientId, "@w", wages, "@s", state))
+    End Sub
+
+    <Fact>
+    Public Sub W3TotalsThePayersSavedW2sPerStateAndSavesItsBoxesForPaperFiling()
+        WithHost(Sub()
+                     Dim f = AddPayer("Acme Co")
+                     AddW2(AddRecipient(f, "Baker"), 1, 1000D, "TX")
+                     AddW2(AddRecipient(f, "Cole"), 2, 2500D, "GA")
+                 End Sub,
+                 Sub(host, watcher)
+                     Dim dl = Open(host.mnuW3)
+                     Dim uc = dl.IrsFormw3Uc1
+                     Assert.False(dl.dgvRecipFormsNotReadyForFiling.Visible)
+                     Assert.Equal({"2", "3,500.00", "217.00", "50.75", "200.00"}, {uc.txtTotalNumber.Text, uc.txtWages.Text, uc.txtSSTWH.Text, uc.txtMedicareTWH.Text, uc.txtDeferredCompensation.Text})
+                     Assert.True(uc.cbIs941.Checked AndAlso uc.cbIsNoneApply.Checked)
+                     Assert.Equal({"All", "GA", "TX"}, uc.cbbState.Items.Cast(Of DataRowView)().Select(Function(r) r("StateCode").ToString()))
+                     uc.cbbState.SelectedIndex = 1
+                     Assert.Equal({"1", "2,500.00", "GA-1", "2,500.00"}, {uc.txtTotalNumber.Text, uc.txtWages.Text, uc.txtStateId.Text, uc.txtStateWages.Text})
+                     uc.cbbState.SelectedIndex = 0
+                     Assert.Equal("3,500.00", uc.txtWages.Text)
+
+                     Dim mouseUp = New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
+                     uc.cbIs944.Checked = True
+                     Raise(uc.cbIs944, "OnMouseUp", mouseUp)
+                     Assert.False(uc.cbIs944.Checked)
+                     Assert.Contains(watcher.Seen, Function(s) s.StartsWith("W-3:"))
+                     dl.cbGetEfile.SelectedIndex = 1
+                     uc.cbIs944.Checked = True
+                     Raise(uc.cbIs944, "OnMouseUp", mouseUp)
+                     Assert.False(uc.cbIs941.Checked)
+                     Raise(uc.txtContactPerson, "OnClick")
+                     Assert.False(uc.txtContactPerson.ReadOnly)
+                     uc.txtContactPerson.Text = "Pat Lee"
+                     dl.btnSave.PerformClick()
+                     UiThread.Pump(200)
+                     Dim w3 = Rows("IrsFormDataW3").Single()
+                     Assert.Equal({3500D, 217D, 2D}, {CDec(w3("SumWages")), CDec(w3("SumSSTWH")), CDec(w3("W2Num"))})
+                     Dim payer = Db.GetDetails("SELECT CompKindOfPayer, CompContactName FROM BusinessEntity WHERE EntityName1 = 'Acme Co';").Rows(0)
+                     Assert.Equal({"944", "Pat Lee"}, {payer(0), payer(1)})
+                     Assert.True(uc.cbIs944.Checked)
+                 End Sub, answers:={"No", "OK"})
+    End Sub
+
 End Class
