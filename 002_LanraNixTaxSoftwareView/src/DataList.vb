@@ -25,6 +25,7 @@ Partial Public Class DataList
     Public WithEvents IrsForm1099IntUc1 As IrsForm1099IntUc
     Public WithEvents UcIrsFormW2 As IrsFormw2Uc
     Public WithEvents IrsFormw3Uc1 As IrsFormw3Uc
+    Public WithEvents IrsForm1096Uc1 As IrsForm1096Uc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -41,7 +42,8 @@ Partial Public Class DataList
         lstFilers.DataSource = _host.Filers
         _loading = False
         For Each c As Control In {dgvRecipFormsNotReadyForFiling, dgvRecipFormsReadyForFiling, lblEmployees, lbReadyToFile}
-            c.Visible = Not IsPayerForm
+            ' The 1096 lists the ready forms of the type it summarizes.
+            c.Visible = Not IsPayerForm OrElse (SelectedIrsForm = IrsFormType.Form1096_Misc AndAlso (c Is dgvRecipFormsReadyForFiling OrElse c Is lbReadyToFile))
         Next
         ShowPayer()
     End Sub
@@ -58,18 +60,22 @@ Partial Public Class DataList
             Case IrsFormType.Form1096_Gw2
                 IrsFormw3Uc1 = New IrsFormw3Uc With {.Name = "IrsFormw3Uc1"}
                 Return IrsFormw3Uc1
+            Case IrsFormType.Form1096_Misc
+                IrsForm1096Uc1 = New IrsForm1096Uc With {.Name = "IrsForm1096Uc1"}
+                Return IrsForm1096Uc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select
     End Function
 
     ''' <summary>
-    ''' A payer-level form (W-3): the screen shows the chosen payer's form, with SetViewModel(filerId,
-    ''' paper/e-file choice: 0 all, 1 paper, 2 e-file), and no recipient lists.
+    ''' A payer-level form (W-3, 1096): the screen shows the chosen payer's form, with SetViewModel(filerId,
+    ''' paper/e-file choice: 0 all, 1 paper, 2 e-file) for W-3 and SetViewModel(filerId) for 1096, and
+    ''' no recipient lists (the 1096 fills the ready list with the forms it totals).
     ''' </summary>
     Private ReadOnly Property IsPayerForm As Boolean
         Get
-            Return SelectedIrsForm = IrsFormType.Form1096_Gw2
+            Return SelectedIrsForm = IrsFormType.Form1096_Gw2 OrElse SelectedIrsForm = IrsFormType.Form1096_Misc
         End Get
     End Property
 
@@ -115,7 +121,11 @@ Partial Public Class DataList
             Else
                 Dim filerId = SelectedFiler.Id
                 Dim filing = cbGetEfile.SelectedIndex
-                _formUc.SetViewModel(filerId, filing)
+                If SelectedIrsForm = IrsFormType.Form1096_Misc Then
+                    _formUc.SetViewModel(filerId)
+                Else
+                    _formUc.SetViewModel(filerId, filing)
+                End If
                 btnSave.Enabled = True
             End If
             Return
@@ -198,7 +208,7 @@ Partial Public Class DataList
     End Sub
 
     Private Sub dgvRecipFormsReadyForFiling_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRecipFormsReadyForFiling.CellClick
-        If e.RowIndex < 0 Then Return
+        If e.RowIndex < 0 OrElse IsPayerForm Then Return
         Dim recipientId = CInt(dgvRecipFormsReadyForFiling(0, e.RowIndex).Value)
         Dim trans = dgvRecipFormsReadyForFiling("ClientId", e.RowIndex).Value.ToString()
         If Not ConfirmLeave() Then Return
@@ -210,6 +220,7 @@ Partial Public Class DataList
 
     Private Sub cbGetEfile_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbGetEfile.SelectedIndexChanged
         If _loading Then Return
+        If SelectedIrsForm = IrsFormType.Form1096_Misc Then Return
         If IsPayerForm Then
             If ConfirmLeave() Then ShowPayer()
         Else

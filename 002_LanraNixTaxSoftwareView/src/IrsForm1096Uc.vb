@@ -251,7 +251,7 @@ Partial Public Class IrsForm1096Uc
     End Sub
 	Private Sub lblInstruction_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblInstruction.Click
 		'view 1096 instructions to fill out the form
-		System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.F1096Instruction) 'To view the 1096 Instructions
+		Vm.OpenInstruction(Vm.F1096Instruction)
 		Me.Cursor = Cursors.Default
 	End Sub
 	Private Sub TextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -18,6 +18,7 @@ Namespace ViewModel
         Public Property KindOfPayer As String = String.Empty
         Public Property KindOfEmployer As String = String.Empty
         Public Property ContactEmail As String = String.Empty
+        Public Property Email As String = String.Empty
 
         Public Sub New()
         End Sub

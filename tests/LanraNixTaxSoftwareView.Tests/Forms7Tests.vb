@@ -15,8 +15,8 @@ Public Class Forms7Tests
     End Function
 
     Private Shared Function AddRecipient(filerId As Integer, last As String) As Integer
-        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (PersNameFirst, PersNameLast, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode, IsTaxIdSSN)
-            VALUES ('Ann', @l, @t, '2 Oak Ave', 'Dallas', 'TX', 'US', '75201', 1); INSERT INTO Recipient (RecipientEntityId, FilerId) VALUES (last_insert_rowid(), @f); SELECT last_insert_rowid();",
+        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (PersNameFirst, PersNameMiddle, PersNameLast, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode, IsTaxIdSSN)
+            VALUES ('Ann', '', @l, @t, '2 Oak Ave', 'Dallas', 'TX', 'US', '75201', 1); INSERT INTO Recipient (RecipientEntityId, FilerId) VALUES (last_insert_rowid(), @f); SELECT last_insert_rowid();",
             BaseVm.Params("@l", last, "@t", DataEncryption.Encrypt("123-45-6789"), "@f", filerId)))
     End Function
 
@@ -233,6 +233,36 @@ Public Class Forms7Tests
                      Assert.Equal({"944", "Pat Lee"}, {payer(0), payer(1)})
                      Assert.True(uc.cbIs944.Checked)
                  End Sub, answers:={"No", "OK"})
+    End Sub
+
+    ' ---- 1096 ----
+
+    <Fact>
+    Public Sub Form1096TotalsTheReadyFormsOfTheCheckedTypeAndIsSaved()
+        WithHost(Sub()
+                     Dim f = AddPayer("Acme Co")
+                     For Each form In {(1, 500, 50, 0), (2, 700, 0, 0), (3, 900, 0, 1)}
+                         Db.UpdateDetails("INSERT INTO IrsFormData1099Int (RecipientId, FilerId, ClientId, InterestIncome, TaxExempt, FederalIncome, IsVoid, IsFinished) VALUES (@r, @f, @c, @a, 10, @t, @v, 1);",
+                                          BaseVm.Params("@r", AddRecipient(f, "R" & form.Item1), "@f", f, "@c", form.Item1, "@a", form.Item2, "@t", form.Item3, "@v", form.Item4))
+                     Next
+                 End Sub,
+                 Sub(host, watcher)
+                     Dim dl = Open(host.mnu1096)
+                     Dim uc = dl.IrsForm1096Uc1
+                     Assert.Contains(watcher.Seen, Function(s) s.StartsWith("Reminder:"))
+                     uc.IrsFormData1099Nec.Checked = True
+                     Assert.Contains(watcher.Seen, Function(s) s.StartsWith("1096:"))
+                     Assert.False(uc.IrsFormData1099Nec.Checked)
+                     uc.IrsFormData1099Int.Checked = True
+                     Assert.Equal({"2", "1,220.00", "50.00"}, {uc.txtTotalForm.Text, uc.txtTotalAmout.Text, uc.txtFederal.Text})
+                     Assert.Equal(2, dl.dgvRecipFormsReadyForFiling.Rows.Count)
+                     Assert.Equal(1, dl.Controls.Find("dgvRecipFormsReadyForFiling", True).Count(Function(c) c.Visible))
+                     uc.txtPersonName.Text = "Pat Lee"
+                     dl.btnSave.PerformClick()
+                     UiThread.Pump(200)
+                     Dim row = Rows("IrsFormData1096").Single()
+                     Assert.Equal({"IrsFormData1099Int", "2", "1220", "50"}, {row("FormType").ToString(), row("TotalForms").ToString(), CDec(row("AmtTotal")).ToString("0"), CDec(row("AmtFederalTax")).ToString("0")})
+                 End Sub, answers:={"OK"})
     End Sub
 
 End Class

@@ -1853,4 +1853,10 @@ INSERT INTO lkupState (StateOrProvinceCode, Name) VALUES
     ('PR', 'Puerto Rico'),
     ('VI', 'U.S. Virgin Islands');
 
+-- Tax form screens: W-2, W-2G, W-3, 1096, 1094-C (issue 7)
+ALTER TABLE IrsFormData1096 ADD COLUMN FormType VARCHAR(40);
+ALTER TABLE IrsFormData1096 ADD COLUMN TotalForms INT;
+ALTER TABLE IrsFormData1096 ADD COLUMN AmtFederalTax DECIMAL(12,2);
+ALTER TABLE IrsFormData1096 ADD COLUMN AmtTotal DECIMAL(12,2);
+
 COMMIT;
