@@ -26,6 +26,7 @@ Partial Public Class DataList
     Public WithEvents UcIrsFormW2 As IrsFormw2Uc
     Public WithEvents IrsFormw3Uc1 As IrsFormw3Uc
     Public WithEvents IrsForm1096Uc1 As IrsForm1096Uc
+    Public WithEvents IrsFormW2GUc1 As IrsFormW2GUc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -63,6 +64,9 @@ Partial Public Class DataList
             Case IrsFormType.Form1096_Misc
                 IrsForm1096Uc1 = New IrsForm1096Uc With {.Name = "IrsForm1096Uc1"}
                 Return IrsForm1096Uc1
+            Case IrsFormType.Form1099_GW2g
+                IrsFormW2GUc1 = New IrsFormW2GUc With {.Name = "IrsFormW2GUc1"}
+                Return IrsFormW2GUc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select

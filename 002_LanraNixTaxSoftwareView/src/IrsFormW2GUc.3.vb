@@ -20,9 +20,7 @@ Partial Public Class IrsFormW2GUc
     Private _fillNum As Integer
 
     Private Sub lbInstruction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblInstruction.Click
-        ' The instruction file sits under the application directory and is opened with the shell's
-        ' associated program.
-        Process.Start(My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.Fw2GInstruction)
+        Vm.OpenInstruction(Vm.Fw2GInstruction)
         Me.Cursor = Cursors.Default
     End Sub
 

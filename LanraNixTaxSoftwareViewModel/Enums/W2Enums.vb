@@ -34,4 +34,18 @@ Namespace Enums
         <Description("HH - Aggregate deferrals under section 83(i) elections")> HH
     End Enum
 
+    ''' <summary>W-2G box 3, type of wager. The screen stores the list index, so the order stays.</summary>
+    Public Enum W2GBox3CodesEnum
+        <Description("")> None
+        <Description("Horse race track (or off-track betting of a horse track nature)")> HorseRace
+        <Description("Dog race track (or off-track betting of a dog track nature)")> DogRace
+        <Description("Jai-alai")> JaiAlai
+        <Description("State-conducted lottery")> StateLottery
+        <Description("Keno")> Keno
+        <Description("Bingo")> Bingo
+        <Description("Slot machines")> SlotMachines
+        <Description("Poker tournament")> PokerTournament
+        <Description("Any other type of gambling winnings")> Other
+    End Enum
+
 End Namespace

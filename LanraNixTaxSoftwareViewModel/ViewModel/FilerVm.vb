@@ -19,6 +19,8 @@ Namespace ViewModel
         Public Property KindOfEmployer As String = String.Empty
         Public Property ContactEmail As String = String.Empty
         Public Property Email As String = String.Empty
+        Public Property IsTaxIdSsn As Boolean
+        Public Property BusinessEntityId As Integer
 
         Public Sub New()
         End Sub

@@ -265,4 +265,75 @@ Public Class Forms7Tests
                  End Sub, answers:={"OK"})
     End Sub
 
+    ' ---- W-2G ----
+
+    <Fact>
+    Public Sub W2GIsEnteredWithItsStateSavedAndReopened()
+        WithHost(Sub()
+                     Dim f = AddPayer("Lucky Casino")
+                     AddRecipient(f, "Baker")
+                     Db.UpdateDetails("INSERT INTO FilerStateId (FilerId, StateCode, StateId) VALUES (@f, 'NV', 'NV-77');", BaseVm.Params("@f", f))
+                 End Sub,
+                 Sub(host, watcher)
+                     Dim dl = Open(host.mnuW2g)
+                     Dim uc = dl.IrsFormW2GUc1
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Assert.Equal("123-45-6789", uc.txtWindowTaxId.Text)
+                     Type(uc.txtAmtReportWinnings, "1500")
+                     Type(uc.txtAmtFederalTax, "360")
+                     uc.dptDateWon.Text = "03/15/2023"
+                     uc.cboWagerType.SelectedValue = W2GBox3CodesEnum.SlotMachines
+                     uc.txtStateName.Text = "nv"
+                     Raise(uc.txtStateName, "OnKeyUp", New KeyEventArgs(Keys.V))
+                     Raise(uc.txtStateName, "OnLeave")
+                     Assert.Equal({"NV", "NV-77"}, {uc.txtStateName.Text, uc.txtStateId.Text})
+                     Type(uc.txtStateWinnings, "1500")
+                     dl.btnSave.PerformClick()
+                     UiThread.Pump(200)
+                     Dim row = Rows("IrsFormDataW2g").Single()
+                     Assert.Equal({"1500", "360", "7", "NV", "NV-77"}, {CDec(row("AmtReportWinnings")).ToString("0"), CDec(row("AmtFederalTax")).ToString("0"), row("WagerType").ToString(), row("StateName").ToString(), row("StateId1").ToString()})
+                     uc.txtAmtReportWinnings.Text = ""
+                     ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+                     Assert.Equal({"1,500.00", "03/15/2023", "Slot machines"}, {uc.txtAmtReportWinnings.Text, uc.dptDateWon.Text, uc.cboWagerType.Text})
+                 End Sub, answers:={"No", "OK"})
+    End Sub
+
+    <Fact>
+    Public Sub W2GVoidDeletesAFormAndAPrintedOneIsCorrectedInstead()
+        WithHost(Sub()
+                     Dim f = AddPayer("Lucky Casino")
+                     For Each r In {(1, 0), (2, 1)}
+                         Db.UpdateDetails("INSERT INTO IrsFormDataW2g (RecipientId, FilerId, ClientId, AmtReportWinnings, WagerType, IsPrinted, IsFinished) VALUES (@r, @f, @c, 900, '1', @p, 1);",
+                                          BaseVm.Params("@r", AddRecipient(f, "R" & r.Item1), "@f", f, "@c", r.Item1, "@p", r.Item2))
+                     Next
+                 End Sub,
+                 Sub(host, watcher)
+                     Dim dl = Open(host.mnuW2g)
+                     Dim uc = dl.IrsFormW2GUc1
+                     Dim asked As New List(Of String)
+                     MyMsg.AutoAnswer = Function(prompt, title)
+                                            asked.Add(prompt)
+                                            Return If(prompt = BaseIrsFormVm.VoidRegularForm, MsgBoxResult.No, MsgBoxResult.Yes)
+                                        End Function
+                     Try
+                         ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+                         uc.chkIsVoid.Checked = True
+                         Assert.Equal({"2"}, Rows("IrsFormDataW2g").Select(Function(r) r("ClientId").ToString()))
+                         ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+                         uc.chkIsVoid.Checked = True
+                     Finally
+                         MyMsg.AutoAnswer = Nothing
+                     End Try
+                     Assert.Equal({BaseIrsFormVm.VoidRegularForm, BaseIrsFormVm.VoidPrintedForm}, asked)
+                     Assert.True(uc.chkIsCorrected.Checked)
+                     Assert.Contains(watcher.Seen, Function(s) s.StartsWith("Corrected Form"))
+                     Assert.Equal("", uc.txtAmtReportWinnings.Text)
+                     Type(uc.txtAmtReportWinnings, "800")
+                     dl.btnSave.PerformClick()
+                     UiThread.Pump(200)
+                     Dim row = Rows("IrsFormDataW2g").Single()
+                     Assert.Equal({"800", "True"}, {CDec(row("AmtReportWinnings")).ToString("0"), CBool(row("IsCorrected")).ToString()})
+                 End Sub, answers:={"OK", "Close"})
+    End Sub
+
 End Class
