@@ -27,6 +27,7 @@ Partial Public Class DataList
     Public WithEvents IrsFormw3Uc1 As IrsFormw3Uc
     Public WithEvents IrsForm1096Uc1 As IrsForm1096Uc
     Public WithEvents IrsFormW2GUc1 As IrsFormW2GUc
+    Public WithEvents IrsForm1094Cuc1 As IrsForm1094Cuc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -67,6 +68,9 @@ Partial Public Class DataList
             Case IrsFormType.Form1099_GW2g
                 IrsFormW2GUc1 = New IrsFormW2GUc With {.Name = "IrsFormW2GUc1"}
                 Return IrsFormW2GUc1
+            Case IrsFormType.Form1096_94C
+                IrsForm1094Cuc1 = New IrsForm1094Cuc With {.Name = "IrsForm1094Cuc1"}
+                Return IrsForm1094Cuc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select
@@ -79,7 +83,7 @@ Partial Public Class DataList
     ''' </summary>
     Private ReadOnly Property IsPayerForm As Boolean
         Get
-            Return SelectedIrsForm = IrsFormType.Form1096_Gw2 OrElse SelectedIrsForm = IrsFormType.Form1096_Misc
+            Return SelectedIrsForm = IrsFormType.Form1096_Gw2 OrElse SelectedIrsForm = IrsFormType.Form1096_Misc OrElse SelectedIrsForm = IrsFormType.Form1096_94C
         End Get
     End Property
 
@@ -125,7 +129,7 @@ Partial Public Class DataList
             Else
                 Dim filerId = SelectedFiler.Id
                 Dim filing = cbGetEfile.SelectedIndex
-                If SelectedIrsForm = IrsFormType.Form1096_Misc Then
+                If SelectedIrsForm <> IrsFormType.Form1096_Gw2 Then
                     _formUc.SetViewModel(filerId)
                 Else
                     _formUc.SetViewModel(filerId, filing)
@@ -224,7 +228,7 @@ Partial Public Class DataList
 
     Private Sub cbGetEfile_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbGetEfile.SelectedIndexChanged
         If _loading Then Return
-        If SelectedIrsForm = IrsFormType.Form1096_Misc Then Return
+        If SelectedIrsForm <> IrsFormType.Form1096_Gw2 AndAlso IsPayerForm Then Return
         If IsPayerForm Then
             If ConfirmLeave() Then ShowPayer()
         Else

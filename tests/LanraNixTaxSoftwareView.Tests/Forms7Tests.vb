@@ -336,4 +336,87 @@ Public Class Forms7Tests
                  End Sub, answers:={"OK", "Close"})
     End Sub
 
+    ' ---- 1094-C (ACA edition) ----
+
+    Private Shared Function Open1094C(host As MdiHost) As IrsForm1094Cuc
+        Return Open(host.mnu1094C).IrsForm1094Cuc1
+    End Function
+
+    Private Shared Sub Click(c As Control)
+        Raise(c, "OnClick")
+    End Sub
+
+    <Fact>
+    Public Sub Form1094CIsSavedAndReloadedWithTheCountOfItsFinished1095CForms()
+        WithHost(Sub()
+                     Dim f = AddPayer("Acme Co")
+                     For Each finished In {1, 1, 0}
+                         Db.UpdateDetails("INSERT INTO IrsFormData1095C (RecipientId, FilerId, ClientId, IsFinished) VALUES (@r, @f, @r, @d);",
+                                          BaseVm.Params("@r", AddRecipient(f, "E"), "@f", f, "@d", finished))
+                     Next
+                 End Sub,
+                 Sub(host, watcher)
+                     Dim uc = Open1094C(host)
+                     Assert.Equal({"Acme Co ", "2"}, {uc.FName.Text, uc.TotalFormCount.Text})
+                     uc.FContactFirstName.Text = "Pat"
+                     uc.FContactLastName.Text = "Lee"
+                     uc.PPhone.Text = "(555) 123-4567"
+                     Click(uc.IsAuthoritative)
+                     uc.TotalALE.Text = "2"
+                     Click(uc.IsALEYes)
+                     uc.AllEssentialOfferYes.Checked = True
+                     uc.AllALEmemberCount.Text = "40"
+                     Click(uc.JanAggregatedGroup)
+                     uc.Name36.Text = "Sister Co"
+                     uc.EIN36.Text = "987654321"
+                     Dim dl = DirectCast(uc.ParentForm, DataList)
+                     dl.btnSave.PerformClick()
+                     UiThread.Pump(200)
+                     Dim row = Rows("IrsFormData1094C").Single()
+                     Assert.Equal({"Pat", "True", "True", "40", "True", "Sister Co"}, {row("FilerContactFirstName").ToString(), row("IsAuthoritative").ToString(), row("IsMemberALEgroup").ToString(),
+                                                                                  row("P3AllMonthsALEmemberCount").ToString(), row("P3JanAggregatedGroup").ToString(), row("P4L36Name").ToString()})
+                     dl.Close()
+                     uc = Open1094C(host)
+                     Assert.Equal({"Pat", "Lee", "(555) 123-4567", "2", "40", "Sister Co", "987654321"}, {uc.FContactFirstName.Text, uc.FContactLastName.Text, uc.PPhone.Text, uc.TotalALE.Text, uc.AllALEmemberCount.Text, uc.Name36.Text, uc.EIN36.Text})
+                     Assert.True(uc.IsAuthoritative.Checked AndAlso uc.IsALEYes.Checked AndAlso uc.AllEssentialOfferYes.Checked AndAlso uc.JanAggregatedGroup.Checked)
+                     Assert.True(uc.Name36.Enabled AndAlso uc.TotalALE.Enabled)
+                     Assert.False(uc.Changes())
+                 End Sub, edition:=3)
+    End Sub
+
+    <Fact>
+    Public Sub Form1094CBoxesTakeDigitsMonthsExcludeAll12AndIsAuthoritativeOpensTheParts()
+        WithHost(Sub() AddPayer("Acme Co"),
+                 Sub(host, watcher)
+                     Dim uc = Open1094C(host)
+                     Dim refused = Function(box As Control, key As Char)
+                                       Dim e = New KeyPressEventArgs(key)
+                                       Raise(box, "OnKeyPress", e)
+                                       Return e.Handled
+                                   End Function
+                     Assert.Equal({False, True, False, True, True}, {refused(uc.EIN36, "5"c), refused(uc.EIN36, "x"c), refused(uc.EIN65, "-"c), refused(uc.AllSection4980hCount, "-"c), refused(uc.PPhone, "a"c)})
+
+                     Assert.False(uc.TotalALE.Enabled OrElse uc.AllALEmemberCount.Enabled OrElse uc.Name36.Enabled)
+                     Click(uc.IsAuthoritative)
+                     Assert.True(uc.TotalALE.Enabled AndAlso uc.AllALEmemberCount.Enabled AndAlso uc.DecEssentialOfferNo.Enabled)
+                     Assert.False(uc.JanAggregatedGroup.Enabled OrElse uc.Name36.Enabled OrElse uc.IsReserved.Enabled)
+                     Click(uc.IsALEYes)
+                     Assert.True(uc.JanAggregatedGroup.Enabled AndAlso uc.Name65.Enabled)
+
+                     Click(uc.AllAggregatedGroup)
+                     Click(uc.JanAggregatedGroup)
+                     Assert.False(uc.AllAggregatedGroup.Checked)
+                     Click(uc.MarAggregatedGroup)
+                     Click(uc.AllAggregatedGroup)
+                     Assert.False(uc.JanAggregatedGroup.Checked OrElse uc.MarAggregatedGroup.Checked)
+
+                     Click(uc.IsALENo)
+                     Assert.False(uc.IsALEYes.Checked OrElse uc.AllAggregatedGroup.Checked OrElse uc.Name36.Enabled)
+                     uc.TotalALE.Text = "5"
+                     Click(uc.IsAuthoritative)
+                     Assert.False(uc.TotalALE.Enabled)
+                     Assert.Equal("", uc.TotalALE.Text)
+                 End Sub, edition:=3)
+    End Sub
+
 End Class
