@@ -29,6 +29,12 @@ Partial Public Class DataList
     Public WithEvents IrsForm5498Uc1 As IrsForm5498Uc
     Public WithEvents IrsForm1099PatrUc1 As IrsForm1099PatrUc
 
+    Public WithEvents UcIrsFormW2 As IrsFormw2Uc
+    Public WithEvents IrsFormw3Uc1 As IrsFormw3Uc
+    Public WithEvents IrsForm1096Uc1 As IrsForm1096Uc
+    Public WithEvents IrsFormW2GUc1 As IrsFormW2GUc
+    Public WithEvents IrsForm1094Cuc1 As IrsForm1094Cuc
+
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
         _host = currentMdiHostVm
@@ -46,6 +52,10 @@ Partial Public Class DataList
         lstFilers.DisplayMember = "EntityName1"
         lstFilers.DataSource = _host.Filers
         _loading = False
+        For Each c As Control In {dgvRecipFormsNotReadyForFiling, dgvRecipFormsReadyForFiling, lblEmployees, lbReadyToFile}
+            ' The 1096 lists the ready forms of the type it summarizes.
+            c.Visible = Not IsPayerForm OrElse (SelectedIrsForm = IrsFormType.Form1096_Misc AndAlso (c Is dgvRecipFormsReadyForFiling OrElse c Is lbReadyToFile))
+        Next
         ShowPayer()
     End Sub
 
@@ -70,10 +80,37 @@ Partial Public Class DataList
             Case IrsFormType.Form1099_Patr
                 IrsForm1099PatrUc1 = New IrsForm1099PatrUc With {.Name = "IrsForm1099PatrUc1"}
                 Return IrsForm1099PatrUc1
+
+            Case IrsFormType.FormW2
+                UcIrsFormW2 = New IrsFormw2Uc With {.Name = "UcIrsFormW2"}
+                Return UcIrsFormW2
+            Case IrsFormType.Form1096_Gw2
+                IrsFormw3Uc1 = New IrsFormw3Uc With {.Name = "IrsFormw3Uc1"}
+                Return IrsFormw3Uc1
+            Case IrsFormType.Form1096_Misc
+                IrsForm1096Uc1 = New IrsForm1096Uc With {.Name = "IrsForm1096Uc1"}
+                Return IrsForm1096Uc1
+            Case IrsFormType.Form1099_GW2g
+                IrsFormW2GUc1 = New IrsFormW2GUc With {.Name = "IrsFormW2GUc1"}
+                Return IrsFormW2GUc1
+            Case IrsFormType.Form1096_94C
+                IrsForm1094Cuc1 = New IrsForm1094Cuc With {.Name = "IrsForm1094Cuc1"}
+                Return IrsForm1094Cuc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select
     End Function
+
+    ''' <summary>
+    ''' A payer-level form (W-3, 1096): the screen shows the chosen payer's form, with SetViewModel(filerId,
+    ''' paper/e-file choice: 0 all, 1 paper, 2 e-file) for W-3 and SetViewModel(filerId) for 1096, and
+    ''' no recipient lists (the 1096 fills the ready list with the forms it totals).
+    ''' </summary>
+    Private ReadOnly Property IsPayerForm As Boolean
+        Get
+            Return SelectedIrsForm = IrsFormType.Form1096_Gw2 OrElse SelectedIrsForm = IrsFormType.Form1096_Misc OrElse SelectedIrsForm = IrsFormType.Form1096_94C
+        End Get
+    End Property
 
     Public ReadOnly Property SelectedFiler As FilerVm
         Get
@@ -83,6 +120,7 @@ Partial Public Class DataList
 
     ''' <summary>Refills both grids for the chosen payer and the paper/e-file choice.</summary>
     Public Sub CollectingRecipients()
+        If IsPayerForm Then Return
         _loading = True
         Try
             Dim filer = SelectedFiler
@@ -102,6 +140,21 @@ Partial Public Class DataList
         _filerIndex = lstFilers.SelectedIndex
         CollectingRecipients()
         btnSave.Enabled = False
+        If IsPayerForm Then
+            If SelectedFiler Is Nothing Then
+                _formUc.ResetWithoutRecipient()
+            Else
+                Dim filerId = SelectedFiler.Id
+                Dim filing = cbGetEfile.SelectedIndex
+                If SelectedIrsForm <> IrsFormType.Form1096_Gw2 Then
+                    _formUc.SetViewModel(filerId)
+                Else
+                    _formUc.SetViewModel(filerId, filing)
+                End If
+                btnSave.Enabled = True
+            End If
+            Return
+        End If
         If SelectedFiler IsNot Nothing AndAlso dgvRecipFormsNotReadyForFiling.Rows.Count = 0 AndAlso dgvRecipFormsReadyForFiling.Rows.Count = 0 Then
             Dim filerId = SelectedFiler.Id
             _formUc.SetNewViewModelByBtn(filerId)
@@ -140,6 +193,10 @@ Partial Public Class DataList
             End Using
             Return False
         End If
+        If IsPayerForm Then
+            ShowPayer()
+            Return True
+        End If
         Dim recipientId As Integer = _formUc.Vm.RecipientId
         Dim trans As String = _formUc.Vm.TransId
         Dim filerId = SelectedFiler.Id
@@ -176,7 +233,7 @@ Partial Public Class DataList
     End Sub
 
     Private Sub dgvRecipFormsReadyForFiling_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRecipFormsReadyForFiling.CellClick
-        If e.RowIndex < 0 Then Return
+        If e.RowIndex < 0 OrElse IsPayerForm Then Return
         Dim recipientId = CInt(dgvRecipFormsReadyForFiling(0, e.RowIndex).Value)
         Dim trans = dgvRecipFormsReadyForFiling("ClientId", e.RowIndex).Value.ToString()
         If Not ConfirmLeave() Then Return
@@ -198,7 +255,13 @@ Partial Public Class DataList
     End Sub
 
     Private Sub cbGetEfile_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbGetEfile.SelectedIndexChanged
-        If Not _loading Then CollectingRecipients()
+        If _loading Then Return
+        If SelectedIrsForm <> IrsFormType.Form1096_Gw2 AndAlso IsPayerForm Then Return
+        If IsPayerForm Then
+            If ConfirmLeave() Then ShowPayer()
+        Else
+            CollectingRecipients()
+        End If
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
