@@ -23,6 +23,8 @@ Partial Public Class DataList
     Public Property IsDeleted As Boolean
 
     Public WithEvents IrsForm1099IntUc1 As IrsForm1099IntUc
+    Public WithEvents IrsForm1099NecUc1 As IrsForm1099NecUc
+    Public WithEvents IrsForm1099MiscUc1 As IrsForm1099MiscUc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -47,6 +49,12 @@ Partial Public Class DataList
             Case IrsFormType.Form1099_Int
                 IrsForm1099IntUc1 = New IrsForm1099IntUc With {.Name = "IrsForm1099IntUc1"}
                 Return IrsForm1099IntUc1
+            Case IrsFormType.Form1099_Nec
+                IrsForm1099NecUc1 = New IrsForm1099NecUc With {.Name = "IrsForm1099NecUc1"}
+                Return IrsForm1099NecUc1
+            Case IrsFormType.Form1099_Misc
+                IrsForm1099MiscUc1 = New IrsForm1099MiscUc With {.Name = "IrsForm1099MiscUc1"}
+                Return IrsForm1099MiscUc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select

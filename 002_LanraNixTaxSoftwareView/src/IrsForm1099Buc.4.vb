@@ -109,10 +109,9 @@ Partial Public Class IrsForm1099Buc
    ''' </summary>
 
    Private Sub lbInstruction_Click(sender As System.Object, e As System.EventArgs) Handles lblInstruction.Click
-      ' Opens the instruction file with its associated program. The path is the application
-      ' folder, then StrFolder, then F1099BInstruction. Process.Start throws if the file cannot be
-      ' opened.
-      Process.Start(My.Application.Info.DirectoryPath & "\" & Me.Vm.StrFolder & "\" & Me.Vm.F1099BInstruction)
+      ' Opens the instruction file with the desktop's PDF viewer. The path is the application
+      ' folder, then StrFolder, then F1099BInstruction.
+      Me.Vm.OpenInstruction(Me.Vm.F1099BInstruction)
       Me.Cursor = Cursors.Default
    End Sub
 

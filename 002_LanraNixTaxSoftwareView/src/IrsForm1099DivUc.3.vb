@@ -281,9 +281,8 @@ Partial Public Class IrsForm1099DivUc
     ''' Handle the clicks of instruction link.
     ''' </summary>
     Private Sub lbInstruction_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblInstruction.Click
-        ' The instruction file opens with whatever program Windows associates with it.
-        ' Process.Start throws if the file is missing.
-        Process.Start(My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.F1099DivInstruction)
+        ' The instruction file opens with the desktop's PDF viewer.
+        Vm.OpenInstruction(Vm.F1099DivInstruction)
         ' The cursor is set back to the default after the launch call returns.
         Cursor = Cursors.Default
     End Sub

@@ -265,9 +265,9 @@ Partial Public Class IrsForm1099GUc
 
 
     Private Sub lbInstruction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblInstruction.Click
-        ' Opens the instructions file with the program Windows associates with it. The path is
-        ' built as the application folder, then StrFolder, then F1099GInstruction.
-        Process.Start(My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.F1099GInstruction)
+        ' Opens the instructions file with the desktop's PDF viewer. The path is built as the
+        ' application folder, then StrFolder, then F1099GInstruction.
+        Vm.OpenInstruction(Vm.F1099GInstruction)
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 

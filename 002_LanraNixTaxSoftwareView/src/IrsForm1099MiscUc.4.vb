@@ -113,9 +113,8 @@ Partial Public Class IrsForm1099MiscUc
 
     Private Sub lblInstruction_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles lblInstruction.Click
         ' The path is the application directory, then Vm.StrFolder, then the instruction file
-        ' name. Process.Start opens it with the associated program and throws if the file cannot
-        ' be opened.
-        Process.Start ( My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.F1099MiscInstruction)
+        ' name. It opens with the desktop's PDF viewer.
+        Vm.OpenInstruction(Vm.F1099MiscInstruction)
         ' The cursor is set back to the default after the launch call returns.
         Me.Cursor = Cursors.Default
     End Sub

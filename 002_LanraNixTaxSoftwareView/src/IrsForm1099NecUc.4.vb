@@ -77,9 +77,9 @@ Partial Public Class IrsForm1099NecUc
     End Sub
 
     Private Sub lblInstruction_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblInstruction.Click
-        ' The instruction file opens with its associated program; its path is relative to the
-        ' application folder.
-        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\" & Vm.StrFolder & "\" & Vm.F1099MiscInstruction)
+        ' The instruction file, under the application folder in Vm.StrFolder, opens with the
+        ' desktop's PDF viewer.
+        Vm.OpenInstruction(Vm.F1099MiscInstruction)
         Me.Cursor = Cursors.Default
     End Sub
 

@@ -1,7 +1,7 @@
 Namespace ViewModel
 
     ''' <summary>The rules for payer and recipient entries. Filled by the payers and recipients issue.</summary>
-    Public Class FilerAndRecipientValidator
+    Partial Public Class FilerAndRecipientValidator
 
         Public Function EmailValid(email As String) As Dictionary(Of String, String)
             Throw New NotImplementedException()

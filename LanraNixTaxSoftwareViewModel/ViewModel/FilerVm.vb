@@ -50,6 +50,7 @@ Namespace ViewModel
         Public Property PersonNameMiddle As String = String.Empty
         Public Property PersonNameLast As String = String.Empty
         Public Property PersonNameSuffix As String = String.Empty
+        Public Property IsTaxIdSsn As Boolean
 
         Public Sub New()
         End Sub

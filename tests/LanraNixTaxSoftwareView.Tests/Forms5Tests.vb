@@ -1,0 +1,156 @@
+Imports System.Reflection
+Imports LanraNix.TaxSoftware.ViewModel
+Imports LanraNix.Utilities
+
+''' <summary>Forms 1099-NEC, MISC, DIV, G and B through the Tax Forms menu, DataList and their screens.</summary>
+Public Class Forms5Tests
+
+    Private Shared ReadOnly Db As New BaseVm()
+    Private Shared _host As MdiHost
+
+    ''' <summary>A payer with one recipient, Baker; returns the recipient's id.</summary>
+    Private Shared Function Seed() As Integer
+        Dim filerId = CInt(Db.GetValue("INSERT INTO BusinessEntity (EntityName1, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode, IsTaxIdSSN)
+            VALUES ('Acme Bank', @t, '1 Main St', 'Austin', 'TX', 'US', '78701', 0); INSERT INTO Filer (FilerEntityId) VALUES (last_insert_rowid()); SELECT last_insert_rowid();",
+            BaseVm.Params("@t", DataEncryption.Encrypt("12-3456789"))))
+        Return CInt(Db.GetValue("INSERT INTO BusinessEntity (PersNameFirst, PersNameLast, TaxId, AddressStreetLine1, AddressCity, AddressStateOrProvince, AddressCountryCode, AddressPostalCode, IsTaxIdSSN)
+            VALUES ('Ann', 'Baker', @t, '2 Oak Ave', 'Dallas', 'TX', 'US', '75201', 1); INSERT INTO Recipient (RecipientEntityId, FilerId) VALUES (last_insert_rowid(), @f); SELECT last_insert_rowid();",
+            BaseVm.Params("@t", DataEncryption.Encrypt("123-45-6789"), "@f", filerId)))
+    End Function
+
+    ''' <summary>A new database with Seed, the program started and the form opened from its menu item, then body.</summary>
+    Private Shared Sub WithForm(menu As Func(Of MdiHost, ToolStripMenuItem), body As Action(Of DataList, DialogWatcher), ParamArray answers As String())
+        UiThread.Run(Sub()
+                         TestHost.EnsureServices()
+                         TestHost.NewDatabase(edition:=1)
+                         Seed()
+                         Using watcher As New DialogWatcher(If(answers.Length > 0, answers, {"Cancel", "OK", "No", "Continue"}))
+                             _host = Global.LanraNix.TaxSoftware.View.My.MyProject.Forms.MdiHost
+                             _host.Show()
+                             UiThread.Pump(500)
+                             menu(_host).PerformClick()
+                             UiThread.Pump(300)
+                             body(_host.MdiChildren.OfType(Of DataList)().Single(), watcher)
+                             _host.CurrMdiHostVm.BInitial = False
+                             _host.Dispose()
+                         End Using
+                     End Sub)
+    End Sub
+
+    Private Shared Sub Raise(c As Control, method As String, Optional e As EventArgs = Nothing)
+        e = If(e, EventArgs.Empty)
+        c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+        UiThread.Pump(100)
+    End Sub
+
+    Private Shared Sub ClickRow(grid As DataGridView, row As Integer)
+        grid.GetType().GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        UiThread.Pump(300)
+    End Sub
+
+    Private Shared Function Rows(table As String) As DataRow()
+        Return Db.GetDetails($"SELECT * FROM {table};").Rows.Cast(Of DataRow)().ToArray()
+    End Function
+
+    ''' <summary>
+    ''' The jobs every form shares: a bad amount is refused with its message, a good form is saved
+    ''' and reopened from the ready grid, corrected, and voided (deleted) at last.
+    ''' </summary>
+    Private Shared Sub EnterSaveReopenCorrectVoid(dl As DataList, watcher As DialogWatcher, table As String, column As String,
+                                                   box As Func(Of TextBox), isCorrected As Func(Of CheckBox), isVoid As Func(Of CheckBox), refusal As String)
+        ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+        Dim listed As New List(Of String)
+        watcher.OnDialog = Sub(f)
+                               If TypeOf f Is MessagePresenter Then listed.AddRange(CType(f, MessagePresenter).lstMessages.Items.Cast(Of String)())
+                               f.BeginInvoke(New Action(AddressOf f.Close))
+                           End Sub
+        box().Text = "12.345"
+        dl.btnSave.PerformClick()
+        Assert.Equal({refusal}, listed)
+        Assert.Empty(Rows(table))
+        watcher.OnDialog = Nothing
+        box().Text = "1234.5"
+        dl.btnSave.PerformClick()
+        Assert.Equal(1234.5D, Rows(table).Single()(column))
+        Assert.Equal(1, dl.dgvRecipFormsReadyForFiling.Rows.Count)
+        ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+        Assert.Equal("1,234.50", box().Text)
+        Raise(isCorrected(), "OnClick")
+        Assert.Contains(watcher.Seen, Function(s) s.StartsWith("Corrected Form"))
+        box().Text = "1000"
+        dl.btnSave.PerformClick()
+        Assert.True(CBool(Rows(table).Single()("IsCorrected")))
+        Assert.Equal(1000D, Rows(table).Single()(column))
+        Db.UpdateDetails($"UPDATE {table} SET IsCorrected = 0;")
+        ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+        MyMsg.AutoAnswer = Function(prompt, title) MsgBoxResult.No
+        Try
+            isVoid().Checked = True
+        Finally
+            MyMsg.AutoAnswer = Nothing
+        End Try
+        Assert.Empty(Rows(table))
+        Assert.Equal(1, dl.dgvRecipFormsNotReadyForFiling.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Nec_EnterSaveReopenCorrectAndVoid()
+        WithForm(Function(h) h.mnu1099nec,
+                 Sub(dl, watcher) EnterSaveReopenCorrectVoid(dl, watcher, "IrsFormData1099Nec", "AmtNonECompensation",
+                     Function() dl.IrsForm1099NecUc1.txtNonEmployeeCompensation, Function() dl.IrsForm1099NecUc1.chkIsCorrected,
+                     Function() dl.IrsForm1099NecUc1.chkIsVoid, "Box 1: enter an amount from 0 to 9,999,999,999.99."), "OK")
+    End Sub
+
+    <Fact>
+    Public Sub Nec_DirectStateFilingOnlyForAStateThatTakesItAndNeverOnACorrection()
+        WithForm(Function(h) h.mnu1099nec,
+                 Sub(dl, watcher)
+                     Dim uc = dl.IrsForm1099NecUc1
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Dim enabledFor = Function(code As String)
+                                          uc.txtStateCode1.Text = code
+                                          Raise(uc.txtStateCode1, "OnKeyUp", New KeyEventArgs(Keys.X))
+                                          Return uc.chkStateFiling1.Enabled
+                                      End Function
+                     Assert.True(enabledFor("or"))
+                     Assert.False(enabledFor("TX"))
+                     Assert.False(enabledFor("DE"))
+                     Assert.True(enabledFor("WI"))
+                     Raise(uc.chkIsCorrected, "OnClick")
+                     Assert.False(uc.chkStateFiling1.Enabled)
+                 End Sub, "OK")
+    End Sub
+
+    <Fact>
+    Public Sub Misc_EnterSaveReopenCorrectAndVoid()
+        WithForm(Function(h) h.mnu1099misc,
+                 Sub(dl, watcher) EnterSaveReopenCorrectVoid(dl, watcher, "IrsFormData1099Misc", "AmtRent",
+                     Function() dl.IrsForm1099MiscUc1.txtRents, Function() dl.IrsForm1099MiscUc1.chkIsCorrected,
+                     Function() dl.IrsForm1099MiscUc1.chkIsVoid, "Box 1: enter an amount from 0 to 9,999,999,999.99."), "OK")
+    End Sub
+
+    <Fact>
+    Public Sub Misc_StateIdComesFromThePayersListAndDirectFilingIsStored()
+        WithForm(Function(h) h.mnu1099misc,
+                 Sub(dl, watcher)
+                     Db.UpdateDetails("INSERT INTO FilerStateId (FilerId, StateCode, StateId) SELECT Id, 'OR', '1234567-8' FROM Filer;")
+                     Dim uc = dl.IrsForm1099MiscUc1
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     uc.txtStateCode1.Text = "OR"
+                     Raise(uc.txtStateCode1, "OnKeyUp", New KeyEventArgs(Keys.R))
+                     Assert.Equal("1234567-8", uc.txtStateId1.Text)
+                     Assert.True(uc.chkStateFiling1.Enabled)
+                     uc.chkStateFiling1.Checked = True
+                     uc.txtStateIncome1.Text = "500"
+                     dl.btnSave.PerformClick()
+                     Dim row = Rows("IrsFormData1099Misc").Single()
+                     Assert.Equal({"OR", "1234567-8", "True"}, {row("StateCode01"), row("PayerStateCode01"), CBool(row("IsStateFiling1")).ToString()})
+                     ' A second state warns nothing here, but an unknown one opens the State ID form.
+                     uc.txtStateCode2.Text = "NY"
+                     Raise(uc.txtStateCode2, "OnLeave")
+                     Assert.Contains(watcher.Seen, Function(s) s.StartsWith("State ID List:"))
+                     Assert.Equal("", uc.txtStateCode2.Text)
+                 End Sub, "OK", "Close")
+    End Sub
+
+End Class
