@@ -25,6 +25,7 @@ Partial Public Class DataList
     Public WithEvents IrsForm1099IntUc1 As IrsForm1099IntUc
     Public WithEvents IrsForm1099NecUc1 As IrsForm1099NecUc
     Public WithEvents IrsForm1099MiscUc1 As IrsForm1099MiscUc
+    Public WithEvents IrsForm1099DivUc1 As IrsForm1099DivUc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -55,6 +56,9 @@ Partial Public Class DataList
             Case IrsFormType.Form1099_Misc
                 IrsForm1099MiscUc1 = New IrsForm1099MiscUc With {.Name = "IrsForm1099MiscUc1"}
                 Return IrsForm1099MiscUc1
+            Case IrsFormType.Form1099_Div
+                IrsForm1099DivUc1 = New IrsForm1099DivUc With {.Name = "IrsForm1099DivUc1"}
+                Return IrsForm1099DivUc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select

@@ -153,4 +153,95 @@ Public Class Forms5Tests
                  End Sub, "OK", "Close")
     End Sub
 
+    <Fact>
+    Public Sub Div_EnterSaveReopenCorrectAndVoid()
+        WithForm(Function(h) h.mnu1099Div,
+                 Sub(dl, watcher) EnterSaveReopenCorrectVoid(dl, watcher, "IrsFormData1099Div", "AmtTotalDividends",
+                     Function() dl.IrsForm1099DivUc1.txtAmtTotalDividends, Function() dl.IrsForm1099DivUc1.chkIsCorrected,
+                     Function() dl.IrsForm1099DivUc1.chkIsVoid, "Box 1a: enter an amount from 0 to 9,999,999,999.99."), "OK")
+    End Sub
+
+    <Fact>
+    Public Sub Div_Section897BoxesAreStoredAndRefusedAboveTheirTotals()
+        WithForm(Function(h) h.mnu1099Div,
+                 Sub(dl, watcher)
+                     Dim uc = dl.IrsForm1099DivUc1
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Dim listed As New List(Of String)
+                     watcher.OnDialog = Sub(f)
+                                            If TypeOf f Is MessagePresenter Then listed.AddRange(CType(f, MessagePresenter).lstMessages.Items.Cast(Of String)())
+                                            f.BeginInvoke(New Action(AddressOf f.Close))
+                                        End Sub
+                     uc.txtAmtTotalDividends.Text = "100"
+                     uc.txt897Ordinary.Text = "150"
+                     uc.txtAmtTotalCapital.Text = "50"
+                     uc.txt897Capital.Text = "20"
+                     dl.btnSave.PerformClick()
+                     Assert.Equal({"Box 2e is part of box 1a and cannot be more than it."}, listed)
+                     uc.txt897Ordinary.Text = "40"
+                     dl.btnSave.PerformClick()
+                     Dim row = Rows("IrsFormData1099Div").Single()
+                     Assert.Equal({40D, 20D}, {row("AmtSec897Ordinary"), row("AmtSec897Capital")})
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Div_KeyFiltersStateBoxesSecondStateWarningAndChangeTracking()
+        WithForm(Function(h) h.mnu1099Div,
+                 Sub(dl, watcher)
+                     Db.UpdateDetails("INSERT INTO FilerStateId (FilerId, StateCode, StateId) SELECT Id, 'TX', '12345678901' FROM Filer;")
+                     Dim uc = dl.IrsForm1099DivUc1
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Dim refused = Function(box As Control, c As Char)
+                                       Dim key As New KeyPressEventArgs(c)
+                                       Raise(box, "OnKeyPress", key)
+                                       Return key.Handled
+                                   End Function
+                     Assert.Equal({True, False, False}, {refused(uc.txt897Capital, "a"c), refused(uc.txtAmtSec1250Gain, "7"c), refused(uc.txtAmtCollectibles, "."c)})
+                     Assert.Equal({True, False}, {refused(uc.txtCountryPossession, "1"c), refused(uc.txtCountryPossession, "F"c)})
+                     Assert.False(uc.Changes())
+                     uc.txtAmtTotalCapital.Text = "1234.5"
+                     Raise(uc.txtAmtTotalCapital, "OnLeave")
+                     Assert.Equal("1,234.50", uc.txtAmtTotalCapital.Text)
+                     Assert.True(uc.Changes())
+                     uc.txtState1.Text = "tx"
+                     Raise(uc.txtState1, "OnKeyUp", New KeyEventArgs(Keys.X))
+                     Raise(uc.txtState1, "OnLeave")
+                     Assert.Equal({"TX", "12345678901"}, {uc.txtState1.Text, uc.txtStateIDNo1.Text})
+                     Raise(uc.txtState2, "OnEnter")
+                     Assert.Contains(watcher.Seen, Function(s) s.StartsWith("1099-DIV:"))
+                     uc.txtState2.Text = "TX"
+                     uc.txtStateIDNo2.Text = "999"
+                     Raise(uc.txtStateIDNo2, "OnLeave")
+                     Assert.Contains(watcher.Seen, Function(s) s.StartsWith("State ID:"))
+                 End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A click on a payer or recipient box opens the payer/recipient dialog (Filer with its FilerVm
+    ''' or RecipientVm), which the payers and recipients work delivers; until then they throw.
+    ''' </summary>
+    <Fact>
+    Public Sub Div_PayerAndRecipientBoxesOpenTheirDialog()
+        WithForm(Function(h) h.mnu1099Div,
+                 Sub(dl, watcher)
+                     Dim uc = dl.IrsForm1099DivUc1
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Dim opened = 0
+                     watcher.OnDialog = Sub(f)
+                                            If TypeOf f Is Filer Then opened += 1
+                                            f.BeginInvoke(New Action(AddressOf f.Close))
+                                        End Sub
+                     For Each box In {uc.txtFilerName, uc.txtTaxpayerNo, uc.txtFederalNum, uc.txtRecipientAddressLine1}
+                         Try
+                             Raise(box, "OnClick")
+                         Catch ex As TargetInvocationException When TypeOf ex.InnerException Is NotImplementedException
+                             Assert.Matches("\.(Filer|FilerVm|RecipientVm)\.\.ctor", ex.InnerException.StackTrace)
+                             opened += 1
+                         End Try
+                     Next
+                     Assert.Equal(4, opened)
+                 End Sub)
+    End Sub
+
 End Class

@@ -1853,4 +1853,9 @@ INSERT INTO lkupState (StateOrProvinceCode, Name) VALUES
     ('PR', 'Puerto Rico'),
     ('VI', 'U.S. Virgin Islands');
 
+-- Tax form screens: 1099-MISC, 1099-NEC, 1099-DIV, 1099-G, 1099-B
+-- 1099-DIV boxes 2e and 2f (section 897 ordinary dividends and capital gain).
+ALTER TABLE IrsFormData1099Div ADD COLUMN AmtSec897Ordinary DECIMAL(12,2);
+ALTER TABLE IrsFormData1099Div ADD COLUMN AmtSec897Capital DECIMAL(12,2);
+
 COMMIT;
