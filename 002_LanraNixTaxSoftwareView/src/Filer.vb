@@ -44,7 +44,7 @@ Public Class Filer
         Throw New NotImplementedException()
     End Sub
 
-    Public Function SaveData() As Object
+    Public Function SaveData() As List(Of KeyValuePair(Of String, String))
         Throw New NotImplementedException()
     End Function
 

@@ -138,7 +138,7 @@ Partial Public Class IrsForm1099GUc
             End If
             ' After the dialog, SaveData is called in "return" mode. An empty result list is the
             ' signal to reload the grid and show its first row.
-            Dim nullValue As List(Of Integer)
+            Dim nullValue As List(Of KeyValuePair(Of String, String))
             modFiler.CheckSave = "return"
             nullValue = modFiler.SaveData()
             If nullValue.Count = 0 Then
@@ -242,7 +242,7 @@ Partial Public Class IrsForm1099GUc
             Vm.CurrRecipientVm.ParentFilerVm.TaxId = DataEncryption.Decrypt(BaseIrsFormVm.DtFiler.Rows(0)("TaxId").ToString())
             Vm.CurrRecipientVm.ParentFilerVm.EntityName1 = BaseIrsFormVm.DtFiler.Rows(0)("EntityName1").ToString()
             Vm.CurrRecipientVm.ParentFilerVm.EntityName2 = BaseIrsFormVm.DtFiler.Rows(0)("EntityName2").ToString()
-            txtTaxpayerNo.Text = Vm.CurrRecipientVm.ParentFilerVm.TaxId
+            txtFederalNum.Text = Vm.CurrRecipientVm.ParentFilerVm.TaxId
             txtFilerName.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityName1 + " " + Vm.CurrRecipientVm.ParentFilerVm.EntityName2
             If Vm.CurrRecipientVm.ParentFilerVm.EntityAddress Is Nothing Then Vm.CurrRecipientVm.ParentFilerVm.EntityAddress = New AddressInfo
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.AddressLine1 = BaseIrsFormVm.DtFiler.Rows(0)("AddressStreetLine1").ToString()

@@ -57,7 +57,8 @@ Public Class Forms5Tests
     ''' and reopened from the ready grid, corrected, and voided (deleted) at last.
     ''' </summary>
     Private Shared Sub EnterSaveReopenCorrectVoid(dl As DataList, watcher As DialogWatcher, table As String, column As String,
-                                                   box As Func(Of TextBox), isCorrected As Func(Of CheckBox), isVoid As Func(Of CheckBox), refusal As String)
+                                                   box As Func(Of TextBox), isCorrected As Func(Of CheckBox), isVoid As Func(Of CheckBox), refusal As String,
+                                                   Optional correctMessage As Boolean = True)
         ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
         Dim listed As New List(Of String)
         watcher.OnDialog = Sub(f)
@@ -76,7 +77,7 @@ Public Class Forms5Tests
         ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
         Assert.Equal("1,234.50", box().Text)
         Raise(isCorrected(), "OnClick")
-        Assert.Contains(watcher.Seen, Function(s) s.StartsWith("Corrected Form"))
+        Assert.Equal(correctMessage, watcher.Seen.Any(Function(s) s.StartsWith("Corrected Form")))
         box().Text = "1000"
         dl.btnSave.PerformClick()
         Assert.True(CBool(Rows(table).Single()("IsCorrected")))
@@ -241,6 +242,37 @@ Public Class Forms5Tests
                          End Try
                      Next
                      Assert.Equal(4, opened)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub G_EnterSaveReopenCorrectAndVoid()
+        WithForm(Function(h) h.mnu1099G,
+                 Sub(dl, watcher) EnterSaveReopenCorrectVoid(dl, watcher, "IrsFormData1099G", "AmtUnemployment",
+                     Function() dl.IrsForm1099Guc1.txtAmtUnemployment, Function() dl.IrsForm1099Guc1.chkIsCorrected,
+                     Function() dl.IrsForm1099Guc1.chkIsVoid, "Box 1: enter an amount from 0 to 9,999,999,999.99.", correctMessage:=False), "OK")
+    End Sub
+
+    <Fact>
+    Public Sub G_StateRefundNeedsItsTaxYear()
+        WithForm(Function(h) h.mnu1099G,
+                 Sub(dl, watcher)
+                     Dim uc = dl.IrsForm1099Guc1
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Dim listed As New List(Of String)
+                     watcher.OnDialog = Sub(f)
+                                            If TypeOf f Is MessagePresenter Then listed.AddRange(CType(f, MessagePresenter).lstMessages.Items.Cast(Of String)())
+                                            f.BeginInvoke(New Action(AddressOf f.Close))
+                                        End Sub
+                     uc.txtAmtStateRefunds.Text = "300"
+                     dl.btnSave.PerformClick()
+                     uc.txtBox2TaxYear.Text = "23"
+                     dl.btnSave.PerformClick()
+                     Assert.Equal({"Box 3: enter the tax year of the box 2 refund.", "Box 3: enter the tax year of the refund as four digits."}, listed)
+                     uc.txtBox2TaxYear.Text = "2023"
+                     dl.btnSave.PerformClick()
+                     Assert.Equal("2023", Rows("IrsFormData1099G").Single()("Box2TaxYear"))
+                     Assert.Equal({"12-3456789", "123-45-6789"}, {uc.txtFederalNum.Text, uc.txtTaxpayerNo.Text})
                  End Sub)
     End Sub
 
