@@ -27,6 +27,7 @@ Partial Public Class DataList
     Public WithEvents IrsForm1099MiscUc1 As IrsForm1099MiscUc
     Public WithEvents IrsForm1099DivUc1 As IrsForm1099DivUc
     Public WithEvents IrsForm1099Guc1 As IrsForm1099GUc
+    Public WithEvents IrsForm1099Buc1 As IrsForm1099Buc
 
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
@@ -63,6 +64,9 @@ Partial Public Class DataList
             Case IrsFormType.Form1099_G
                 IrsForm1099Guc1 = New IrsForm1099GUc With {.Name = "IrsForm1099Guc1"}
                 Return IrsForm1099Guc1
+            Case IrsFormType.Form1099_B
+                IrsForm1099Buc1 = New IrsForm1099Buc With {.Name = "IrsForm1099Buc1"}
+                Return IrsForm1099Buc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select

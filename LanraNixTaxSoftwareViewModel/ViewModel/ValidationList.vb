@@ -27,6 +27,13 @@ Namespace ViewModel
             Return Decimal.TryParse(s, d) AndAlso d >= 0 AndAlso d < 10000000000D AndAlso Decimal.Round(d, 2) = d
         End Function
 
+        ''' <summary>Like IsAmount, for the 1099-B boxes that may hold a loss: negatives too.</summary>
+        Public Shared Function IsValid1099BAmount(value As String) As Boolean
+            Dim s = TrimCommaSeparator(value)
+            Dim d As Decimal
+            Return s = String.Empty OrElse (Decimal.TryParse(s, d) AndAlso Math.Abs(d) < 10000000000D AndAlso Decimal.Round(d, 2) = d)
+        End Function
+
         Public Shared Function IsPositive(value As String) As Boolean
             Dim d As Decimal
             Return Decimal.TryParse(TrimCommaSeparator(value), d) AndAlso d > 0

@@ -276,4 +276,86 @@ Public Class Forms5Tests
                  End Sub)
     End Sub
 
+    <Fact>
+    Public Sub B_EnterSaveReopenCorrectAndVoid()
+        WithForm(Function(h) h.mnu1099B,
+                 Sub(dl, watcher) EnterSaveReopenCorrectVoid(dl, watcher, "IrsFormData1099b", "AmtCost",
+                     Function() dl.IrsForm1099Buc1.txtAmtCost, Function() dl.IrsForm1099Buc1.chkIsCorrected,
+                     Function() dl.IrsForm1099Buc1.chkIsVoid, "Box 1e: enter an amount from 0 to 9,999,999,999.99."), "OK")
+    End Sub
+
+    <Fact>
+    Public Sub B_Form8949CodeAndDatesAreStoredAndShownAgain()
+        WithForm(Function(h) h.mnu1099B,
+                 Sub(dl, watcher)
+                     Dim uc = dl.IrsForm1099Buc1
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Assert.Equal({"(", "A", "B", "D", "E", "X"}, uc.cbb8949.Items.Cast(Of KeyValuePair(Of LanraNix.TaxSoftware.Enums._99BCodesEnum, String))().Select(Function(i) i.Value.Substring(0, 1)))
+                     uc.cbb8949.SelectedIndex = 3
+                     Assert.Equal(uc.Vm.CodeD, uc.txtFORM8949CodeDescription.Text)
+                     uc.txtAmtCost.Text = "100"
+                     uc.txtDateAcquired.Text = "01/15/2023"
+                     uc.txtDateSold.Text = "13/45/2024"
+                     Dim listed As New List(Of String)
+                     watcher.OnDialog = Sub(f)
+                                            If TypeOf f Is MessagePresenter Then listed.AddRange(CType(f, MessagePresenter).lstMessages.Items.Cast(Of String)())
+                                            f.BeginInvoke(New Action(AddressOf f.Close))
+                                        End Sub
+                     dl.btnSave.PerformClick()
+                     Assert.Equal({"Box 1c: enter the date as MM/DD/YYYY."}, listed)
+                     uc.txtDateSold.Text = "03/01/2024"
+                     dl.btnSave.PerformClick()
+                     Dim row = Rows("IrsFormData1099b").Single()
+                     Assert.Equal("D", row("FORM8949Code"))
+                     Assert.Equal(#3/1/2024#, CDate(row("DateSold")))
+                     ' The saved form is shown again from the ready grid.
+                     Assert.Equal(3, uc.cbb8949.SelectedIndex)
+                     Assert.Equal({"01/15/2023", "03/01/2024"}, {uc.txtDateAcquired.Text, uc.txtDateSold.Text})
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub B_ProceedsAndContractBoxesTakeALossOthersDoNot()
+        WithForm(Function(h) h.mnu1099B,
+                 Sub(dl, watcher)
+                     Dim uc = dl.IrsForm1099Buc1
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Dim minus = Function(box As TextBox)
+                                     Dim key As New KeyPressEventArgs("-"c)
+                                     Raise(box, "OnKeyPress", key)
+                                     Return Not key.Handled
+                                 End Function
+                     Assert.Equal({True, True, False}, {minus(uc.txtAmtProceeds), minus(uc.txtAmtAggregateProfit), minus(uc.txtAmtCost)})
+                     uc.txtAmtProceeds.Text = "-1234.5"
+                     Raise(uc.txtAmtProceeds, "OnLeave")
+                     Assert.Equal("(1,234.50)", uc.txtAmtProceeds.Text)
+                     uc.txtAmtCurrentClosedContract.Text = "-20"
+                     Raise(uc.txtAmtCurrentClosedContract, "OnLeave")
+                     Assert.Equal("(20.00)", uc.txtAmtCurrentClosedContract.Text)
+                     dl.btnSave.PerformClick()
+                     Dim row = Rows("IrsFormData1099b").Single()
+                     Assert.Equal({-1234.5D, -20D}, {row("AmtProceeds"), row("AmtCurrentClosedContract")})
+                     Assert.Equal(1, dl.dgvRecipFormsReadyForFiling.Rows.Count)
+                     ' A loss stays refused where the form has none.
+                     uc.txtAmtBartering.Text = "-5"
+                     dl.btnSave.PerformClick()
+                     Assert.Equal(0D, CDec(If(IsDBNull(Rows("IrsFormData1099b").Single()("AmtBartering")), 0D, Rows("IrsFormData1099b").Single()("AmtBartering"))))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub B_SecondStateLineWarnsOnceTheFirstIsComplete()
+        WithForm(Function(h) h.mnu1099B,
+                 Sub(dl, watcher)
+                     Dim uc = dl.IrsForm1099Buc1
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     Raise(uc.txtState2, "OnEnter")
+                     Assert.DoesNotContain(watcher.Seen, Function(s) s.StartsWith("1099-B:"))
+                     uc.txtState1.Text = "TX"
+                     uc.txtStateIdNo1.Text = "12345678901"
+                     Raise(uc.txtState2, "OnEnter")
+                     Assert.Contains(watcher.Seen, Function(s) s.StartsWith("1099-B:"))
+                 End Sub)
+    End Sub
+
 End Class
