@@ -358,4 +358,34 @@ Public Class Forms5Tests
                  End Sub)
     End Sub
 
+    <Fact>
+    Public Sub InstructionsLinksOpenEachFormsInstructions()
+        Dim log = Path.Combine(TestHost.RepoRoot, "stubs", "opened.log")
+        File.Delete(log)
+        WithForm(Function(h) h.mnu1099nec,
+                 Sub(dl, watcher)
+                     Dim screens As New List(Of Func(Of DataList, Control)) From {
+                         Function(d) d.IrsForm1099NecUc1.lblInstruction, Function(d) d.IrsForm1099MiscUc1.lblInstruction,
+                         Function(d) d.IrsForm1099DivUc1.lblInstruction, Function(d) d.IrsForm1099Guc1.lblInstruction,
+                         Function(d) d.IrsForm1099Buc1.lblInstruction}
+                     Dim menus = {_host.mnu1099nec, _host.mnu1099misc, _host.mnu1099Div, _host.mnu1099G, _host.mnu1099B}
+                     For i = 0 To 4
+                         If i > 0 Then
+                             dl.Close()
+                             menus(i).PerformClick()
+                             UiThread.Pump(300)
+                             dl = _host.MdiChildren.OfType(Of DataList)().Single()
+                         End If
+                         Raise(screens(i)(dl), "OnClick")
+                     Next
+                     For j = 1 To 50
+                         If File.Exists(log) AndAlso File.ReadAllLines(log).Length >= 5 Then Exit For
+                         UiThread.Pump(100)
+                     Next
+                 End Sub)
+        Assert.Equal({"i1099mec.pdf", "i1099mec.pdf", "i1099div.pdf", "i1099g.pdf", "i1099b.pdf"},
+                     File.ReadAllLines(log).Select(Function(l) Path.GetFileName(l.Trim().Trim(""""c))))
+        File.Delete(log)
+    End Sub
+
 End Class
