@@ -8,35 +8,35 @@ Partial Class IrsForm1099DivUc
         chkIsCorrected = New CheckBox : Place(Me, chkIsCorrected, "chkIsCorrected", "CORRECTED (if checked)", 4, 2, 180, 22)
         chkIsVoid = New CheckBox : Place(Me, chkIsVoid, "chkIsVoid", "VOID", 192, 2, 80, 22)
         lblInstruction = New Label : Place(Me, lblInstruction, "lblInstruction", "Instructions for Form 1099-DIV", 280, 2, 300, 22)
-        Panel1 = New Panel : Place(Me, Panel1, "Panel1", "", 4, 30, 292, 144)
-        Label1 = New Label : Place(Panel1, Label1, "Label1", "PAYER'S name, street address, city or town, state or province, country, ZIP or foreign postal code, and telephone no.", 4, 3, 282, 16)
-        txtFilerName = New TextBox : Place(Panel1, txtFilerName, "txtFilerName", "", 4, 21, 282, 20) : txtFilerName.ReadOnly = True
-        txtFilerAddressLine1 = New TextBox : Place(Panel1, txtFilerAddressLine1, "txtFilerAddressLine1", "", 4, 45, 282, 20) : txtFilerAddressLine1.ReadOnly = True
-        txtFilerAddressLine2 = New TextBox : Place(Panel1, txtFilerAddressLine2, "txtFilerAddressLine2", "", 4, 69, 282, 20) : txtFilerAddressLine2.ReadOnly = True
-        txtFilerAddressCityStateZip = New TextBox : Place(Panel1, txtFilerAddressCityStateZip, "txtFilerAddressCityStateZip", "", 4, 93, 282, 20) : txtFilerAddressCityStateZip.ReadOnly = True
-        txtFilerPhone = New TextBox : Place(Panel1, txtFilerPhone, "txtFilerPhone", "", 4, 117, 282, 20) : txtFilerPhone.ReadOnly = True
-        Panel2 = New Panel : Place(Me, Panel2, "Panel2", "", 4, 174, 292, 48)
+        Panel1 = New Panel : Place(Me, Panel1, "Panel1", "", 4, 30, 292, 158)
+        Label1 = New Label : Place(Panel1, Label1, "Label1", "PAYER'S name, street address, city or town, state or province, country, ZIP or foreign postal code, and telephone no.", 4, 3, 282, 30)
+        txtFilerName = New TextBox : Place(Panel1, txtFilerName, "txtFilerName", "", 4, 35, 282, 20) : txtFilerName.ReadOnly = True
+        txtFilerAddressLine1 = New TextBox : Place(Panel1, txtFilerAddressLine1, "txtFilerAddressLine1", "", 4, 59, 282, 20) : txtFilerAddressLine1.ReadOnly = True
+        txtFilerAddressLine2 = New TextBox : Place(Panel1, txtFilerAddressLine2, "txtFilerAddressLine2", "", 4, 83, 282, 20) : txtFilerAddressLine2.ReadOnly = True
+        txtFilerAddressCityStateZip = New TextBox : Place(Panel1, txtFilerAddressCityStateZip, "txtFilerAddressCityStateZip", "", 4, 107, 282, 20) : txtFilerAddressCityStateZip.ReadOnly = True
+        txtFilerPhone = New TextBox : Place(Panel1, txtFilerPhone, "txtFilerPhone", "", 4, 131, 282, 20) : txtFilerPhone.ReadOnly = True
+        Panel2 = New Panel : Place(Me, Panel2, "Panel2", "", 4, 188, 292, 48)
         Label2 = New Label : Place(Panel2, Label2, "Label2", "PAYER'S TIN", 4, 3, 282, 16)
         txtTaxpayerNo = New TextBox : Place(Panel2, txtTaxpayerNo, "txtTaxpayerNo", "", 4, 21, 282, 20) : txtTaxpayerNo.ReadOnly = True
-        Panel3 = New Panel : Place(Me, Panel3, "Panel3", "", 4, 222, 292, 48)
+        Panel3 = New Panel : Place(Me, Panel3, "Panel3", "", 4, 236, 292, 48)
         Label3 = New Label : Place(Panel3, Label3, "Label3", "RECIPIENT'S TIN", 4, 3, 282, 16)
         txtFederalNum = New TextBox : Place(Panel3, txtFederalNum, "txtFederalNum", "", 4, 21, 282, 20) : txtFederalNum.ReadOnly = True
-        Panel4 = New Panel : Place(Me, Panel4, "Panel4", "", 4, 270, 292, 162)
-        Label4 = New Label : Place(Panel4, Label4, "Label4", "RECIPIENT'S name (first, middle initial, last, suffix)", 4, 3, 282, 16)
-        txtRecipientNameFirst = New TextBox : Place(Panel4, txtRecipientNameFirst, "txtRecipientNameFirst", "", 4, 21, 282, 20) : txtRecipientNameFirst.ReadOnly = True
-        txtRecipientNameMiddleInitial = New TextBox : Place(Panel4, txtRecipientNameMiddleInitial, "txtRecipientNameMiddleInitial", "", 4, 45, 282, 20) : txtRecipientNameMiddleInitial.ReadOnly = True
-        txtRecipientNameLast = New TextBox : Place(Panel4, txtRecipientNameLast, "txtRecipientNameLast", "", 4, 69, 282, 20) : txtRecipientNameLast.ReadOnly = True
-        txtRecipientNameSuffix = New TextBox : Place(Panel4, txtRecipientNameSuffix, "txtRecipientNameSuffix", "", 4, 93, 282, 20) : txtRecipientNameSuffix.ReadOnly = True
-        Label5 = New Label : Place(Panel4, Label5, "Label5", "Company or second name line", 4, 117, 282, 16)
-        txtCompanyName = New TextBox : Place(Panel4, txtCompanyName, "txtCompanyName", "", 4, 135, 282, 20) : txtCompanyName.ReadOnly = True
-        Panel5 = New Panel : Place(Me, Panel5, "Panel5", "", 4, 432, 292, 72)
+        Panel4 = New Panel : Place(Me, Panel4, "Panel4", "", 4, 284, 292, 176)
+        Label4 = New Label : Place(Panel4, Label4, "Label4", "RECIPIENT'S name (first, middle initial, last, suffix)", 4, 3, 282, 30)
+        txtRecipientNameFirst = New TextBox : Place(Panel4, txtRecipientNameFirst, "txtRecipientNameFirst", "", 4, 35, 282, 20) : txtRecipientNameFirst.ReadOnly = True
+        txtRecipientNameMiddleInitial = New TextBox : Place(Panel4, txtRecipientNameMiddleInitial, "txtRecipientNameMiddleInitial", "", 4, 59, 282, 20) : txtRecipientNameMiddleInitial.ReadOnly = True
+        txtRecipientNameLast = New TextBox : Place(Panel4, txtRecipientNameLast, "txtRecipientNameLast", "", 4, 83, 282, 20) : txtRecipientNameLast.ReadOnly = True
+        txtRecipientNameSuffix = New TextBox : Place(Panel4, txtRecipientNameSuffix, "txtRecipientNameSuffix", "", 4, 107, 282, 20) : txtRecipientNameSuffix.ReadOnly = True
+        Label5 = New Label : Place(Panel4, Label5, "Label5", "Company or second name line", 4, 131, 282, 16)
+        txtCompanyName = New TextBox : Place(Panel4, txtCompanyName, "txtCompanyName", "", 4, 149, 282, 20) : txtCompanyName.ReadOnly = True
+        Panel5 = New Panel : Place(Me, Panel5, "Panel5", "", 4, 460, 292, 72)
         Label6 = New Label : Place(Panel5, Label6, "Label6", "Street address (including apt. no.)", 4, 3, 282, 16)
         txtRecipientAddressLine1 = New TextBox : Place(Panel5, txtRecipientAddressLine1, "txtRecipientAddressLine1", "", 4, 21, 282, 20) : txtRecipientAddressLine1.ReadOnly = True
         txtRecipientAddressLine2 = New TextBox : Place(Panel5, txtRecipientAddressLine2, "txtRecipientAddressLine2", "", 4, 45, 282, 20) : txtRecipientAddressLine2.ReadOnly = True
-        Panel6 = New Panel : Place(Me, Panel6, "Panel6", "", 4, 504, 292, 48)
-        Label7 = New Label : Place(Panel6, Label7, "Label7", "City or town, state or province, country, and ZIP or foreign postal code", 4, 3, 282, 16)
-        txtRecipientAddressCityStateZip = New TextBox : Place(Panel6, txtRecipientAddressCityStateZip, "txtRecipientAddressCityStateZip", "", 4, 21, 282, 20) : txtRecipientAddressCityStateZip.ReadOnly = True
-        Panel7 = New Panel : Place(Me, Panel7, "Panel7", "", 4, 552, 292, 96)
+        Panel6 = New Panel : Place(Me, Panel6, "Panel6", "", 4, 532, 292, 62)
+        Label7 = New Label : Place(Panel6, Label7, "Label7", "City or town, state or province, country, and ZIP or foreign postal code", 4, 3, 282, 30)
+        txtRecipientAddressCityStateZip = New TextBox : Place(Panel6, txtRecipientAddressCityStateZip, "txtRecipientAddressCityStateZip", "", 4, 35, 282, 20) : txtRecipientAddressCityStateZip.ReadOnly = True
+        Panel7 = New Panel : Place(Me, Panel7, "Panel7", "", 4, 594, 292, 96)
         Label8 = New Label : Place(Panel7, Label8, "Label8", "Account number (see instructions)", 4, 3, 282, 16)
         txtAccountNumber = New TextBox : Place(Panel7, txtAccountNumber, "txtAccountNumber", "", 4, 21, 282, 20)
         chkIsSecondTaxIdNotice = New CheckBox : Place(Panel7, chkIsSecondTaxIdNotice, "chkIsSecondTaxIdNotice", "2nd TIN not.", 4, 45, 282, 20)
@@ -99,18 +99,18 @@ Partial Class IrsForm1099DivUc
         Panel25 = New Panel : Place(Me, Panel25, "Panel25", "", 604, 270, 292, 48)
         Label32 = New Label : Place(Panel25, Label32, "Label32", "12 Exempt-interest dividends", 4, 3, 282, 16)
         txtAmtExemptInterest = New TextBox : Place(Panel25, txtAmtExemptInterest, "txtAmtExemptInterest", "", 4, 21, 282, 20) : txtAmtExemptInterest.TextAlign = HorizontalAlignment.Right
-        Panel26 = New Panel : Place(Me, Panel26, "Panel26", "", 604, 318, 292, 48)
-        Label33 = New Label : Place(Panel26, Label33, "Label33", "13 Specified private activity bond interest dividends", 4, 3, 282, 16)
-        txtAmtBondInterest = New TextBox : Place(Panel26, txtAmtBondInterest, "txtAmtBondInterest", "", 4, 21, 282, 20) : txtAmtBondInterest.TextAlign = HorizontalAlignment.Right
-        Panel27 = New Panel : Place(Me, Panel27, "Panel27", "", 604, 366, 292, 72)
+        Panel26 = New Panel : Place(Me, Panel26, "Panel26", "", 604, 318, 292, 62)
+        Label33 = New Label : Place(Panel26, Label33, "Label33", "13 Specified private activity bond interest dividends", 4, 3, 282, 30)
+        txtAmtBondInterest = New TextBox : Place(Panel26, txtAmtBondInterest, "txtAmtBondInterest", "", 4, 35, 282, 20) : txtAmtBondInterest.TextAlign = HorizontalAlignment.Right
+        Panel27 = New Panel : Place(Me, Panel27, "Panel27", "", 604, 380, 292, 72)
         Label35 = New Label : Place(Panel27, Label35, "Label35", "14 State", 4, 3, 282, 16)
         txtState1 = New TextBox : Place(Panel27, txtState1, "txtState1", "", 4, 21, 282, 20)
         txtState2 = New TextBox : Place(Panel27, txtState2, "txtState2", "", 4, 45, 282, 20)
-        Panel28 = New Panel : Place(Me, Panel28, "Panel28", "", 604, 438, 292, 72)
+        Panel28 = New Panel : Place(Me, Panel28, "Panel28", "", 604, 452, 292, 72)
         Label36 = New Label : Place(Panel28, Label36, "Label36", "15 State identification no.", 4, 3, 282, 16)
         txtStateIDNo1 = New TextBox : Place(Panel28, txtStateIDNo1, "txtStateIDNo1", "", 4, 21, 282, 20)
         txtStateIDNo2 = New TextBox : Place(Panel28, txtStateIDNo2, "txtStateIDNo2", "", 4, 45, 282, 20)
-        Panel29 = New Panel : Place(Me, Panel29, "Panel29", "", 604, 510, 292, 72)
+        Panel29 = New Panel : Place(Me, Panel29, "Panel29", "", 604, 524, 292, 72)
         Label38 = New Label : Place(Panel29, Label38, "Label38", "16 State tax withheld", 4, 3, 282, 16)
         txtStateTaxWithheld1 = New TextBox : Place(Panel29, txtStateTaxWithheld1, "txtStateTaxWithheld1", "", 4, 21, 282, 20) : txtStateTaxWithheld1.TextAlign = HorizontalAlignment.Right
         txtStateTaxWithheld2 = New TextBox : Place(Panel29, txtStateTaxWithheld2, "txtStateTaxWithheld2", "", 4, 45, 282, 20) : txtStateTaxWithheld2.TextAlign = HorizontalAlignment.Right

@@ -22,15 +22,15 @@ Partial Class IrsForm1099NecUc
         Panel3 = New Panel : Place(Me, Panel3, "Panel3", "", 4, 260, 292, 48)
         Label4 = New Label : Place(Panel3, Label4, "Label4", "RECIPIENT'S TIN", 4, 3, 282, 16)
         txtRecipientTaxId = New TextBox : Place(Panel3, txtRecipientTaxId, "txtRecipientTaxId", "", 4, 21, 282, 20) : txtRecipientTaxId.ReadOnly = True
-        Panel4 = New Panel : Place(Me, Panel4, "Panel4", "", 4, 308, 292, 162)
-        Label1 = New Label : Place(Panel4, Label1, "Label1", "RECIPIENT'S name (first, middle initial, last, suffix)", 4, 3, 282, 16)
-        txtRecipientNameFirst = New TextBox : Place(Panel4, txtRecipientNameFirst, "txtRecipientNameFirst", "", 4, 21, 282, 20) : txtRecipientNameFirst.ReadOnly = True
-        txtRecipientNameMiddleInitial = New TextBox : Place(Panel4, txtRecipientNameMiddleInitial, "txtRecipientNameMiddleInitial", "", 4, 45, 282, 20) : txtRecipientNameMiddleInitial.ReadOnly = True
-        txtRecipientNameLast = New TextBox : Place(Panel4, txtRecipientNameLast, "txtRecipientNameLast", "", 4, 69, 282, 20) : txtRecipientNameLast.ReadOnly = True
-        txtRecipientNameSuffix = New TextBox : Place(Panel4, txtRecipientNameSuffix, "txtRecipientNameSuffix", "", 4, 93, 282, 20) : txtRecipientNameSuffix.ReadOnly = True
-        Label6 = New Label : Place(Panel4, Label6, "Label6", "Company or second name line", 4, 117, 282, 16)
-        txtCompanyName = New TextBox : Place(Panel4, txtCompanyName, "txtCompanyName", "", 4, 135, 282, 20) : txtCompanyName.ReadOnly = True
-        Panel6 = New Panel : Place(Me, Panel6, "Panel6", "", 4, 470, 292, 72)
+        Panel4 = New Panel : Place(Me, Panel4, "Panel4", "", 4, 308, 292, 176)
+        Label1 = New Label : Place(Panel4, Label1, "Label1", "RECIPIENT'S name (first, middle initial, last, suffix)", 4, 3, 282, 30)
+        txtRecipientNameFirst = New TextBox : Place(Panel4, txtRecipientNameFirst, "txtRecipientNameFirst", "", 4, 35, 282, 20) : txtRecipientNameFirst.ReadOnly = True
+        txtRecipientNameMiddleInitial = New TextBox : Place(Panel4, txtRecipientNameMiddleInitial, "txtRecipientNameMiddleInitial", "", 4, 59, 282, 20) : txtRecipientNameMiddleInitial.ReadOnly = True
+        txtRecipientNameLast = New TextBox : Place(Panel4, txtRecipientNameLast, "txtRecipientNameLast", "", 4, 83, 282, 20) : txtRecipientNameLast.ReadOnly = True
+        txtRecipientNameSuffix = New TextBox : Place(Panel4, txtRecipientNameSuffix, "txtRecipientNameSuffix", "", 4, 107, 282, 20) : txtRecipientNameSuffix.ReadOnly = True
+        Label6 = New Label : Place(Panel4, Label6, "Label6", "Company or second name line", 4, 131, 282, 16)
+        txtCompanyName = New TextBox : Place(Panel4, txtCompanyName, "txtCompanyName", "", 4, 149, 282, 20) : txtCompanyName.ReadOnly = True
+        Panel6 = New Panel : Place(Me, Panel6, "Panel6", "", 4, 484, 292, 72)
         Label12 = New Label : Place(Panel6, Label12, "Label12", "Street address (including apt. no.)", 4, 3, 282, 16)
         txtRecipientAddressLine1 = New TextBox : Place(Panel6, txtRecipientAddressLine1, "txtRecipientAddressLine1", "", 4, 21, 282, 20) : txtRecipientAddressLine1.ReadOnly = True
         txtRecipientAddressLine2 = New TextBox : Place(Panel6, txtRecipientAddressLine2, "txtRecipientAddressLine2", "", 4, 45, 282, 20) : txtRecipientAddressLine2.ReadOnly = True
@@ -81,12 +81,12 @@ Partial Class IrsForm1099NecUc
         txtStateIncome1 = New TextBox : Place(Panel24, txtStateIncome1, "txtStateIncome1", "", 4, 39, 282, 20) : txtStateIncome1.TextAlign = HorizontalAlignment.Right
         Label47 = New Label : Place(Panel24, Label47, "Label47", "$", 4, 63, 282, 16)
         txtStateIncome2 = New TextBox : Place(Panel24, txtStateIncome2, "txtStateIncome2", "", 4, 81, 282, 20) : txtStateIncome2.TextAlign = HorizontalAlignment.Right
-        pnlFilingDirect = New Panel : Place(Me, pnlFilingDirect, "pnlFilingDirect", "", 604, 366, 292, 72)
-        Label48 = New Label : Place(pnlFilingDirect, Label48, "Label48", "File with the state directly (Combined Federal/State Filing)", 4, 3, 282, 16)
-        chkStateFiling1 = New CheckBox : Place(pnlFilingDirect, chkStateFiling1, "chkStateFiling1", "State 1", 4, 21, 282, 20)
-        chkStateFiling2 = New CheckBox : Place(pnlFilingDirect, chkStateFiling2, "chkStateFiling2", "State 2", 4, 45, 282, 20)
-        Panel25 = New Panel : Place(Me, Panel25, "Panel25", "", 604, 438, 292, 24)
-        Label49 = New Label : Place(Panel25, Label49, "Label49", "Department of the Treasury - Internal Revenue Service", 4, 3, 282, 16)
+        pnlFilingDirect = New Panel : Place(Me, pnlFilingDirect, "pnlFilingDirect", "", 604, 366, 292, 86)
+        Label48 = New Label : Place(pnlFilingDirect, Label48, "Label48", "File with the state directly (Combined Federal/State Filing)", 4, 3, 282, 30)
+        chkStateFiling1 = New CheckBox : Place(pnlFilingDirect, chkStateFiling1, "chkStateFiling1", "State 1", 4, 35, 282, 20)
+        chkStateFiling2 = New CheckBox : Place(pnlFilingDirect, chkStateFiling2, "chkStateFiling2", "State 2", 4, 59, 282, 20)
+        Panel25 = New Panel : Place(Me, Panel25, "Panel25", "", 604, 452, 292, 38)
+        Label49 = New Label : Place(Panel25, Label49, "Label49", "Department of the Treasury - Internal Revenue Service", 4, 3, 282, 30)
         lblEfileMsg = New Label : Place(Me, lblEfileMsg, "lblEfileMsg", "", 4, 604, 880, 16)
         lbNotice = New Label : Place(Me, lbNotice, "lbNotice", "", 4, 622, 880, 30)
         lblClientId = New Label : Place(Me, lblClientId, "lblClientId", "", 4, 654, 880, 14)
