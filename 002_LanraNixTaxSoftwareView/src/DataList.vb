@@ -35,6 +35,12 @@ Partial Public Class DataList
     Public WithEvents IrsFormW2GUc1 As IrsFormW2GUc
     Public WithEvents IrsForm1094Cuc1 As IrsForm1094Cuc
 
+    Public WithEvents IrsForm1099NecUc1 As IrsForm1099NecUc
+    Public WithEvents IrsForm1099MiscUc1 As IrsForm1099MiscUc
+    Public WithEvents IrsForm1099DivUc1 As IrsForm1099DivUc
+    Public WithEvents IrsForm1099Guc1 As IrsForm1099GUc
+    Public WithEvents IrsForm1099Buc1 As IrsForm1099Buc
+
     Public Sub New(currentMdiHostVm As MdiHostVm, formType As IrsFormType)
         InitializeComponent()
         _host = currentMdiHostVm
@@ -96,6 +102,22 @@ Partial Public Class DataList
             Case IrsFormType.Form1096_94C
                 IrsForm1094Cuc1 = New IrsForm1094Cuc With {.Name = "IrsForm1094Cuc1"}
                 Return IrsForm1094Cuc1
+
+            Case IrsFormType.Form1099_Nec
+                IrsForm1099NecUc1 = New IrsForm1099NecUc With {.Name = "IrsForm1099NecUc1"}
+                Return IrsForm1099NecUc1
+            Case IrsFormType.Form1099_Misc
+                IrsForm1099MiscUc1 = New IrsForm1099MiscUc With {.Name = "IrsForm1099MiscUc1"}
+                Return IrsForm1099MiscUc1
+            Case IrsFormType.Form1099_Div
+                IrsForm1099DivUc1 = New IrsForm1099DivUc With {.Name = "IrsForm1099DivUc1"}
+                Return IrsForm1099DivUc1
+            Case IrsFormType.Form1099_G
+                IrsForm1099Guc1 = New IrsForm1099GUc With {.Name = "IrsForm1099Guc1"}
+                Return IrsForm1099Guc1
+            Case IrsFormType.Form1099_B
+                IrsForm1099Buc1 = New IrsForm1099Buc With {.Name = "IrsForm1099Buc1"}
+                Return IrsForm1099Buc1
             Case Else
                 Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
         End Select

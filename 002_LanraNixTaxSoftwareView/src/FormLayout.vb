@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Plain layout helpers for the InitializeComponent of the tax form screens: each creates a
-''' control when its field is still empty, names it, places it and adds it to its parent.
+''' control when its field is still empty, names it, places it and adds it to its parent; Place does
+''' the same for a control already made.
 ''' </summary>
 Friend Module FormLayout
 
@@ -47,6 +48,15 @@ Friend Module FormLayout
         l.ForeColor = Color.Blue
         l.Cursor = Cursors.Hand
         l.Font = New Font(l.Font, FontStyle.Underline)
+    End Sub
+
+    ''' <summary>Names c, sets its caption and bounds and adds it to parent; a panel gets a frame.</summary>
+    Public Sub Place(parent As Control, c As Control, name As String, text As String, x As Integer, y As Integer, w As Integer, h As Integer)
+        c.Name = name
+        c.Text = text
+        c.SetBounds(x, y, w, h)
+        If TypeOf c Is Panel Then CType(c, Panel).BorderStyle = BorderStyle.FixedSingle
+        parent.Controls.Add(c)
     End Sub
 
 End Module

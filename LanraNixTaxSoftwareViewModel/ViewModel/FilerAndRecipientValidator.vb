@@ -3,7 +3,7 @@ Imports System.Text.RegularExpressions
 Namespace ViewModel
 
     ''' <summary>The rules for payer and recipient entries and for the payers' state IDs.</summary>
-    Public Class FilerAndRecipientValidator
+    Partial Public Class FilerAndRecipientValidator
 
         ''' <summary>State code → (pattern of the ID without dashes or spaces, the format in words).</summary>
         Private Shared ReadOnly StateIdFormats As New Dictionary(Of String, Tuple(Of String, String)) From {

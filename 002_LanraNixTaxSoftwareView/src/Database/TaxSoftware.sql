@@ -1899,4 +1899,9 @@ ALTER TABLE IrsFormData1096 ADD COLUMN TotalForms INT;
 ALTER TABLE IrsFormData1096 ADD COLUMN AmtFederalTax DECIMAL(12,2);
 ALTER TABLE IrsFormData1096 ADD COLUMN AmtTotal DECIMAL(12,2);
 
+-- Tax form screens: 1099-MISC, 1099-NEC, 1099-DIV, 1099-G, 1099-B
+-- 1099-DIV boxes 2e and 2f (section 897 ordinary dividends and capital gain).
+ALTER TABLE IrsFormData1099Div ADD COLUMN AmtSec897Ordinary DECIMAL(12,2);
+ALTER TABLE IrsFormData1099Div ADD COLUMN AmtSec897Capital DECIMAL(12,2);
+
 COMMIT;
