@@ -47,9 +47,11 @@ Partial Public Class DataList
         SelectedIrsForm = formType
         Text = EnumUtil.GetEnumDescription(formType) & " - Payer and Recipient Selection"
         ' 1095-C shares its menu's availability with 1094-C, but its entry screen is not in this
-        ' program: the window answers as MdiHost does for such forms, then closes (Load).
+        ' program: the window answers as MdiHost does for such forms, then closes (Load). So does
+        ' a form this window hosts no screen for.
         If Not MdiHostVm.FormsWithScreen.Contains(EnumUtil.GetEnumDescription(formType)) Then Return
         _formUc = CreateFormUc()
+        If _formUc Is Nothing Then Return
         _formUc.CurrentMdiHostVm = _host
         pnlForm.Controls.Add(_formUc)
         _loading = True
@@ -119,7 +121,7 @@ Partial Public Class DataList
                 IrsForm1099Buc1 = New IrsForm1099Buc With {.Name = "IrsForm1099Buc1"}
                 Return IrsForm1099Buc1
             Case Else
-                Throw New NotImplementedException("The entry screen of " & EnumUtil.GetEnumDescription(SelectedIrsForm) & " is delivered by its own issue.")
+                Return Nothing
         End Select
     End Function
 

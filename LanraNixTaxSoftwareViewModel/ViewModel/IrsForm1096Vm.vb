@@ -18,7 +18,7 @@ Namespace ViewModel
             End Get
         End Property
 
-        Public ReadOnly Property F1096Instruction As String = "i1096.pdf"
+        Public ReadOnly Property F1096Instruction As String = "i1099gi.pdf"
         Public Property ContactName As String = String.Empty
         Public Property ContactNum As String = String.Empty
         Public Property ContactEmail As String = String.Empty

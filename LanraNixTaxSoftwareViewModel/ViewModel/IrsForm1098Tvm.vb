@@ -14,7 +14,7 @@ Namespace ViewModel
             End Get
         End Property
 
-        Public ReadOnly Property F1098TInstruction As String = "i1098et.pdf"
+        Public ReadOnly Property F1098TInstruction As String = "i1098e and 1098t.pdf"
 
         Public Property IsVoid As Boolean
         Public Property IsCorrected As Boolean

@@ -14,7 +14,7 @@ Namespace ViewModel
             End Get
         End Property
 
-        Public ReadOnly Property F1099MiscInstruction As String = "i1099mec.pdf"
+        Public ReadOnly Property F1099MiscInstruction As String = "i1099msc.pdf"
 
         Public Property IsCorrected As Boolean
         Public Property HasPayerMadeDirectSalesGt5000 As Boolean

@@ -15,7 +15,7 @@ Namespace ViewModel
         End Property
 
         ''' <summary>The screen opens this name; the NEC instructions are part of the MISC/NEC instructions.</summary>
-        Public ReadOnly Property F1099MiscInstruction As String = "i1099mec.pdf"
+        Public ReadOnly Property F1099MiscInstruction As String = "i1099msc.pdf"
 
         Public Property IsCorrected As Boolean
         Public Property HasPayerMadeDirectSalesGt5000 As Boolean

@@ -14,7 +14,7 @@ Namespace ViewModel
             End Get
         End Property
 
-        Public ReadOnly Property F1099PatrInstruction As String = "i1099ptr.pdf"
+        Public ReadOnly Property F1099PatrInstruction As String = "i1099patr.pdf"
 
         Public Property IsVoid As Boolean
         Public Property IsCorrected As Boolean

@@ -14,7 +14,7 @@ Namespace ViewModel
             End Get
         End Property
 
-        Public ReadOnly Property F1099RInstruction As String = "i1099r.pdf"
+        Public ReadOnly Property F1099RInstruction As String = "i1099r and 5498.pdf"
 
         Public Property IsVoid As Boolean
         Public Property IsCorrected As Boolean

@@ -15,7 +15,7 @@ Namespace ViewModel
         End Property
 
         ''' <summary>The instructions for Forms 1099-R and 5498 are one file.</summary>
-        Public ReadOnly Property F1099RInstruction As String = "i1099r.pdf"
+        Public ReadOnly Property F1099RInstruction As String = "i1099r and 5498.pdf"
 
         Public Property IsVoid As Boolean
         Public Property IsCorrected As Boolean

@@ -14,7 +14,7 @@ Namespace ViewModel
             End Get
         End Property
 
-        Public ReadOnly Property Fw2Instruction As String = "iw2w3.pdf"
+        Public ReadOnly Property Fw2Instruction As String = "iw2-w3-w2c-w3c.pdf"
 
         ''' <summary>The 2023 social security wage base and rate, and the Medicare rate.</summary>
         Public ReadOnly Property SocialWagesAmount As Decimal = 160200D

@@ -18,7 +18,7 @@ Namespace ViewModel
             End Get
         End Property
 
-        Public ReadOnly Property Fw2Instruction As String = "iw2w3.pdf"
+        Public ReadOnly Property Fw2Instruction As String = "iw2-w3-w2c-w3c.pdf"
         Public Property Id As Integer
         Public Property DtTaxStates As New DataTable
 

@@ -383,7 +383,7 @@ Public Class Forms5Tests
                          UiThread.Pump(100)
                      Next
                  End Sub)
-        Assert.Equal({"i1099mec.pdf", "i1099mec.pdf", "i1099div.pdf", "i1099g.pdf", "i1099b.pdf"},
+        Assert.Equal({"i1099msc.pdf", "i1099msc.pdf", "i1099div.pdf", "i1099g.pdf", "i1099b.pdf"},
                      File.ReadAllLines(log).Select(Function(l) Path.GetFileName(l.Trim().Trim(""""c))))
         File.Delete(log)
     End Sub

@@ -327,7 +327,7 @@ Public Class Forms6Tests
             opened.Add(Path.GetFileName(File.ReadAllText(log).Trim()))
         Next
         File.Delete(log)
-        Assert.Equal({"i1098et.pdf", "i1098.pdf", "i1099r.pdf", "i1099r.pdf", "i1099ptr.pdf"}, opened)
+        Assert.Equal({"i1098e and 1098t.pdf", "i1098.pdf", "i1099r and 5498.pdf", "i1099r and 5498.pdf", "i1099patr.pdf"}, opened)
     End Sub
 
 End Class
