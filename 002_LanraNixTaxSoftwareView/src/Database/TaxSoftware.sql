@@ -483,7 +483,9 @@ CREATE TABLE IrsFormData1099Div (
     IsEfiled              BIT DEFAULT 0,
     IsExported            BIT DEFAULT 0,
     IsDirectFiled         BIT DEFAULT 0,
-    DateModified          DATETIME
+    DateModified          DATETIME,
+    AmtSec897Ordinary     DECIMAL(12,2),
+    AmtSec897Capital      DECIMAL(12,2)
 );
 
 CREATE TABLE IrsFormData1099G (
@@ -1151,7 +1153,11 @@ CREATE TABLE IrsFormData1096 (
     IsEfiled       BIT DEFAULT 0,
     IsExported     BIT DEFAULT 0,
     IsDirectFiled  BIT DEFAULT 0,
-    DateModified   DATETIME
+    DateModified   DATETIME,
+    FormType       VARCHAR(40),
+    TotalForms     INT,
+    AmtFederalTax  DECIMAL(12,2),
+    AmtTotal       DECIMAL(12,2)
 );
 
 CREATE TABLE IrsFormData1094C (
@@ -1892,16 +1898,5 @@ CREATE TABLE ExportPayerRecipient (
 CREATE TABLE EfileExport (
     RecipientId INTEGER PRIMARY KEY NOT NULL
 );
-
--- Tax form screens: W-2, W-2G, W-3, 1096, 1094-C (issue 7)
-ALTER TABLE IrsFormData1096 ADD COLUMN FormType VARCHAR(40);
-ALTER TABLE IrsFormData1096 ADD COLUMN TotalForms INT;
-ALTER TABLE IrsFormData1096 ADD COLUMN AmtFederalTax DECIMAL(12,2);
-ALTER TABLE IrsFormData1096 ADD COLUMN AmtTotal DECIMAL(12,2);
-
--- Tax form screens: 1099-MISC, 1099-NEC, 1099-DIV, 1099-G, 1099-B
--- 1099-DIV boxes 2e and 2f (section 897 ordinary dividends and capital gain).
-ALTER TABLE IrsFormData1099Div ADD COLUMN AmtSec897Ordinary DECIMAL(12,2);
-ALTER TABLE IrsFormData1099Div ADD COLUMN AmtSec897Capital DECIMAL(12,2);
 
 COMMIT;
