@@ -283,16 +283,21 @@ Partial Public Class IrsForm1096Uc
 #End Region
 
     ''' <summary>
-    ''' Warns that the 'Paper' filing method must be selected before the contact fields can be edited.
+    ''' Opens the contact fields for entry when the 'Paper' filing method is selected, and warns otherwise.
     ''' </summary>
     Private Sub txtNoPaper_Click(sender As Object, e As EventArgs) Handles txtPhone.Click, txtFaxNum.Click,
                                                                             txtEmailAddress.Click,
                                                                             txtPersonName.Click
 
-        ' Any filing method whose text contains "Paper" passes; otherwise only a warning is shown.
+        ' Any filing method whose text contains "Paper" passes.
         If Not TryCast(ParentForm, DataList).cbGetEfile.Text.Contains("Paper") Then
             MsgBox("The 'Paper' filing method must be selected in order to edit this field.", MsgBoxStyle.Exclamation,
                    "1096")
+        Else
+            txtPersonName.ReadOnly = False
+            txtPhone.ReadOnly = False
+            txtFaxNum.ReadOnly = False
+            txtEmailAddress.ReadOnly = False
         End If
 
     End Sub

@@ -265,6 +265,33 @@ Public Class Forms7Tests
                  End Sub, answers:={"OK"})
     End Sub
 
+    <Fact>
+    Public Sub Form1096ContactIsEnteredWithPaperChosenAndSaved()
+        WithHost(Sub()
+                     Dim f = AddPayer("Acme Co")
+                     Db.UpdateDetails("INSERT INTO IrsFormData1099Int (RecipientId, FilerId, ClientId, InterestIncome, IsVoid, IsFinished) VALUES (@r, @f, 1, 500, 0, 1);",
+                                      BaseVm.Params("@r", AddRecipient(f, "Baker"), "@f", f))
+                 End Sub,
+                 Sub(host, watcher)
+                     Dim dl = Open(host.mnu1096)
+                     Dim uc = dl.IrsForm1096Uc1
+                     uc.IrsFormData1099Int.Checked = True
+                     dl.cbGetEfile.SelectedIndex = 1
+                     Click(uc.txtPhone)
+                     For Each t In {uc.txtPersonName, uc.txtPhone, uc.txtFaxNum, uc.txtEmailAddress}
+                         Assert.False(t.ReadOnly)
+                     Next
+                     uc.txtPersonName.Text = "Pat Lee"
+                     uc.txtPhone.Text = "(512) 555-0100"
+                     uc.txtEmailAddress.Text = "pat@acme.com"
+                     dl.btnSave.PerformClick()
+                     UiThread.Pump(200)
+                     Dim payer = Db.GetDetails("SELECT CompContactName, Phone, CompContactEmail FROM BusinessEntity WHERE EntityName1 = 'Acme Co';").Rows(0)
+                     Assert.Equal({"Pat Lee", "(512) 555-0100", "pat@acme.com"}, {payer(0), payer(1), payer(2)})
+                     Assert.Equal("Pat Lee", uc.txtPersonName.Text)
+                 End Sub, answers:={"OK"})
+    End Sub
+
     ' ---- W-2G ----
 
     <Fact>
