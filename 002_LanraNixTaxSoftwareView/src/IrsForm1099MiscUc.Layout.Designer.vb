@@ -111,8 +111,8 @@ Partial Class IrsForm1099MiscUc
         chkStateFiling2 = New CheckBox : Place(pnlFilingDirect, chkStateFiling2, "chkStateFiling2", "State 2", 4, 59, 282, 20)
         lblEfileMsg = New Label : Place(Me, lblEfileMsg, "lblEfileMsg", "", 4, 704, 880, 16)
         lbNotice = New Label : Place(Me, lbNotice, "lbNotice", "", 4, 722, 880, 30)
-        lblClientId = New Label : Place(Me, lblClientId, "lblClientId", "", 4, 754, 880, 14)
-        lbId = New Label : Place(Me, lbId, "lbId", "", 4, 770, 880, 14)
+        lblClientId = New Label : Place(Me, lblClientId, "lblClientId", "", 4, 754, 880, 14) : lblClientId.Visible = False
+        lbId = New Label : Place(Me, lbId, "lbId", "", 4, 770, 880, 14) : lbId.Visible = False
         ' Declared by the form's pieces with no place on this layout: created, named and hidden
         txtNonEmployeeCompensation = New TextBox With {.Name = "txtNonEmployeeCompensation", .Visible = False} : Controls.Add(txtNonEmployeeCompensation)
         Label42 = New Label With {.Name = "Label42", .Visible = False} : Controls.Add(Label42)
