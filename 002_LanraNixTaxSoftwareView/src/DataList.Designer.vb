@@ -15,6 +15,7 @@ Partial Class DataList
     Public WithEvents pnlForm As Panel
 
     Private Sub InitializeComponent()
+        ClientSize = New Size(1064, 636)
         lblCompany = New Label With {.Name = "lblCompany", .Text = "Payer:", .Location = New Point(8, 8), .Size = New Size(260, 16)}
         lstFilers = New ListBox With {.Name = "lstFilers", .Location = New Point(8, 26), .Size = New Size(260, 120), .IntegralHeight = False}
         gbxRecipients = New GroupBox With {.Name = "gbxRecipients", .Text = "Recipients", .Location = New Point(8, 152), .Size = New Size(260, 420)}
@@ -32,7 +33,6 @@ Partial Class DataList
         Controls.AddRange({lblCompany, lstFilers, gbxRecipients, btnSave, btnClose, pnlForm})
         Name = "DataList"
         Text = "Payer and Recipient Selection"
-        ClientSize = New Size(1064, 636)
     End Sub
 
     Private Shared Function NewGrid(name As String, top As Integer) As DataGridView
