@@ -28,7 +28,7 @@ Partial Class DataList
         gbxRecipients.Controls.AddRange({lblEmployees, dgvRecipFormsNotReadyForFiling, lbReadyToFile, lblShow, cbGetEfile, dgvRecipFormsReadyForFiling})
         btnSave = New Button With {.Name = "btnSave", .Text = "Save", .Location = New Point(8, 580), .Size = New Size(120, 28), .Enabled = False}
         btnClose = New Button With {.Name = "btnClose", .Text = "Close", .Location = New Point(148, 580), .Size = New Size(120, 28)}
-        pnlForm = New Panel With {.Name = "pnlForm", .Location = New Point(276, 0), .Size = New Size(790, 640), .AutoScroll = True,
+        pnlForm = New Panel With {.Name = "pnlForm", .Location = New Point(276, 0), .Size = New Size(788, 636), .AutoScroll = True,
             .Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Bottom}
         Controls.AddRange({lblCompany, lstFilers, gbxRecipients, btnSave, btnClose, pnlForm})
         Name = "DataList"
