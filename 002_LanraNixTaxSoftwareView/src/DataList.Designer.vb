@@ -15,6 +15,7 @@ Partial Class DataList
     Public WithEvents pnlForm As Panel
 
     Private Sub InitializeComponent()
+        ClientSize = New Size(1064, 636)
         lblCompany = New Label With {.Name = "lblCompany", .Text = "Payer:", .Location = New Point(8, 8), .Size = New Size(260, 16)}
         lstFilers = New ListBox With {.Name = "lstFilers", .Location = New Point(8, 26), .Size = New Size(260, 120), .IntegralHeight = False}
         gbxRecipients = New GroupBox With {.Name = "gbxRecipients", .Text = "Recipients", .Location = New Point(8, 152), .Size = New Size(260, 420)}
@@ -27,12 +28,11 @@ Partial Class DataList
         gbxRecipients.Controls.AddRange({lblEmployees, dgvRecipFormsNotReadyForFiling, lbReadyToFile, lblShow, cbGetEfile, dgvRecipFormsReadyForFiling})
         btnSave = New Button With {.Name = "btnSave", .Text = "Save", .Location = New Point(8, 580), .Size = New Size(120, 28), .Enabled = False}
         btnClose = New Button With {.Name = "btnClose", .Text = "Close", .Location = New Point(148, 580), .Size = New Size(120, 28)}
-        pnlForm = New Panel With {.Name = "pnlForm", .Location = New Point(276, 0), .Size = New Size(790, 640), .AutoScroll = True,
+        pnlForm = New Panel With {.Name = "pnlForm", .Location = New Point(276, 0), .Size = New Size(788, 636), .AutoScroll = True,
             .Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Bottom}
         Controls.AddRange({lblCompany, lstFilers, gbxRecipients, btnSave, btnClose, pnlForm})
         Name = "DataList"
         Text = "Payer and Recipient Selection"
-        ClientSize = New Size(1064, 636)
     End Sub
 
     Private Shared Function NewGrid(name As String, top As Integer) As DataGridView
