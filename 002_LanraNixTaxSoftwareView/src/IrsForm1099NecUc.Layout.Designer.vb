@@ -89,8 +89,8 @@ Partial Class IrsForm1099NecUc
         Label49 = New Label : Place(Panel25, Label49, "Label49", "Department of the Treasury - Internal Revenue Service", 4, 3, 282, 30)
         lblEfileMsg = New Label : Place(Me, lblEfileMsg, "lblEfileMsg", "", 4, 604, 880, 16)
         lbNotice = New Label : Place(Me, lbNotice, "lbNotice", "", 4, 622, 880, 30)
-        lblClientId = New Label : Place(Me, lblClientId, "lblClientId", "", 4, 654, 880, 14)
-        lbId = New Label : Place(Me, lbId, "lbId", "", 4, 670, 880, 14)
+        lblClientId = New Label : Place(Me, lblClientId, "lblClientId", "", 4, 654, 880, 14) : lblClientId.Visible = False
+        lbId = New Label : Place(Me, lbId, "lbId", "", 4, 670, 880, 14) : lbId.Visible = False
         ' Declared by the form's pieces with no place on this layout: created, named and hidden
         Label24_9 = New Label With {.Name = "Label24_9", .Visible = False} : Controls.Add(Label24_9)
         Label24_11 = New Label With {.Name = "Label24_11", .Visible = False} : Controls.Add(Label24_11)
