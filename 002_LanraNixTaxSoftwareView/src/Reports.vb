@@ -123,9 +123,11 @@ Public Class Reports
             Return
         End If
         Document.DocumentName = _report.Title
+        Dim controller = Document.PrintController
         Using preview As New PrintPreviewDialog With {.Document = Document, .Width = 900, .Height = 700, .Text = _report.Title}
             preview.ShowDialog(Me)
         End Using
+        Document.PrintController = controller
     End Sub
 
     Private Sub cmdClose_Click(sender As Object, e As EventArgs) Handles cmdClose.Click

@@ -212,6 +212,29 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub EachPreviewOfAReportShowsItsPage()
+        UiThread.Run(Sub()
+                         SmallDatabase()
+                         Dim rep = OpenReport(New MdiHostVm().ReportSummary)
+                         ' Whether each preview shows its page: white in the middle of its grey area's upper half.
+                         Dim pages As New List(Of Boolean)
+                         Using watcher As New DialogWatcher()
+                             watcher.OnDialog = Sub(f)
+                                                    Dim view = DialogWatcher.AllControls(f).OfType(Of PrintPreviewControl)().Single()
+                                                    Using picture As New Bitmap(view.Width, view.Height)
+                                                        view.DrawToBitmap(picture, New Rectangle(Point.Empty, view.Size))
+                                                        pages.Add(picture.GetPixel(view.Width \ 2, view.Height \ 4).ToArgb() = Color.White.ToArgb())
+                                                    End Using
+                                                    f.BeginInvoke(New Action(AddressOf f.Close))
+                                                End Sub
+                             rep.cmdPreview.PerformClick()
+                             rep.cmdPreview.PerformClick()
+                         End Using
+                         Assert.Equal({True, True}, pages)
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AReportWithNoDataSaysSoAndShowsNoPreview()
         UiThread.Run(Sub()
                          TestHost.NewDatabase()
