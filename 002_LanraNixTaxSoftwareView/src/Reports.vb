@@ -148,8 +148,9 @@ Public Class Reports
         Using normal = TaxPrint.PrintFont(toPaper, 8), bold = TaxPrint.PrintFont(toPaper, 8, FontStyle.Bold), title = TaxPrint.PrintFont(toPaper, 14, FontStyle.Bold)
             g.DrawString(_report.Title, title, Brushes.Black, area.Left, area.Top)
             g.DrawString($"{BaseVm.SoftwareTitle}    {Date.Now:d}    Page {_pageNo}", normal, Brushes.Black, area.Left, area.Top + 28)
-            Dim widths = Enumerable.Range(0, _report.Headers.Length).Select(Function(c) Math.Min(40, Math.Max(_report.Headers(c).Length,
-                _report.Rows.Select(Function(r) r(c).Length).DefaultIfEmpty(0).Max()))).ToArray()
+            Dim widths = Enumerable.Range(0, _report.Headers.Length).Select(Function(c) 6 + Math.Max(g.MeasureString(_report.Headers(c), bold).Width,
+                _report.Rows.Select(Function(r) g.MeasureString(r(c), normal).Width).DefaultIfEmpty(0).Max())).ToArray()
+            widths(Array.IndexOf(widths, widths.Max())) -= Math.Max(0, widths.Sum() - area.Width)
             Dim lefts = widths.Select(Function(wd, c) area.Left + CInt(area.Width * widths.Take(c).Sum() / widths.Sum())).ToArray()
             Dim lineH = 16.0F
             Dim y = area.Top + 50.0F

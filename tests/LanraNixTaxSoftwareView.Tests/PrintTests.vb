@@ -211,6 +211,39 @@ Public Class PrintTests
                      End Sub)
     End Sub
 
+    ''' <summary>The master report's page as Preview draws it (PNG).</summary>
+    Private Shared Function MasterPage() As Byte()
+        Dim rep = OpenReport(New MdiHostVm().ReportMaster)
+        Using watcher As New DialogWatcher("Close")
+            rep.cmdPreview.PerformClick()
+        End Using
+        Dim preview As New PreviewPrintController()
+        rep.Document.PrintController = preview
+        rep.Document.Print()
+        rep.Close()
+        Using png As New MemoryStream()
+            preview.GetPreviewPageInfo()(0).Image.Save(png, Imaging.ImageFormat.Png)
+            Return png.ToArray()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub TheMasterReportDrawsWholeTinsAndNames()
+        UiThread.Run(Sub()
+                         TestHost.NewDatabase()
+                         TestHost.UpdateDatabase()
+                         Dim payer = AddPayer("Acme Widgets LLC", "12-3456789")
+                         AddInt(AddRecipient(payer, "Maria Lopez", "444-55-6666", "Arlington Heights Village", "60004"), payer, 10D)
+                         ' The page changes with the TIN's last digit and the name's last letter: they are drawn.
+                         Dim whole = MasterPage()
+                         Db.UpdateDetails("UPDATE BusinessEntity SET TaxId = @t WHERE EntityName1 = 'Acme Widgets LLC';", BaseVm.Params("@t", DataEncryption.Encrypt("12-3456788")))
+                         Dim otherTin = MasterPage()
+                         Db.UpdateDetails("UPDATE BusinessEntity SET PersNameFirst = 'Maria Lopes' WHERE PersNameFirst = 'Maria Lopez';")
+                         Assert.NotEqual(whole, otherTin)
+                         Assert.NotEqual(otherTin, MasterPage())
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub EachPreviewOfAReportShowsItsPage()
         UiThread.Run(Sub()
