@@ -116,7 +116,7 @@ Namespace ViewModel
             Dim recipients As New Dictionary(Of String, Long)
             For Each r As DataRow In GetDetails("SELECT r.Id, b.TaxId FROM Recipient r JOIN BusinessEntity b ON b.Id = r.RecipientEntityId WHERE r.FilerId = @f AND ifnull(b.IsDeleted, 0) = 0;",
                                                 Params("@f", filerId)).Rows
-                recipients(If(DataEncryption.Decrypt(Convert.ToString(r("TaxId"))), "")) = CLng(r("Id"))
+                recipients(If(DataEncryption.Decrypt(Convert.ToString(r("TaxId"))), "").Replace("-", "")) = CLng(r("Id"))
             Next
             Dim amounts = AmountColumns(formType)
             Dim imported = 0, refused = 0
@@ -159,7 +159,7 @@ Namespace ViewModel
                 Dim recipientId As Long
                 If Not recipients.TryGetValue(tin, recipientId) Then
                     Dim entityId = RolloverDataVm.InsertRow("BusinessEntity", New Dictionary(Of String, Object) From {
-                        {"TaxId", DataEncryption.Encrypt(tin)}, {"IsTaxIdSSN", cell("Company Name") = ""},
+                        {"TaxId", DataEncryption.Encrypt(StringUtil.GetFormattedTaxId(tin, cell("Company Name") = ""))}, {"IsTaxIdSSN", cell("Company Name") = ""},
                         {"PersNameFirst", cell("First Name")}, {"PersNameMiddle", ""}, {"PersNameLast", cell("Last Name")},
                         {"EntityName2", cell("Company Name")}, {"AddressStreetLine1", cell("Address")}, {"AddressCity", cell("City")},
                         {"AddressStateOrProvince", cell("State").ToUpperInvariant()}, {"AddressPostalCode", cell("Zip")},

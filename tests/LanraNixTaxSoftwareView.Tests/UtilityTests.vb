@@ -189,6 +189,28 @@ Public Class UtilityTests
     End Sub
 
     <Fact>
+    Public Sub ARowOfARecipientEnteredInTheDialogFindsThatRecipient()
+        UiThread.Run(Sub()
+                         Dim folder = Path.GetDirectoryName(TestHost.NewDatabase())
+                         Dim payerId = CInt(AddPayer("Acme", "123456789"))
+                         Using d As New Filer(New MdiHostVm, New FilerVm(Nothing, payerId, Nothing), Nothing, Filer.EntityTypeEnum.F1099Recipient)
+                             d.txtTaxId.Text = "333-44-5555" : d.txtFirstName.Text = "Bob" : d.txtLastName.Text = "Ray"
+                             d.txtAddressLine1.Text = "12 Elm St" : d.txtCity.Text = "Peoria" : d.cboState.Text = "IL" : d.txtPostalCode.Text = "61602"
+                             Assert.Empty(d.SaveData())
+                         End Using
+                         File.WriteAllLines(Path.Combine(folder, "forms.csv"), {Header, "333445555,Bob,Ray,,12 Elm St,Peoria,IL,61602,A1,100,0",
+                                                                                "112233445,,,Bolt LLC,2 Oak Ave,Troy,NY,12180,A2,800,0"})
+                         Assert.Equal({2, 0}, New MdiHostVm().ImportSpreadsheet(Path.Combine(folder, "forms.csv"), payerId, "1099-NEC"))
+                         Dim recipients = New FilerVm(Nothing, payerId, Nothing).Recipients
+                         Dim bob = recipients.Single(Function(r) r.AllName = "Bob Ray")
+                         Assert.Equal("333-44-5555", bob.TaxId)
+                         Assert.Equal(CLng(bob.Id), Db.GetValue("SELECT RecipientId FROM IrsFormData1099Nec WHERE AccountNumber = 'A1';"))
+                         ' A recipient the import adds has its TIN as the dialog stores it.
+                         Assert.Equal("11-2233445", recipients.Single(Function(r) r.AllName = "Bolt LLC").TaxId)
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExportTableHoldsPayersAndRecipientsAndKeepsExportedFlags()
         TestHost.NewDatabase()
         Dim payerId = AddPayer("Acme", "123456789")
