@@ -6,7 +6,7 @@ Public Class PayeesErr
 
     Public dgvErrors As New DataGridView With {.Left = 12, .Top = 12, .Width = 616, .Height = 300, .ReadOnly = True,
         .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .RowHeadersVisible = False,
-        .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+        .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells}
     Public WithEvents cmdClose As New Button With {.Text = "Close", .Left = 543, .Top = 322, .Width = 85}
 
     Public Sub New(currentMdiHostVm As MdiHostVm)
@@ -18,7 +18,7 @@ Public Class PayeesErr
         MinimizeBox = False
         Controls.AddRange({dgvErrors, cmdClose})
         dgvErrors.DataSource = If(currentMdiHostVm, New MdiHostVm()).GetImportErrors()
-        If dgvErrors.Columns.Contains("Error") Then dgvErrors.Columns("Error").FillWeight = 300
+        AddHandler Load, Sub() dgvErrors.AutoResizeColumns()
         CancelButton = cmdClose
     End Sub
 
