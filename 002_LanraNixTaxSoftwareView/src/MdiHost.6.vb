@@ -383,9 +383,9 @@ Partial Class MdiHost
         ' its dialog.
         CloseForms()
         Dim dataLastSale As RollOverData = New RollOverData()
-        ' When SoftwareVersion is 1, the two option labels are replaced with the view model's ACA
-        ' wording before the dialog is shown.
-        If CurrMdiHostVm.SoftwareVersion = 1 Then
+        ' In the ACA edition the two option labels are replaced with the view model's ACA wording
+        ' before the dialog is shown.
+        If CurrMdiHostVm.SoftwareVersion = ApplicationPermissionEnum.ACA Then
             dataLastSale.optAllCompanies.Text = CurrMdiHostVm.AcaRollDataAllCompanies
             dataLastSale.optSingleCompany.Text = CurrMdiHostVm.AcaRollDataSingleCompany
         End If
