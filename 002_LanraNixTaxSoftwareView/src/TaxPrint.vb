@@ -96,7 +96,7 @@ Public Class TaxPrint
         If FormName = "" Then Return
         _forms = Vm.ReadyForms(FormName, lstPayers.CheckedItems.Cast(Of Choice)().Select(Function(c) c.Id))
         For Each r As DataRow In _forms.Rows
-            lstForms.Items.Add(New Choice With {.Id = CInt(r("Id")), .Text = $"{r("P_NAME")}: {r("R_NAME")}  {r("AccountNumber")}"}, True)
+            lstForms.Items.Add(New Choice With {.Id = CInt(r("Id")), .Text = $"{r("P_NAME")}: {If(Convert.ToString(r("R_NAME")) = "", r("R_NAME2"), r("R_NAME"))}  {r("AccountNumber")}"}, True)
         Next
     End Sub
 

@@ -136,7 +136,7 @@ Namespace ViewModel
         Public Function Recipients() As DataTable
             Dim dt = GetDetails("SELECT r.Id, r.FilerId, re.TaxId, re.AddressStreetLine1, re.AddressCity, re.AddressStateOrProvince,
                 re.AddressPostalCode, IFNULL(NULLIF(TRIM(IFNULL(re.PersNameFirst, '') || ' ' || IFNULL(re.PersNameMiddle, '') || ' ' ||
-                IFNULL(re.PersNameLast, '') || ' ' || IFNULL(re.PersNameSuffix, '')), ''), re.EntityName1) AS Name
+                IFNULL(re.PersNameLast, '') || ' ' || IFNULL(re.PersNameSuffix, '')), ''), IFNULL(NULLIF(re.EntityName2, ''), re.EntityName1)) AS Name
                 FROM Recipient r JOIN BusinessEntity re ON re.Id = r.RecipientEntityId WHERE IFNULL(re.IsDeleted, 0) = 0;")
             For Each r As DataRow In dt.Rows
                 r("TaxId") = DataEncryption.Decrypt(Convert.ToString(r("TaxId")))

@@ -207,6 +207,8 @@ Public Class UtilityTests
                          Assert.Equal(CLng(bob.Id), Db.GetValue("SELECT RecipientId FROM IrsFormData1099Nec WHERE AccountNumber = 'A1';"))
                          ' A recipient the import adds has its TIN as the dialog stores it.
                          Assert.Equal("11-2233445", recipients.Single(Function(r) r.AllName = "Bolt LLC").TaxId)
+                         ' The reports name it as the lists do.
+                         Assert.Contains(New MdiHostVm().Recipients().Rows.Cast(Of DataRow)(), Function(r) CStr(r("Name")) = "Bolt LLC")
                      End Sub)
     End Sub
 
