@@ -69,8 +69,7 @@ Public Class StateId
 
     Private Sub btClose_Click(sender As Object, e As EventArgs) Handles btClose.Click
 
-        ' Disposing closes the dialog; this instance cannot be shown again.
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 

@@ -204,6 +204,25 @@ Public Class PayerTests
     End Sub
 
     <Fact>
+    Public Sub StateIdCloseGivesThePayerDialogAndTheMainWindowBack()
+        WithManageWindow(Sub(host, manage, watcher)
+                             Dim ownerEnabled = False
+                             watcher.OnDialog = Sub(f)
+                                                    Dim s = TryCast(f, StateId)
+                                                    If s IsNot Nothing Then s.BeginInvoke(New Action(AddressOf s.btClose.PerformClick)) : Return
+                                                    Dim d = DirectCast(f, Filer)
+                                                    d.BeginInvoke(Sub()
+                                                                      d.btStateId.PerformClick()
+                                                                      ownerEnabled = d.Enabled
+                                                                      d.DialogResult = DialogResult.Cancel
+                                                                  End Sub)
+                                                End Sub
+                             manage.FilerUc1.btnEditFilerDetails.PerformClick()
+                             Assert.Equal({True, True}, {ownerEnabled, host.Enabled})
+                         End Sub, Sub() SavedPayer())
+    End Sub
+
+    <Fact>
     Public Sub StateIdInTheWrongFormatIsRefusedWithItsMessage()
         WithManageWindow(Sub(host, manage, watcher)
                              SaveOregonId(manage, watcher, "1234-56")
