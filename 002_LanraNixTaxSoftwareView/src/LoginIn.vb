@@ -113,9 +113,9 @@ Public Class LoginIn
             Dim accountResult = VerifyUserAccount(apiwebsite, efileSite, txtEmail.Text, ProductKey)
             Select Case accountResult
                 Case "InValidUser"
-                    ' Hidden rather than closed before the modal account-creation dialog. The
-                    ' typed email carries over to its first step.
-                    Me.Hide()
+                    ' Ends this dialog; the account-creation dialog takes its place. The typed
+                    ' email carries over to its first step.
+                    Me.DialogResult = DialogResult.Cancel
                     Dim createAcc = New CreateAcount(_currMdiHostVm)
                     createAcc.CreateAccountStep11.txtEmail.Text = txtEmail.Text
                     createAcc.StartPosition = FormStartPosition.CenterParent
@@ -123,14 +123,13 @@ Public Class LoginIn
                     Return
                 Case "ValidUserNoPass"
                     MsgBox("We've sent you an email confirmation.  Click the provided link in the email to continue setting up your account.  If you did not receive this email, please try creating your account again.  If you still experience issues, please contact us.", vbInformation, "E-file Account Setup")
-                    ' Dispose closes the dialog, so the caller must not show this instance again.
-                    Me.Dispose()
+                    Me.Close()
                     Return
                 Case "InactivePartnerProductKey"
                     MsgBox("E-file Access is denied.  Your product key is inactive.  Please contact support for assistance.",
                                MsgBoxStyle.Critical,
                                "E-file")
-                    Me.Dispose()
+                    Me.Close()
                     Return
                 Case "ValidUser"
                     ' The same token serves the Login call and every LandingPage request below.
@@ -157,10 +156,10 @@ Public Class LoginIn
                                 Return
                             End If
                         Else
-                            ' Hidden, not disposed, so the form stays alive while the destination
+                            ' The dialog ends when this handler returns, after the destination
                             ' window or browser page opens.
                             _currMdiHostVm.CheckEfileInfoExist()
-                            Me.Hide()
+                            Me.DialogResult = DialogResult.OK
                             Select Case MenuTitle
                                 Case "EfileProgress"
                                     Try

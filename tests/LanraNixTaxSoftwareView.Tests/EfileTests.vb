@@ -37,7 +37,7 @@ Public Class EfileTests
         Return host
     End Function
 
-    ''' <summary>LoginIn hides itself after a log in; it is disposed here, before the host.</summary>
+    ''' <summary>LoginIn ends its dialog after a log in; it is disposed here, before the host.</summary>
     Private _logIn As LoginIn
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -160,6 +160,7 @@ Public Class EfileTests
                              Assert.Contains(watcher.Seen, Function(s) s.StartsWith("E-file Log In"))
                              Assert.Contains(host.MdiChildren, Function(f) TypeOf f Is EfileForms)
                              Assert.Contains(host.MdiChildren, Function(f) TypeOf f Is EFileOnScreen)
+                             Assert.All(host.MdiChildren.Append(host), Sub(f) Assert.True(f.Enabled, f.Text))
                              Assert.NotEqual("", WebApiCall.SessionToken)
                              Finish(host)
                          End Using
