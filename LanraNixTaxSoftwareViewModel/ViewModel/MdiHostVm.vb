@@ -237,13 +237,13 @@ Namespace ViewModel
 
         Public ReadOnly Property IsEfileAvailable As Boolean
             Get
-                Return SoftwareVersion <> ApplicationPermissionEnum.ACA
+                Return True
             End Get
         End Property
 
         Public ReadOnly Property IsAcaEfileAvailable As Boolean
             Get
-                Return SoftwareVersion = ApplicationPermissionEnum.ACA
+                Return True
             End Get
         End Property
 
