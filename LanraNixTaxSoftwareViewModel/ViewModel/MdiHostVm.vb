@@ -235,17 +235,8 @@ Namespace ViewModel
         Public ReadOnly Property NoInternetButton As String = "Continue"
         Public ReadOnly Property InternetConnection As String = "Your computer is not connected to the Internet. Please connect and try again."
 
-        Public ReadOnly Property IsEfileAvailable As Boolean
-            Get
-                Return True
-            End Get
-        End Property
-
-        Public ReadOnly Property IsAcaEfileAvailable As Boolean
-            Get
-                Return True
-            End Get
-        End Property
+        Public ReadOnly Property IsEfileAvailable As Boolean = True
+        Public ReadOnly Property IsAcaEfileAvailable As Boolean = True
 
         Public ReadOnly Property EfileAvailable As String = "E-filing is not available in this version."
         Public ReadOnly Property EfileAcaAvailable As String = "E-filing of ACA forms is not available in this version."
