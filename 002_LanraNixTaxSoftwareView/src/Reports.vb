@@ -150,20 +150,29 @@ Public Class Reports
             g.DrawString($"{BaseVm.SoftwareTitle}    {Date.Now:d}    Page {_pageNo}", normal, Brushes.Black, area.Left, area.Top + 28)
             Dim widths = Enumerable.Range(0, _report.Headers.Length).Select(Function(c) 6 + Math.Max(g.MeasureString(_report.Headers(c), bold).Width,
                 _report.Rows.Select(Function(r) g.MeasureString(r(c), normal).Width).DefaultIfEmpty(0).Max())).ToArray()
-            widths(Array.IndexOf(widths, widths.Max())) -= Math.Max(0, widths.Sum() - area.Width)
+            ' Too wide for the page: the short columns keep their width and the long ones share what is left.
+            Dim room = CSng(area.Width)
+            Dim ordered = Enumerable.Range(0, widths.Length).OrderBy(Function(c) widths(c)).ToArray()
+            For i = 0 To ordered.Length - 1
+                widths(ordered(i)) = Math.Min(widths(ordered(i)), room / (ordered.Length - i))
+                room -= widths(ordered(i))
+            Next
             Dim lefts = widths.Select(Function(wd, c) area.Left + CInt(area.Width * widths.Take(c).Sum() / widths.Sum())).ToArray()
             Dim lineH = 16.0F
+            Dim cellWidth = Function(c As Integer) If(c < widths.Length - 1, lefts(c + 1), area.Right) - lefts(c) - 4
+            ' A row is as tall as its tallest cell, a long cell wrapping inside its column.
+            Dim rowHeight = Function(cells As String(), f As Font) cells.Select(Function(t, c) g.MeasureString(t, f, CInt(cellWidth(c))).Height).Max() + 4
             Dim y = area.Top + 50.0F
             Dim drawRow = Sub(cells As String(), f As Font)
+                              Dim h = rowHeight(cells, f)
                               For c = 0 To cells.Length - 1
-                                  Dim right = If(c < cells.Length - 1, lefts(c + 1), area.Right)
-                                  TaxPrint.DrawFitted(g, cells(c), f, lefts(c), y, right - lefts(c) - 4)
+                                  g.DrawString(cells(c), f, Brushes.Black, New RectangleF(lefts(c), y, cellWidth(c), h))
                               Next
-                              y += lineH
+                              y += h
                           End Sub
             drawRow(_report.Headers, bold)
             g.DrawLine(Pens.Black, area.Left, y, area.Right, y)
-            While _row < _report.Rows.Count AndAlso y + lineH < area.Bottom
+            While _row < _report.Rows.Count AndAlso y + rowHeight(_report.Rows(_row), normal) < area.Bottom
                 drawRow(_report.Rows(_row), normal)
                 _row += 1
             End While

@@ -211,9 +211,9 @@ Public Class PrintTests
                      End Sub)
     End Sub
 
-    ''' <summary>The master report's page as Preview draws it (PNG).</summary>
-    Private Shared Function MasterPage() As Byte()
-        Dim rep = OpenReport(New MdiHostVm().ReportMaster)
+    ''' <summary>The report's first page as Preview draws it (PNG).</summary>
+    Private Shared Function ReportPage(name As String) As Byte()
+        Dim rep = OpenReport(name)
         Using watcher As New DialogWatcher("Close")
             rep.cmdPreview.PerformClick()
         End Using
@@ -228,19 +228,29 @@ Public Class PrintTests
     End Function
 
     <Fact>
-    Public Sub TheMasterReportDrawsWholeTinsAndNames()
+    Public Sub TheReportsDrawWholeTinsNamesAndAddresses()
         UiThread.Run(Sub()
                          TestHost.NewDatabase()
                          TestHost.UpdateDatabase()
                          Dim payer = AddPayer("Acme Widgets LLC", "12-3456789")
                          AddInt(AddRecipient(payer, "Maria Lopez", "444-55-6666", "Arlington Heights Village", "60004"), payer, 10D)
-                         ' The page changes with the TIN's last digit and the name's last letter: they are drawn.
-                         Dim whole = MasterPage()
-                         Db.UpdateDetails("UPDATE BusinessEntity SET TaxId = @t WHERE EntityName1 = 'Acme Widgets LLC';", BaseVm.Params("@t", DataEncryption.Encrypt("12-3456788")))
-                         Dim otherTin = MasterPage()
-                         Db.UpdateDetails("UPDATE BusinessEntity SET PersNameFirst = 'Maria Lopes' WHERE PersNameFirst = 'Maria Lopez';")
-                         Assert.NotEqual(whole, otherTin)
-                         Assert.NotEqual(otherTin, MasterPage())
+                         AddRecipient(payer, "Northwind Traders Incorporated", "555-66-7777")
+                         Db.UpdateDetails("UPDATE BusinessEntity SET EntityName2 = PersNameFirst, PersNameFirst = NULL WHERE PersNameFirst LIKE 'Northwind%';")
+                         ' The pages of the master report and the payer list change with the last character of a TIN, a name,
+                         ' an address and a company name: they are drawn.
+                         Dim vm As New MdiHostVm()
+                         Dim pages = Function() {ReportPage(vm.ReportMaster), ReportPage(vm.ReportPayerList)}
+                         Dim before = pages()
+                         For Each change In {"UPDATE BusinessEntity SET TaxId = @t WHERE EntityName1 = 'Acme Widgets LLC';",
+                                             "UPDATE BusinessEntity SET PersNameFirst = 'Maria Lopes' WHERE PersNameFirst = 'Maria Lopez';",
+                                             "UPDATE BusinessEntity SET AddressPostalCode = '60005' WHERE AddressPostalCode = '60004';",
+                                             "UPDATE BusinessEntity SET EntityName2 = 'Northwind Traders Incorporatex' WHERE EntityName2 LIKE 'Northwind%';"}
+                             Db.UpdateDetails(change, BaseVm.Params("@t", DataEncryption.Encrypt("12-3456788")))
+                             Dim after = pages()
+                             Assert.NotEqual(before(0), after(0))
+                             Assert.NotEqual(before(1), after(1))
+                             before = after
+                         Next
                      End Sub)
     End Sub
 
