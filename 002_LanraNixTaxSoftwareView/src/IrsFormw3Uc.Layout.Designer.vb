@@ -30,7 +30,7 @@ Partial Class IrsFormw3Uc
     Private Sub InitializeComponent()
         SuspendLayout()
         Name = "IrsFormw3Uc"
-        Size = New Size(880, 640)
+        Size = New Size(880, 684)
 
         Label9 = New Label : Put(Me, Label9, "Label9", "Form W-3 Transmittal of Wage and Tax Statements", 4, 4, 330, 18)
         lblFormYear = New Label : Put(Me, lblFormYear, "lblFormYear", "", 340, 4, 60, 18)
