@@ -126,7 +126,7 @@ Partial Class IrsForm1099Buc
         txtStateTaxWithheld2 = New TextBox : Place(Panel30, txtStateTaxWithheld2, "txtStateTaxWithheld2", "", 4, 45, 282, 20) : txtStateTaxWithheld2.TextAlign = HorizontalAlignment.Right
         lblEfileMsg = New Label : Place(Me, lblEfileMsg, "lblEfileMsg", "", 4, 884, 880, 16)
         lbNotice = New Label : Place(Me, lbNotice, "lbNotice", "", 4, 902, 880, 30)
-        lblClientId = New TextBox : Place(Me, lblClientId, "lblClientId", "", 4, 934, 880, 14)
+        lblClientId = New TextBox : Place(Me, lblClientId, "lblClientId", "", 4, 934, 880, 14) : lblClientId.Visible = False
         ' Declared by the form's pieces with no place on this layout: created, named and hidden
         TextBox2 = New TextBox With {.Name = "TextBox2", .Visible = False} : Controls.Add(TextBox2)
         Label39 = New Label With {.Name = "Label39", .Visible = False} : Controls.Add(Label39)
