@@ -102,15 +102,15 @@ namespace LanraNix.Utilities
         {
             // State code whose per-state filing flags get cleared on both form tables.
             var hasState = "DE";
-            // For W-2 both updates set IsStateFiling1, including the one matched on StateCode2,
-            // whereas the 1099-MISC pair sets flags 1 and 2. Any row that does not match the state
+            // For W-2, as for the 1099-MISC pair, the updates clear flags 1 and 2 according to
+            // which state code matches. Any row that does not match the state
             // is left untouched.
             return
                   "BEGIN TRANSACTION;\r\n" +
                     "                    UPDATE IrsFormData1099Misc SET IsStateFiling1 = 0 WHERE StateCode01 = '" + hasState + "';\r\n" +
                     "                    UPDATE IrsFormData1099Misc SET IsStateFiling2 = 0 WHERE StateCode02 = '" + hasState + "';\r\n" +
                     "                    UPDATE IrsFormDataW2 SET IsStateFiling1 = 0 WHERE StateCode1 = '" + hasState + "';\r\n" +
-                    "                    UPDATE IrsFormDataW2 SET IsStateFiling1 = 0 WHERE StateCode2 = '" + hasState + "';\r\n" +
+                    "                    UPDATE IrsFormDataW2 SET IsStateFiling2 = 0 WHERE StateCode2 = '" + hasState + "';\r\n" +
                     "                    COMMIT;";
         }
 
@@ -118,13 +118,11 @@ namespace LanraNix.Utilities
         public static string UpdateEfile4Biz()
         {
             // Order matters here: ErrorLink is cleared by matching on the old website value, so it
-            // has to be cleared before PartnerWebsite is rewritten, not after. As the statements
-            // stand, the first UPDATE has already changed the website, so the second matches no
-            // rows.
+            // has to be cleared before PartnerWebsite is rewritten, not after.
             return
                 "BEGIN TRANSACTION;\r\n" +
-                "                UPDATE Preparer SET PartnerWebsite = 'portal.online.example' WHERE PartnerWebsite = 'legacy.filing.example';\r\n" +
                 "                UPDATE Preparer SET ErrorLink = '' WHERE PartnerWebsite = 'legacy.filing.example';\r\n" +
+                "                UPDATE Preparer SET PartnerWebsite = 'portal.online.example' WHERE PartnerWebsite = 'legacy.filing.example';\r\n" +
                 "                COMMIT;";
         }
 
