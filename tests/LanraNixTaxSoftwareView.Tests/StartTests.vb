@@ -35,6 +35,8 @@ Public Class StartTests
                          TestHost.EnsureServices()
                          TestHost.NewDatabase(edition:=1)
                          Dim vm As New MdiHostVm()
+                         vm.UpdateDetails("UPDATE Preparer SET PartnerWebsite = 'legacy.filing.example', ErrorLink = 'legacy.filing.example/errors';
+                             INSERT INTO IrsFormDataW2 (StateCode1, StateCode2, IsStateFiling1, IsStateFiling2) VALUES ('GA', 'DE', 1, 1);")
                          Using watcher As New DialogWatcher()
                              Dim host = StartHost(watcher)
                              Assert.Equal("2023 LaserLink Software by LanraNix", host.Text)
@@ -46,6 +48,8 @@ Public Class StartTests
                          Assert.Equal(28L, vm.GetValue("SELECT COUNT(*) FROM SoftwareProductKey;"))
                          Assert.Equal(32L, vm.GetValue("SELECT COUNT(*) FROM FilingDeadlines;"))
                          Assert.Equal(1L, vm.GetValue("SELECT COUNT(*) FROM sqlite_master WHERE name = 'TopDomainList';"))
+                         Assert.Equal({"portal.online.example", ""}, {vm.GetValue("SELECT PartnerWebsite FROM Preparer;"), vm.GetValue("SELECT ErrorLink FROM Preparer;")})
+                         Assert.Equal({True, False}, {CBool(vm.GetValue("SELECT IsStateFiling1 FROM IrsFormDataW2;")), CBool(vm.GetValue("SELECT IsStateFiling2 FROM IrsFormDataW2;"))})
                      End Sub)
     End Sub
 
