@@ -3,9 +3,9 @@
 # Usage: ./run.sh [LaserLink|TaxRight|ACA]   (the edition is kept in the database's Setting row)
 set -e
 cd "$(dirname "$0")"
-dotnet build 002_LanraNixTaxSoftwareView/src/LanraNixTaxSoftwareView.vbproj -nologo -v q
+dotnet build LanraNixTaxSoftwareView/LanraNixTaxSoftwareView.vbproj -nologo -v q
 . ./stubs/env.sh
-app=002_LanraNixTaxSoftwareView/src/bin/Debug/net48
+app=LanraNixTaxSoftwareView/bin/Debug/net48
 [ -f "$app/TaxSoftware.db" ] || sqlite3 "$app/TaxSoftware.db" < "$app/Database/TaxSoftware.sql"
 case "${1:-}" in
   LaserLink) sqlite3 "$app/TaxSoftware.db" "UPDATE Setting SET SoftwareId = 1;" ;;

@@ -23,7 +23,7 @@ Public Module TestHost
         Dim folder = Path.Combine(Path.GetTempPath(), "lanranix-tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         AppDomain.CurrentDomain.SetData("DataDirectory", folder)
-        Dim schema = File.ReadAllText(Path.Combine(RepoRoot, "002_LanraNixTaxSoftwareView", "src", "Database", "TaxSoftware.sql"))
+        Dim schema = File.ReadAllText(Path.Combine(RepoRoot, "LanraNixTaxSoftwareView", "Database", "TaxSoftware.sql"))
         Dim vm As New BaseVm()
         vm.UpdateDetails(schema)
         vm.UpdateDetails("UPDATE Setting SET SoftwareId = @e; UPDATE Preparer SET IsRegistered = @r, hasTutorials = 0;",
