@@ -24,7 +24,7 @@ namespace LanraNix.Utilities
         public static DataSet ExecuteSqLiteDataset(string connectionString, string sql, IDictionary<string, object> parameters)
         {
             var ds = new DataSet();
-            using (var conn = Open(connectionString))
+            using (var conn = NewConnection(connectionString))
             using (var cmd = CreateCommand(conn, sql, parameters))
             using (var adapter = new SQLiteDataAdapter(cmd))
             {
@@ -39,7 +39,7 @@ namespace LanraNix.Utilities
         /// </summary>
         public static int ExecuteSqLiteNonQuery(string connectionString, string sql, IDictionary<string, object> parameters = null)
         {
-            using (var conn = Open(connectionString))
+            using (var conn = NewConnection(connectionString))
             using (var cmd = CreateCommand(conn, sql, parameters))
             {
                 conn.Open();
@@ -63,7 +63,7 @@ namespace LanraNix.Utilities
             return path.Replace("|DataDirectory|", folder.TrimEnd('/', '\\') + System.IO.Path.DirectorySeparatorChar);
         }
 
-        private static SQLiteConnection Open(string connectionString)
+        private static SQLiteConnection NewConnection(string connectionString)
         {
             var builder = new SQLiteConnectionStringBuilder(connectionString);
             builder.DataSource = ExpandDataDirectory(builder.DataSource);

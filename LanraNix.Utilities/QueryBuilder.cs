@@ -101,16 +101,16 @@ namespace LanraNix.Utilities
         public static string RemoveDirectStateFiling()
         {
             // State code whose per-state filing flags get cleared on both form tables.
-            var hasState = "DE";
+            var stateCode = "DE";
             // For W-2, as for the 1099-MISC pair, the updates clear flags 1 and 2 according to
             // which state code matches. Any row that does not match the state
             // is left untouched.
             return
                   "BEGIN TRANSACTION;\r\n" +
-                    "                    UPDATE IrsFormData1099Misc SET IsStateFiling1 = 0 WHERE StateCode01 = '" + hasState + "';\r\n" +
-                    "                    UPDATE IrsFormData1099Misc SET IsStateFiling2 = 0 WHERE StateCode02 = '" + hasState + "';\r\n" +
-                    "                    UPDATE IrsFormDataW2 SET IsStateFiling1 = 0 WHERE StateCode1 = '" + hasState + "';\r\n" +
-                    "                    UPDATE IrsFormDataW2 SET IsStateFiling2 = 0 WHERE StateCode2 = '" + hasState + "';\r\n" +
+                    "                    UPDATE IrsFormData1099Misc SET IsStateFiling1 = 0 WHERE StateCode01 = '" + stateCode + "';\r\n" +
+                    "                    UPDATE IrsFormData1099Misc SET IsStateFiling2 = 0 WHERE StateCode02 = '" + stateCode + "';\r\n" +
+                    "                    UPDATE IrsFormDataW2 SET IsStateFiling1 = 0 WHERE StateCode1 = '" + stateCode + "';\r\n" +
+                    "                    UPDATE IrsFormDataW2 SET IsStateFiling2 = 0 WHERE StateCode2 = '" + stateCode + "';\r\n" +
                     "                    COMMIT;";
         }
 

@@ -138,7 +138,7 @@ Public Class EfileForms
         cboSort.Items.RemoveAt(3)
     End Sub
 
-    Private Sub Rest()
+    Private Sub ResetLists()
         filerList.Clear()
         cboPayer.DataSource = Nothing
         RecipientsToEfile.DataSource = Nothing
@@ -147,12 +147,12 @@ Public Class EfileForms
 
     ''' <summary>
     ''' CheckedChanged fires on both checking and unchecking, so switching modes runs both handlers.
-    ''' Each one starts from Rest().
+    ''' Each one starts from ResetLists().
     ''' </summary>
     Private Sub SinglePayer_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SinglePayer.CheckedChanged
-        Rest()
+        ResetLists()
         cboPayer.Enabled = True
-        ' Rest() must run first. Items.Clear throws while a DataSource is bound.
+        ' ResetLists() must run first. Items.Clear throws while a DataSource is bound.
         cboPayer.Items.Clear()
         cboSort.Enabled = True
         If Me.Text.Contains("Export") Then
@@ -187,7 +187,7 @@ Public Class EfileForms
 
     Private Sub MultiplePayer_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles MultiplePayer.CheckedChanged
         cboPayer.Enabled = False
-        Rest()
+        ResetLists()
         cboSort.Enabled = False
         If Me.Text.Contains("Export") Then
             If MultiplePayer.Checked Then
@@ -197,7 +197,7 @@ Public Class EfileForms
             cboForm.Enabled = False
             labSelectToEfile.Text = Selected & _strFilers & ToExport
             labSelectEfiled.Text = _strFilers & Exported
-            ' Safe to clear only because Rest() above has already unbound cboPayer.
+            ' Safe to clear only because ResetLists() above has already unbound cboPayer.
             cboPayer.Items.Clear()
             ' The list handlers are attached only through AddHandler, not through Handles. They
             ' are removed here so that rebinding and clearing the selection do not run LabChange
@@ -468,7 +468,7 @@ Public Class EfileForms
                     Vm.PrepareTaxData(cboForm.SelectedItem.ToString)
                 End If
                 Vm.SelectedItem = cboForm.SelectedItem.ToString
-                ' In Multiple mode cboPayer was unbound by Rest(), so this normally stores an
+                ' In Multiple mode cboPayer was unbound by ResetLists(), so this normally stores an
                 ' empty string.
                 If cboPayer.SelectedValue IsNot Nothing Then
                     Vm.SelectedValue = cboPayer.SelectedValue.ToString
@@ -497,15 +497,15 @@ Public Class EfileForms
     ''' and E-File is enabled. With none selected it reads "10  Recipients" and E-File is disabled.
     ''' Reset is enabled only while the filed list has a selection.
     ''' </summary>
-    Private Sub LabChange(ByRef isEfiled As Integer)
+    Private Sub LabChange(ByRef selection As Integer)
         '= 2 refresh labels only
         '= 1 Efiled Selected; Efiled =0; RecipientstoEfile -1; Recipients Efiled -1
         '= 0 RecipientstoEfile Selected; RecipientstoEfile =0; Recipients Efiled -1
         'Reset to Efile and RecipientsEfiled
 
-        If isEfiled = 1 Then
+        If selection = 1 Then
             ResetToEfile()
-        ElseIf isEfiled = 0 Then
+        ElseIf selection = 0 Then
             ResetEfiled()
         End If
         If RecipientsToEfile.SelectedItems.Count > 0 Then

@@ -210,9 +210,9 @@ Public Class FilerUc
     End Sub
 
     Private Sub cmdImport_Click(sender As System.Object, e As System.EventArgs) Handles cmdImport.Click
-        Dim empiform As ExcelImport
-        empiform = New ExcelImport(Me._currMdiHostVm, Me._vm)
-        empiform.ShowDialog()
+        Dim importForm As ExcelImport
+        importForm = New ExcelImport(Me._currMdiHostVm, Me._vm)
+        importForm.ShowDialog()
 
         ' The DataSource is cleared first because Rows.Clear is not allowed while the grid is
         ' data-bound.

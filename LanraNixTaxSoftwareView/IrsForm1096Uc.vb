@@ -155,18 +155,18 @@ Partial Public Class IrsForm1096Uc
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City = Vm.DtFiler.Rows(0).Item("AddressCity").ToString
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince = Vm.DtFiler.Rows(0).Item("AddressStateOrProvince").ToString
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode = Vm.DtFiler.Rows(0).Item("AddressPostalCode").ToString
-            Dim whaCountry As String
+            Dim countryPart As String
 
             ' For a non-US country the name goes between the state and the postal code, as "City,
             ' ST, <country>, 12345". For the US it is "City, ST 12345".
             If UCase(Vm.DtFiler.Rows(0).Item("AddressCountryCode").ToString) <> "US" Then
 
-                whaCountry = ", " & Vm.GetCountry(Vm.DtFiler.Rows(0).Item("AddressCountryCode").ToString) & ", "
+                countryPart = ", " & Vm.GetCountry(Vm.DtFiler.Rows(0).Item("AddressCountryCode").ToString) & ", "
             Else
-                whaCountry = " "
+                countryPart = " "
             End If
             txtFilerAddressCityStateZip.Text = Vm.DtFiler.Rows(0).Item(
-                "AddressCity").ToString & ", " & Vm.DtFiler.Rows(0).Item("AddressStateOrProvince").ToString & whaCountry & Vm.DtFiler.Rows(0).Item("AddressPostalCode").ToString
+                "AddressCity").ToString & ", " & Vm.DtFiler.Rows(0).Item("AddressStateOrProvince").ToString & countryPart & Vm.DtFiler.Rows(0).Item("AddressPostalCode").ToString
 
             If Vm.CurrRecipientVm.ParentFilerVm.Phone Is Nothing Then
                 Vm.CurrRecipientVm.ParentFilerVm.Phone = New PhoneNumberVm

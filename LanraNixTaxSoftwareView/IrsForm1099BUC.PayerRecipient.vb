@@ -28,8 +28,8 @@ Partial Public Class IrsForm1099Buc
         If (String.IsNullOrEmpty(txtRecipientNameLast.Text) AndAlso String.IsNullOrEmpty(txtRecipientAddressCityStateZip.Text)) Then
             Dim fc As Filer = New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, Nothing, Filer.EntityTypeEnum.F1099Recipient) With {.CheckSave = "save", .StartPosition = FormStartPosition.CenterParent}
             If (fc.ShowDialog() <> DialogResult.Cancel) Then
-                Dim dataView As DataList = TryCast(Me.ParentForm, DataList)
-                dataView.CollectingRecipients()
+                Dim parentList As DataList = TryCast(Me.ParentForm, DataList)
+                parentList.CollectingRecipients()
                 ResetPayerAndRecipientData()
 
 

@@ -53,19 +53,19 @@ Partial Public Class IrsForm1099DivUc
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode = BaseIrsFormVm.DtFiler.Rows(0).Item("AddressCountryCode").ToString()
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode = BaseIrsFormVm.DtFiler.Rows(0).Item("AddressPostalCode").ToString()
 
-            Dim BCna As String
+            Dim countryPart As String
             ' For non-US filers, the country name goes between the state and the postal code, as
             ' "City, State, Country, Postal". US filers get "Austin, TX 78701".
             If UCase(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) <> "US" Then
-                BCna = ", " & Vm.GetCountry(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) & ", "
+                countryPart = ", " & Vm.GetCountry(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) & ", "
             Else
-                BCna = " "
+                countryPart = " "
             End If
 
             ' Unlike the recipient line, this line puts the country before the postal code and is
             ' not cleaned of " ," pairs.
             txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " &
-            Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & BCna & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
+            Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & countryPart & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
 
             If Vm.CurrRecipientVm.ParentFilerVm.Phone Is Nothing Then
                 Vm.CurrRecipientVm.ParentFilerVm.Phone = New PhoneNumberVm
@@ -112,12 +112,12 @@ Partial Public Class IrsForm1099DivUc
             Vm.CurrRecipientVm.EntityAddress.StateOrProvince = BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString()
             Vm.CurrRecipientVm.EntityAddress.PostalCode = BaseIrsFormVm.DtTax.Rows(0).Item("AddressPostalCode").ToString()
             Vm.CurrRecipientVm.EntityAddress.CountryCode = BaseIrsFormVm.DtTax.Rows(0).Item("AddressCountryCode").ToString()
-            Dim BCna As String
+            Dim countryPart As String
             ' For non-US recipients, the country goes after the postal code, as "City, State,
             ' Postal, Country". US recipients get "City, State Postal".
             If UCase(BaseIrsFormVm.DtTax.Rows(0).Item("AddressCountryCode").ToString()) <> "US" Then
-                BCna = ", " & Vm.GetCountry(Vm.CurrRecipientVm.EntityAddress.CountryCode)
-                txtRecipientAddressCityStateZip.Text = BaseIrsFormVm.DtTax.Rows(0).Item("AddressCity").ToString().Trim() & ", " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString() & ", " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressPostalCode").ToString() & BCna
+                countryPart = ", " & Vm.GetCountry(Vm.CurrRecipientVm.EntityAddress.CountryCode)
+                txtRecipientAddressCityStateZip.Text = BaseIrsFormVm.DtTax.Rows(0).Item("AddressCity").ToString().Trim() & ", " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString() & ", " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressPostalCode").ToString() & countryPart
             Else
                 txtRecipientAddressCityStateZip.Text = BaseIrsFormVm.DtTax.Rows(0).Item("AddressCity").ToString().Trim() & ", " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString() & " " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressPostalCode").ToString()
             End If
@@ -131,15 +131,15 @@ Partial Public Class IrsForm1099DivUc
             Vm.CurrRecipientVm.Phone.Number = BaseIrsFormVm.DtTax.Rows(0).Item("Phone").ToString()
 
             ' This If block is to populate the recipient state number.
-            Dim BCheckState As DataTable = (New StateCodeVm).GetStateByStateCode(BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString().Trim(),
+            Dim stateRows As DataTable = (New StateCodeVm).GetStateByStateCode(BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString().Trim(),
                                                                     CInt(BaseIrsFormVm.DtFiler.Rows(0).Item("filerId").ToString()))
             ' The state and state ID are filled only when the first state box is still empty, a
             ' state record matches, and the country is US. A state the user already typed is never
             ' overwritten.
-            If txtState1.Text.Trim() = "" AndAlso BCheckState.Rows.Count > 0 AndAlso
+            If txtState1.Text.Trim() = "" AndAlso stateRows.Rows.Count > 0 AndAlso
                 BaseIrsFormVm.DtTax.Rows(0).Item("AddressCountryCode").ToString.ToUpper().Trim() = "US" Then
                 txtState1.Text = BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString.ToUpper.Trim
-                txtStateIDNo1.Text = BCheckState.Rows(0).Item("StateID").ToString.Trim
+                txtStateIDNo1.Text = stateRows.Rows(0).Item("StateID").ToString.Trim
             End If
 
             ' The account number defaults to ControlId only when the box is empty, so an existing

@@ -138,10 +138,10 @@ Partial Public Class IrsForm1099GUc
             End If
             ' After the dialog, SaveData is called in "return" mode. An empty result list is the
             ' signal to reload the grid and show its first row.
-            Dim nullValue As List(Of KeyValuePair(Of String, String))
+            Dim errors As List(Of KeyValuePair(Of String, String))
             modFiler.CheckSave = "return"
-            nullValue = modFiler.SaveData()
-            If nullValue.Count = 0 Then
+            errors = modFiler.SaveData()
+            If errors.Count = 0 Then
                 ctl1.CollectingRecipients()
                 If ctl1.dgvRecipFormsNotReadyForFiling.Rows.Count > 0 Then
                     Dim fillValue1

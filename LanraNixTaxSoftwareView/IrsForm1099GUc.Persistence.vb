@@ -63,21 +63,21 @@ Partial Public Class IrsForm1099GUc
     End Sub
 
     Public Sub Delete()
-        ' Delete requires the parent form to be a DataList, because lf is used below without a
+        ' Delete requires the parent form to be a DataList, because parentList is used below without a
         ' check.
-        Dim lf = TryCast(Me.ParentForm, DataList)
+        Dim parentList = TryCast(Me.ParentForm, DataList)
         Me.Vm.Delete()
         ' The record is deleted before the recipient list is rebuilt, so the rebuilt list no
         ' longer contains it.
-        lf.CollectingRecipients()
+        parentList.CollectingRecipients()
         Me.ResetTaxData()
         Me.ResetPayerAndRecipientData()
         BChange = False
 
         ' Editing and saving stay off until SetNewViewModel or SetViewModel loads a recipient and
         ' re-enables this control.
-        lf.IrsForm1099Guc1.Enabled = False
-        lf.btnSave.Enabled = False
+        parentList.IrsForm1099Guc1.Enabled = False
+        parentList.btnSave.Enabled = False
         Me.Enabled = False
         BChange = False
     End Sub

@@ -53,10 +53,10 @@ Partial Public Class IrsForm1099MiscUc
         ' Any keystroke may change the state code, so direct filing is unchecked before its
         ' availability is worked out again.
         chkStateFiling2.CheckState = CheckState.Unchecked
-        Dim dtState As New StateCodeVm()
-        If dtState.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count > 0 Then
+        Dim stateVm As New StateCodeVm()
+        If stateVm.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count > 0 Then
             ' The stored State ID comes from the first matching row, trimmed.
-            txtStateId2.Text = dtState.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows(0).Item("StateID").ToString.Trim()
+            txtStateId2.Text = stateVm.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows(0).Item("StateID").ToString.Trim()
         End If
         EnabledStateDirect()
     End Sub
@@ -65,9 +65,9 @@ Partial Public Class IrsForm1099MiscUc
         ' Any keystroke may change the state code, so direct filing is unchecked before its
         ' availability is worked out again.
         chkStateFiling1.CheckState = CheckState.Unchecked
-        Dim dtState As New StateCodeVm()
-        If dtState.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
-            txtStateId1.Text = dtState.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows(0).Item("StateID").ToString.Trim()
+        Dim stateVm As New StateCodeVm()
+        If stateVm.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
+            txtStateId1.Text = stateVm.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows(0).Item("StateID").ToString.Trim()
         End If
         EnabledStateDirect()
     End Sub

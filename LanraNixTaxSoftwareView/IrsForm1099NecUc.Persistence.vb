@@ -65,19 +65,19 @@ Partial Public Class IrsForm1099NecUc
 
     Public Sub Delete()
         ' The parent form must be a DataList, since TryCast gives Nothing for any other form.
-        Dim tempData As DataList = TryCast(Me.ParentForm, DataList)
+        Dim parentList As DataList = TryCast(Me.ParentForm, DataList)
 
         ' The record is deleted before CollectingRecipients so the refreshed list no longer holds
         ' it.
         Vm.Delete()
 
-        tempData.CollectingRecipients()
+        parentList.CollectingRecipients()
         ResetTaxData()
         ResetPayerAndRecipientData()
         ' The form and Save stay disabled until SetNewViewModel or SetViewModel loads another
         ' recipient.
-        tempData.IrsForm1099NecUc1.Enabled = False
-        tempData.btnSave.Enabled = False
+        parentList.IrsForm1099NecUc1.Enabled = False
+        parentList.btnSave.Enabled = False
         Me.Enabled = False
 
         BChange = False

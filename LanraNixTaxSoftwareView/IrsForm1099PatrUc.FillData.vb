@@ -40,17 +40,17 @@ Partial Public Class IrsForm1099PatrUc
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince = BaseIrsFormVm.DtFiler.Rows(0).Item("AddressStateOrProvince").ToString()
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode = BaseIrsFormVm.DtFiler.Rows(0).Item("AddressCountryCode").ToString()
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode = BaseIrsFormVm.DtFiler.Rows(0).Item("AddressPostalCode").ToString()
-            Dim bforeigncity As String = ""
+            Dim countryPart As String = ""
             ' Foreign filers show "City, State, Country, Postal". US filers show "City, State
             ' Postal". The comparison ignores case, so "us" also counts as US.
             If UCase(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) <> "US" Then
-                bforeigncity = ", " & Vm.GetCountry(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) + ", "
+                countryPart = ", " & Vm.GetCountry(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) + ", "
             Else
-                bforeigncity = " "
+                countryPart = " "
             End If
             txtFilerAddressCityStateZip.Text = _
                 Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " & _
-                Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & bforeigncity & _
+                Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & countryPart & _
                 Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
 
             If Vm.CurrRecipientVm.ParentFilerVm.Phone Is Nothing Then
@@ -99,8 +99,8 @@ Partial Public Class IrsForm1099PatrUc
             ' State Postal". This order differs from the filer line, which puts the country before
             ' the postal code.
             If UCase(BaseIrsFormVm.DtTax.Rows(0).Item("AddressCountryCode").ToString()) <> "US" Then
-                Dim bforegcity As String = ", " & Vm.GetCountry(Vm.CurrRecipientVm.EntityAddress.CountryCode)
-                txtRecipientAddressCityStateZip.Text = BaseIrsFormVm.DtTax.Rows(0).Item("AddressCity").ToString() & ", " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString() & ", " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressPostalCode").ToString() & bforegcity
+                Dim countryPart As String = ", " & Vm.GetCountry(Vm.CurrRecipientVm.EntityAddress.CountryCode)
+                txtRecipientAddressCityStateZip.Text = BaseIrsFormVm.DtTax.Rows(0).Item("AddressCity").ToString() & ", " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString() & ", " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressPostalCode").ToString() & countryPart
             Else
                 txtRecipientAddressCityStateZip.Text = BaseIrsFormVm.DtTax.Rows(0).Item("AddressCity").ToString() & ", " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString() & " " & BaseIrsFormVm.DtTax.Rows(0).Item("AddressPostalCode").ToString()
             End If

@@ -68,7 +68,7 @@ Partial Public Class IrsForm1099PatrUc
     ''' This filter on the control itself lets through only letters, backspace, space and the
     ''' apostrophe. Every other key is marked handled and dropped.
     ''' </summary>
-    Private Sub IrsForm1099ptarUC_KeyPressletter(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub IrsForm1099PatrUc_KeyPressLetter(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If Not Char.IsLetter(e.KeyChar) AndAlso e.KeyChar <> Chr(Keys.Back) AndAlso e.KeyChar <> Chr(Keys.Space) AndAlso e.KeyChar <> "'"c Then
             e.Handled = True
         End If
@@ -120,13 +120,13 @@ Partial Public Class IrsForm1099PatrUc
 
                     datalistform.dgvRecipFormsNotReadyForFiling.Rows(0).Selected = True
 
-                    Dim recipIdArr As Object = datalistform.dgvRecipFormsNotReadyForFiling.SelectedRows(0).Cells(0).Value
+                    Dim recipientId As Object = datalistform.dgvRecipFormsNotReadyForFiling.SelectedRows(0).Cells(0).Value
                     Vm.RecipientId = CInt(datalistform.dgvRecipFormsNotReadyForFiling.SelectedRows(0).Cells(0).Value)
                     ' Setting CurrentCell as well as Selected keeps the grid's current row on the
                     ' row just read.
                     datalistform.dgvRecipFormsNotReadyForFiling.CurrentCell = datalistform.dgvRecipFormsNotReadyForFiling.Item(1, 0)
 
-                    Vm.RetrieveRecipientData(recipIdArr, datalistform.SelectedFiler.Id)
+                    Vm.RetrieveRecipientData(recipientId, datalistform.SelectedFiler.Id)
                     FillData()
                     Exit Sub
                 End If
@@ -154,9 +154,9 @@ Partial Public Class IrsForm1099PatrUc
                 datalistform.dgvRecipFormsReadyForFiling.Rows(_readyFillNum).Selected = True
                 datalistform.dgvRecipFormsReadyForFiling.CurrentCell = datalistform.dgvRecipFormsReadyForFiling.Item(1, _readyFillNum)
 
-                Dim recipIdArr As Object = datalistform.dgvRecipFormsReadyForFiling.SelectedRows(0).Cells(0).Value
+                Dim recipientId As Object = datalistform.dgvRecipFormsReadyForFiling.SelectedRows(0).Cells(0).Value
                 Vm.RecipientId = CInt(datalistform.dgvRecipFormsReadyForFiling.SelectedRows(0).Cells(0).Value)
-                Vm.RetrieveRecipientData(recipIdArr, datalistform.SelectedFiler.Id)
+                Vm.RetrieveRecipientData(recipientId, datalistform.SelectedFiler.Id)
                 FillData()
 
                 Exit Sub

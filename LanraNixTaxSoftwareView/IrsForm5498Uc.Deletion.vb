@@ -248,8 +248,8 @@ Partial Public Class IrsForm5498Uc
                     ' the cleared fields consistent.
                     chkIsCorrected.Checked = True
                     ResetTaxDataForCorrection()
-                    Dim got As New CorrectMessage
-                    got.ShowDialog((Me))
+                    Dim notice As New CorrectMessage
+                    notice.ShowDialog((Me))
                 Else
                     chkIsVoid.CheckState = 0
                     ret = False

@@ -98,9 +98,9 @@ Partial Public Class IrsForm5498Uc
         AddHandler Me.txtAmtRepayments.KeyPress, AddressOf AmtBox_KeyPress
         AddHandler Me.txtAmtAssetFairMarket.KeyPress, AddressOf AmtBox_KeyPress
 
-        AddHandler Me.txtCodePostponed.Leave, AddressOf StateBox_Leave
-        AddHandler Me.txtCodeRepayments.Leave, AddressOf StateBox_Leave
-        AddHandler Me.txtCodeAsset.Leave, AddressOf StateBox_Leave
+        AddHandler Me.txtCodePostponed.Leave, AddressOf CodeBox_Leave
+        AddHandler Me.txtCodeRepayments.Leave, AddressOf CodeBox_Leave
+        AddHandler Me.txtCodeAsset.Leave, AddressOf CodeBox_Leave
 
         AddHandler Me.txtAmtIraContributions.Leave, AddressOf AmtBox_Leave
         AddHandler Me.txtAmtRollover.Leave, AddressOf AmtBox_Leave
@@ -129,7 +129,7 @@ Partial Public Class IrsForm5498Uc
         End If
     End Sub
 
-    Private Sub StateBox_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CodeBox_Leave(ByVal sender As Object, ByVal e As EventArgs)
         Dim txtBox As System.Windows.Forms.TextBox
         txtBox = DirectCast(sender, System.Windows.Forms.TextBox)
         Dim sData As String = txtBox.Text

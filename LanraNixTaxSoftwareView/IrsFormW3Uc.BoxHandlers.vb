@@ -61,7 +61,7 @@ Partial Public Class IrsFormw3Uc
         ' amount boxes are not wired here.
         AddHandler txtIncomeBySickPay.Leave, AddressOf AmtBox_Leave
 
-        AddHandler cbIsThirdPartySickPay.MouseUp, AddressOf cbIsThirdPartySickPay_CheckedChanged
+        AddHandler cbIsThirdPartySickPay.MouseUp, AddressOf cbIsThirdPartySickPay_MouseUp
 
         AddHandler txtContactPerson.Click, AddressOf ReadOnly_Click
         AddHandler txtPhoneNum.Click, AddressOf ReadOnly_Click
@@ -322,10 +322,9 @@ Partial Public Class IrsFormw3Uc
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this is wired to MouseUp, so the click has already toggled the box
-    ''' when it runs.
+    ''' Wired to MouseUp, so the click has already toggled the box when it runs.
     ''' </summary>
-    Private Sub cbIsThirdPartySickPay_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbIsThirdPartySickPay_MouseUp(sender As Object, e As EventArgs)
         If Not TryCast(ParentForm, DataList).cbGetEfile.Text.Contains("Paper") Then
             sender.checked = Not sender.checked
             MsgBox("The 'Paper' filing method must be selected in order to edit this field.", MsgBoxStyle.Exclamation, "W-3")

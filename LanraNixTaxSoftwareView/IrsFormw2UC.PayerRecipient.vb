@@ -183,11 +183,11 @@ Partial Public Class IrsFormw2Uc
             End If
 
             recipientAddress.CheckSave = "return"
-            Dim listRecipientRequiredNull = recipientAddress.SaveData()
+            Dim errors = recipientAddress.SaveData()
 
             ' Only an empty result list triggers a reload. The panel then shows the first
             ' not-ready row, whichever recipient was just added.
-            If listRecipientRequiredNull.Count = 0 Then
+            If errors.Count = 0 Then
                 dataListForm.CollectingRecipients()
 
                 If dataListForm.dgvRecipFormsNotReadyForFiling.Rows.Count > 0 Then

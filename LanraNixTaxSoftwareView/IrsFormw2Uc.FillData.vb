@@ -104,13 +104,13 @@ Partial Public Class IrsFormw2Uc
       Dim objState As StateCodeVm = New StateCodeVm()
       ' This reads the filer table's first row, so it expects DtFiler to have at least one row
       ' here.
-      Dim StateID As DataTable = objState.GetStateByStateCode(BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString().Trim(), CInt(BaseIrsFormVm.DtFiler.Rows(0).Item("filerId").ToString()))
+      Dim stateRows As DataTable = objState.GetStateByStateCode(BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString().Trim(), CInt(BaseIrsFormVm.DtFiler.Rows(0).Item("filerId").ToString()))
       'TP-1811
       If Me.txtStateCode1.Text = "" Then
-        If StateID.Rows.Count > 0 Then
+        If stateRows.Rows.Count > 0 Then
           If BaseIrsFormVm.DtTax.Rows(0).Item("AddressCountryCode").ToString.ToUpper.Trim() = "US" Then
             Me.txtStateCode1.Text = BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString.ToUpper.Trim()
-            Me.txtStateId1.Text = StateID.Rows(0).Item("StateID").ToString().Trim()
+            Me.txtStateId1.Text = stateRows.Rows(0).Item("StateID").ToString().Trim()
           End If
         End If
       End If

@@ -157,11 +157,11 @@ Partial Public Class IrsFormw2Uc
         ' Runs on every keystroke, so a direct-filing choice never carries over to a different
         ' state code.
         chkStateFiling1.CheckState = CheckState.Unchecked
-        Dim stateBzl As New ViewModel.StateCodeVm
+        Dim stateVm As New ViewModel.StateCodeVm
         ' A matching code overwrites any state ID already typed in the box. A code with no match
         ' leaves the ID unchanged.
-        If stateBzl.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
-            txtStateId1.Text = stateBzl.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows(0)("StateID").ToString().Trim()
+        If stateVm.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
+            txtStateId1.Text = stateVm.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows(0)("StateID").ToString().Trim()
         End If
 
         EnabledStateDirectForW2()
@@ -171,9 +171,9 @@ Partial Public Class IrsFormw2Uc
     Private Sub txtStateCode2_KeyUp(sender As Object, e As KeyEventArgs) Handles txtStateCode2.KeyUp
 
         chkStateFiling2.CheckState = CheckState.Unchecked
-        Dim stateBzl As New ViewModel.StateCodeVm
-        If stateBzl.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count > 0 Then
-            txtStateId2.Text = stateBzl.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows(0)("StateID").ToString().Trim()
+        Dim stateVm As New ViewModel.StateCodeVm
+        If stateVm.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count > 0 Then
+            txtStateId2.Text = stateVm.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows(0)("StateID").ToString().Trim()
         End If
 
         EnabledStateDirectForW2()
@@ -188,10 +188,10 @@ Partial Public Class IrsFormw2Uc
             Exit Sub
         End If
 
-        Dim stateBzl As New ViewModel.StateCodeVm
+        Dim stateVm As New ViewModel.StateCodeVm
         ' For a code with no stored ID, both boxes are cleared and the StateId dialog opens
         ' modally for this payer. The rest of the handler runs only after the dialog closes.
-        If stateBzl.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count = 0 Then
+        If stateVm.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count = 0 Then
             MsgBox("Please create State Id list for this payer in the State ID form.", MsgBoxStyle.Information, "State ID List")
 
             txtStateCode1.Text = ""
@@ -201,14 +201,14 @@ Partial Public Class IrsFormw2Uc
             SId.ShowDialog(Me)
         End If
 
-        If stateBzl.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
+        If stateVm.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
 
 
             ' Fill in the stored ID only when the box is blank, so a typed ID is kept for
             ' txtStateId1_Leave to compare.
             If txtStateId1.Text.Trim = "" Then
 
-                txtStateId1.Text = stateBzl.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows(0)("StateID").ToString().Trim()
+                txtStateId1.Text = stateVm.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows(0)("StateID").ToString().Trim()
 
             End If
 
@@ -219,13 +219,13 @@ Partial Public Class IrsFormw2Uc
 
     Private Sub txtStateId1_Leave(sender As Object, e As EventArgs) Handles txtStateId1.Leave
 
-        Dim stateBzl As New ViewModel.StateCodeVm
-        If stateBzl.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
+        Dim stateVm As New ViewModel.StateCodeVm
+        If stateVm.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
             ' Only a warning is shown and the typed ID is kept. The typed value is upper-cased and
             ' the stored one is only trimmed, so a stored ID with lowercase letters never matches.
             ' A blank ID is not flagged.
             If txtStateId1.Text.Trim <> "" And _
-                txtStateId1.Text.Trim.ToUpper <> stateBzl.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows(0)("StateID").ToString().Trim() Then
+                txtStateId1.Text.Trim.ToUpper <> stateVm.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows(0)("StateID").ToString().Trim() Then
                 MsgBox("Please use the same State ID for this state.", MsgBoxStyle.Exclamation, "State ID")
             End If
 
@@ -239,8 +239,8 @@ Partial Public Class IrsFormw2Uc
             Exit Sub
         End If
 
-        Dim stateBzl As New ViewModel.StateCodeVm
-        If stateBzl.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count = 0 Then
+        Dim stateVm As New ViewModel.StateCodeVm
+        If stateVm.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count = 0 Then
             MsgBox("Please create State Id list for this payer in the State ID form.", MsgBoxStyle.Information, "State ID List")
 
             txtStateCode2.Text = ""
@@ -250,9 +250,9 @@ Partial Public Class IrsFormw2Uc
             SId.ShowDialog(Me)
         End If
 
-        If stateBzl.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count > 0 Then
+        If stateVm.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count > 0 Then
             If txtStateId2.Text.Trim = "" Then
-                txtStateId2.Text = stateBzl.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows(0)("StateID").ToString().Trim()
+                txtStateId2.Text = stateVm.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows(0)("StateID").ToString().Trim()
             End If
 
         End If
@@ -269,10 +269,10 @@ Partial Public Class IrsFormw2Uc
             Exit Sub
         End If
 
-        Dim stateBzl As New ViewModel.StateCodeVm
-        If stateBzl.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count > 0 Then
+        Dim stateVm As New ViewModel.StateCodeVm
+        If stateVm.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count > 0 Then
             If txtStateId2.Text.Trim <> "" And _
-                txtStateId2.Text.Trim.ToUpper <> stateBzl.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows(0)("StateID").ToString().Trim() Then
+                txtStateId2.Text.Trim.ToUpper <> stateVm.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows(0)("StateID").ToString().Trim() Then
                 MsgBox("Please use the same State ID for this state.", MsgBoxStyle.Exclamation, "State ID")
             End If
 

@@ -24,10 +24,10 @@ Public Class LoginIn
 
     ''' <summary>
     ''' Reads the preparer row from SQLite, so the "TaxSoftwareConnection" connection string must
-    ''' resolve. muneTitle picks the destination after login: EfileProgress, EfiledStatus,
+    ''' resolve. title picks the destination after login: EfileProgress, EfiledStatus,
     ''' EfileSite, EfileSettings or ExportPayerList. Any other value opens the e-file window.
     ''' </summary>
-    Public Sub New(ByVal currentMdiHostVm As MdiHostVm, ByVal host As Form, muneTitle As String)
+    Public Sub New(ByVal currentMdiHostVm As MdiHostVm, ByVal host As Form, title As String)
         InitializeComponent()
         _currMdiHostVm = currentMdiHostVm
         _host = host
@@ -50,7 +50,7 @@ Public Class LoginIn
         txtEmail.Text = ds.Tables(0).Rows(0)("PreparerEmail").ToString()
         txtEmail.ReadOnly = False
         txtPassword.UseSystemPasswordChar = True
-        MenuTitle = muneTitle
+        MenuTitle = title
         ' Replaces the designer's placeholder text with the current season message.
         txtError.Text = _currMdiHostVm.EfileSeasonMessage
     End Sub

@@ -194,8 +194,8 @@ Partial Class MdiHost
         ' compared in lower case.
         If Me.MdiChildren.Where(Function(child) child.Name.ToLower().Contains("datalist")).
             Select(Function(a) 1).Count <= 0 Then
-            Dim datalist As New FteCalculator()
-            datalist.ShowDialog()
+            Dim calculator As New FteCalculator()
+            calculator.ShowDialog()
         End If
 
 

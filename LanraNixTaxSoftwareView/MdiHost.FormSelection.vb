@@ -361,8 +361,8 @@ Partial Class MdiHost
         If CurrMdiHostVm.Filers.Count = 0 Then
             CurrMdiHostVm.GetFilers()
         End If
-        Dim importRfo = New ExcelImport(CurrMdiHostVm, Nothing)
-        importRfo.ShowDialog()
+        Dim importForm = New ExcelImport(CurrMdiHostVm, Nothing)
+        importForm.ShowDialog()
 
     End Sub
 
@@ -382,14 +382,14 @@ Partial Class MdiHost
         ' Unlike the other menu items, rollover does not check for an open DataList before showing
         ' its dialog.
         CloseForms()
-        Dim dataLastSale As RollOverData = New RollOverData()
+        Dim rollOverForm As RollOverData = New RollOverData()
         ' In the ACA edition the two option labels are replaced with the view model's ACA wording
         ' before the dialog is shown.
         If CurrMdiHostVm.SoftwareVersion = ApplicationPermissionEnum.ACA Then
-            dataLastSale.optAllCompanies.Text = CurrMdiHostVm.AcaRollDataAllCompanies
-            dataLastSale.optSingleCompany.Text = CurrMdiHostVm.AcaRollDataSingleCompany
+            rollOverForm.optAllCompanies.Text = CurrMdiHostVm.AcaRollDataAllCompanies
+            rollOverForm.optSingleCompany.Text = CurrMdiHostVm.AcaRollDataSingleCompany
         End If
-        dataLastSale.ShowDialog()
+        rollOverForm.ShowDialog()
     End Sub
 
 End Class

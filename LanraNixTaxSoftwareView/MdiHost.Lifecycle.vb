@@ -133,8 +133,8 @@ Partial Friend Class MdiHost
                 End If
             End If
             mnuUserGuide.Text = $"{BaseVm.SoftwareTitle} User Guide"
-            Dim objtavm As New TutorialOnScreenVm()
-            If objtavm.CheckTutorial Then
+            Dim tutorialVm As New TutorialOnScreenVm()
+            If tutorialVm.CheckTutorial Then
                 Dim frmTutorialOnScreen As New TutorialOnScreen()
                 frmTutorialOnScreen.Show()
                 CurrMdiHostVm.BTutorial = False
@@ -244,8 +244,8 @@ Partial Friend Class MdiHost
                     frmManagePayersAndRecipients.Show()
 
                 End If
-                Dim objt As New TutorialOnScreenVm
-                If objt.CheckTutorial Then
+                Dim tutorialVm As New TutorialOnScreenVm
+                If tutorialVm.CheckTutorial Then
                     Dim frmTutorial As New TutorialOnScreen()
                     frmTutorial.Show()
                     ' The form is shown before the tab indexes are set.

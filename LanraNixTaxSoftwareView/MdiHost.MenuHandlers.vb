@@ -15,9 +15,9 @@ Partial Friend Class MdiHost
         ' a message instead of propagating.
         CurrMdiHostVm.GetData()
 
-				Dim fMd As New Reports(CurrMdiHostVm)
+				Dim fRep As New Reports(CurrMdiHostVm)
 
-				fMd.ShowDialog()
+				fRep.ShowDialog()
 			Catch ex As Exception
 				MsgBox(ex.Message, MsgBoxStyle.Information, "Reports List")
 			End Try
@@ -104,10 +104,10 @@ Partial Friend Class MdiHost
       Return
     End If
     Dim md = GetMd5FromFileName(GetUpdater.Name)
-    Dim chk = New UpdateChecker(GetCurrentVersion(), GetProductId())
-    chk.CheckNewVersion()
+    Dim checker = New UpdateChecker(GetCurrentVersion(), GetProductId())
+    checker.CheckNewVersion()
     ' An empty NewVersionFile means the server reported no newer file, so nothing is downloaded.
-    If Not String.IsNullOrEmpty(chk.NewVersionFile) AndAlso Not md = GetMd5FromFileName(chk.NewVersionFile) Then
+    If Not String.IsNullOrEmpty(checker.NewVersionFile) AndAlso Not md = GetMd5FromFileName(checker.NewVersionFile) Then
       CheckNewVersion(GetCurrentVersion) 'downloads and runs the updater
     End If
   End Sub
@@ -368,14 +368,14 @@ Partial Friend Class MdiHost
 
         ' The master report ignores payer, recipient and tax form filters, so those selectors are
         ' disabled and the form list is emptied.
-        Dim fReg As New Reports(CurrMdiHostVm)
-        fReg.cboReports.Text = CurrMdiHostVm.ReportMaster
-        fReg.pnlPayer.Enabled = False
-        fReg.pnlRecipient.Enabled = False
-        fReg.cboTaxForms.Items.Clear()
-        fReg.cboTaxForms.Enabled = False
-        fReg.pnlTaxForm.Enabled = False
-        fReg.ShowDialog()
+        Dim fRep As New Reports(CurrMdiHostVm)
+        fRep.cboReports.Text = CurrMdiHostVm.ReportMaster
+        fRep.pnlPayer.Enabled = False
+        fRep.pnlRecipient.Enabled = False
+        fRep.cboTaxForms.Items.Clear()
+        fRep.cboTaxForms.Enabled = False
+        fRep.pnlTaxForm.Enabled = False
+        fRep.ShowDialog()
       Catch ex As Exception
         MsgBox(ex.Message, MsgBoxStyle.Information, "Reports List")
       End Try
@@ -387,20 +387,20 @@ Partial Friend Class MdiHost
     If MdiChildren.Where(Function(child) child.Name.ToLower.Contains("datalist")).Count <= 0 Then
       Try
         CurrMdiHostVm.GetData()
-        Dim fReg As New Reports(CurrMdiHostVm)
+        Dim fRep As New Reports(CurrMdiHostVm)
         ' ACA installs use their own title and company-list report in place of the payer list.
         If CurrMdiHostVm.SoftwareVersion = ApplicationPermissionEnum.AcaSoftware Then
-          fReg.Text = CurrMdiHostVm.AcaReportTitle
-          fReg.cboReports.Text = CurrMdiHostVm.AcaReportCompanyList
+          fRep.Text = CurrMdiHostVm.AcaReportTitle
+          fRep.cboReports.Text = CurrMdiHostVm.AcaReportCompanyList
         Else
-          fReg.cboReports.Text = CurrMdiHostVm.ReportPayerList
+          fRep.cboReports.Text = CurrMdiHostVm.ReportPayerList
         End If
-        fReg.cboReports_SelectedValueChanged(sender, e)
-        fReg.cboSort.Enabled = True
-        fReg.cmdPreview.Enabled = True
-        fReg.cboRecipient.Enabled = False
-        fReg.pnlRecipient.Enabled = False
-        fReg.ShowDialog()
+        fRep.cboReports_SelectedValueChanged(sender, e)
+        fRep.cboSort.Enabled = True
+        fRep.cmdPreview.Enabled = True
+        fRep.cboRecipient.Enabled = False
+        fRep.pnlRecipient.Enabled = False
+        fRep.ShowDialog()
       Catch ex As Exception
         MsgBox(ex.Message, MsgBoxStyle.Information, "Reports List")
 
@@ -414,10 +414,10 @@ Partial Friend Class MdiHost
     If MdiChildren.Where(Function(child) child.Name.ToLower.Contains("datalist")).Count <= 0 Then
       Try
         CurrMdiHostVm.GetData()
-        Dim fReg As New Reports(CurrMdiHostVm)
-        fReg.cboReports.Text = CurrMdiHostVm.ReportTotals
-        fReg.cboReports_SelectedValueChanged(sender, e)
-        fReg.ShowDialog()
+        Dim fRep As New Reports(CurrMdiHostVm)
+        fRep.cboReports.Text = CurrMdiHostVm.ReportTotals
+        fRep.cboReports_SelectedValueChanged(sender, e)
+        fRep.ShowDialog()
       Catch ex As Exception
         MsgBox(ex.Message, MsgBoxStyle.Information, "Reports List")
       End Try

@@ -14,7 +14,7 @@ Public Class StateId
 
         Fid = filerId
         Fein = filerEin
-        _vm.Filerld = filerId
+        _vm.FilerId = filerId
         _vm.FilerEin = filerEin
         ' The grid is filled before Load, so it already has rows when the form first shows.
         StateList()
@@ -85,7 +85,7 @@ Public Class StateId
             _vm.StateId = txtStateId.Text.Trim.ToUpper()
             _vm.StateCode = cboState.Text.Trim
             ' The filer id is set again on every save before the view model is used.
-            _vm.Filerld = Fid
+            _vm.FilerId = Fid
 
             'Id validations
             If _vm.StateCode = EnumUtil.GetEnumDescription(DirectStateFilingList.Oregon) Then

@@ -272,7 +272,7 @@ Namespace ViewModel
     Public Class StateCodeVm
         Inherits BaseVm
 
-        Public Property Filerld As Integer
+        Public Property FilerId As Integer
         Public Property FilerEin As String = String.Empty
         Public Property StateId As String = String.Empty
         Public Property StateCode As String = String.Empty
@@ -296,24 +296,24 @@ Namespace ViewModel
 
         ''' <summary>The payer's IDs: the hidden row id, the state code, the ID.</summary>
         Public Function GetStateTaxData() As DataTable
-            Return GetDetails("SELECT Id, StateCode AS [State Code], StateId AS [State ID] FROM FilerStateId WHERE FilerId = @f ORDER BY StateCode;", Params("@f", Filerld))
+            Return GetDetails("SELECT Id, StateCode AS [State Code], StateId AS [State ID] FROM FilerStateId WHERE FilerId = @f ORDER BY StateCode;", Params("@f", FilerId))
         End Function
 
         Public Function GetStateCode() As DataTable
-            Return GetDetails("SELECT Id, StateCode, StateId FROM FilerStateId WHERE FilerId = @f;", Params("@f", Filerld))
+            Return GetDetails("SELECT Id, StateCode, StateId FROM FilerStateId WHERE FilerId = @f;", Params("@f", FilerId))
         End Function
 
         Public Sub SaveStateCode()
-            UpdateDetails("INSERT INTO FilerStateId (FilerId, StateCode, StateId) VALUES (@f, @c, @s);", Params("@f", Filerld, "@c", StateCode, "@s", StateId))
+            UpdateDetails("INSERT INTO FilerStateId (FilerId, StateCode, StateId) VALUES (@f, @c, @s);", Params("@f", FilerId, "@c", StateCode, "@s", StateId))
         End Sub
 
         Public Sub UpdateStateCode()
-            UpdateDetails("UPDATE FilerStateId SET StateId = @s WHERE FilerId = @f AND StateCode = @c;", Params("@f", Filerld, "@c", StateCode, "@s", StateId))
+            UpdateDetails("UPDATE FilerStateId SET StateId = @s WHERE FilerId = @f AND StateCode = @c;", Params("@f", FilerId, "@c", StateCode, "@s", StateId))
         End Sub
 
         ''' <summary>Writes the ID into the state boxes of this payer's saved forms that name the state.</summary>
         Public Sub UpdateStateIdTaxForms()
-            Dim p = Params("@f", Filerld, "@c", StateCode, "@s", StateId)
+            Dim p = Params("@f", FilerId, "@c", StateCode, "@s", StateId)
             Dim sql As New Text.StringBuilder
             For Each t In {"IrsFormData1099b", "IrsFormData1099Div", "IrsFormData1099G", "IrsFormData1099Int", "IrsFormData1099R"}
                 sql.Append($"UPDATE {t} SET StateIDNo1 = @s WHERE FilerId = @f AND State1 = @c; UPDATE {t} SET StateIDNo2 = @s WHERE FilerId = @f AND State2 = @c; ")
