@@ -1,8 +1,7 @@
 Public Class EfileMsg
-    Public CurrMdiHostVm As New LanraNix.TaxSoftware.ViewModel.MdiHostVm 'SC-3609
+    Public CurrMdiHostVm As New LanraNix.TaxSoftware.ViewModel.MdiHostVm
 
     Private Sub btnEfile_Click(sender As Object, e As EventArgs) Handles btnEfile.Click
-        'SC-4390
         If MdiHost.Text.Contains("ACA") Then
 
             If Not CurrMdiHostVm.IsAcaEfileAvailable Then
@@ -36,8 +35,8 @@ Public Class EfileMsg
         Dim IsUsed As String = Ds.Tables(0).Rows(0)("IsUsed").ToString
         If IsUsed = "True" Then
             If CurrMdiHostVm.IsEfileSeasonEnding Then
-                CurrMdiHostVm.EfileSeasonDuration() 'SC-4779
-                Dim LoginSignIn As New LoginIn(CurrMdiHostVm, Me, "EfileSite") With {.StartPosition = FormStartPosition.CenterScreen} 'SC-4305
+                CurrMdiHostVm.EfileSeasonDuration()
+                Dim LoginSignIn As New LoginIn(CurrMdiHostVm, Me, "EfileSite") With {.StartPosition = FormStartPosition.CenterScreen}
                 LoginSignIn.ShowDialog()
             Else
                 Dim LoginSignIn As New LoginIn(CurrMdiHostVm, MdiHost, "ElectronicFiling") With {.StartPosition = FormStartPosition.CenterScreen}

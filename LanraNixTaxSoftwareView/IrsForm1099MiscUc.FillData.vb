@@ -134,7 +134,6 @@ Partial Public Class IrsForm1099MiscUc
             Me.lbId.Text = BaseIrsFormVm.DtTax.Rows(0).Item("RecipientId").ToString()
             Me.Vm.CurrRecipientVm.Id = CInt(BaseIrsFormVm.DtTax.Rows(0).Item("Id").ToString())
             Me.Vm.CurrRecipientVm.Phone.Number = BaseIrsFormVm.DtTax.Rows(0).Item("Phone").ToString()
-            'Added for Account Number Ticket # 18877 Date: 04/04/2023 
             If String.IsNullOrEmpty(txtAccountNumber.Text) Then
                 txtAccountNumber.Text = BaseIrsFormVm.DtTax.Rows(0).Item("ControlId").ToString()
             End If

@@ -105,7 +105,6 @@ Partial Public Class IrsFormw2Uc
       ' This reads the filer table's first row, so it expects DtFiler to have at least one row
       ' here.
       Dim stateRows As DataTable = objState.GetStateByStateCode(BaseIrsFormVm.DtTax.Rows(0).Item("AddressStateOrProvince").ToString().Trim(), CInt(BaseIrsFormVm.DtFiler.Rows(0).Item("filerId").ToString()))
-      'TP-1811
       If Me.txtStateCode1.Text = "" Then
         If stateRows.Rows.Count > 0 Then
           If BaseIrsFormVm.DtTax.Rows(0).Item("AddressCountryCode").ToString.ToUpper.Trim() = "US" Then
@@ -118,7 +117,6 @@ Partial Public Class IrsFormw2Uc
       If String.IsNullOrEmpty(Me.txtControlNumber.Text) Then
         Me.txtControlNumber.Text = BaseIrsFormVm.DtTax.Rows(0).Item("ControlId").ToString()
       End If
-      'End TP-1811
     End If
 
     ' A blank or whitespace value in either field blocks filing until the filer record is edited.
@@ -213,7 +211,6 @@ Partial Public Class IrsFormw2Uc
     Vm.TransId = String.Empty
   End Sub
 
-  'W-2 instruction updated as per task #684
   Private Sub lbInstruction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblInstruction.Click
     Vm.OpenInstruction(Vm.Fw2Instruction)
     Me.Cursor = Cursors.Default
