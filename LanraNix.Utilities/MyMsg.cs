@@ -177,12 +177,12 @@ namespace LanraNix.Utilities
             {
                 return customImage;
             }
-            switch ((int)flags & 0x70)
+            switch ((FlagType)((int)flags & 0x70))
             {
-                case 16: return SystemIcons.Error.ToBitmap();
-                case 32: return SystemIcons.Question.ToBitmap();
-                case 48: return SystemIcons.Warning.ToBitmap();
-                case 64: return SystemIcons.Information.ToBitmap();
+                case FlagType.vbCritical: return SystemIcons.Error.ToBitmap();
+                case FlagType.vbQuestion: return SystemIcons.Question.ToBitmap();
+                case FlagType.vbExclamation: return SystemIcons.Warning.ToBitmap();
+                case FlagType.vbInformation: return SystemIcons.Information.ToBitmap();
                 default: return null;
             }
         }

@@ -10,7 +10,7 @@ Partial Public Class IrsForm1098Uc
         ' This handler runs on TextChanged, so it also fires when text is pasted or set in code. A
         ' _changeCode of 8 is Keys.Back, the last key pressed in either date box. Skipping on
         ' Backspace lets the user delete a slash without it coming straight back.
-        If (_changeCode = 8 Or String.IsNullOrEmpty(sender.text)) Then
+        If (_changeCode = Keys.Back Or String.IsNullOrEmpty(sender.text)) Then
             Exit Sub
         End If
         dtpOrigination.ForeColor = System.Drawing.Color.Black
@@ -56,7 +56,7 @@ Partial Public Class IrsForm1098Uc
     End Sub
 
     Private Sub dtpAcquisition_KeyUp(sender As Object, e As EventArgs) Handles dtpAcquisition.TextChanged
-        If (_changeCode = 8 Or String.IsNullOrEmpty(sender.text)) Then
+        If (_changeCode = Keys.Back Or String.IsNullOrEmpty(sender.text)) Then
             Exit Sub
         End If
         dtpAcquisition.ForeColor = System.Drawing.Color.Black

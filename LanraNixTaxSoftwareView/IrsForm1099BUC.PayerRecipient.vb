@@ -218,7 +218,7 @@ Partial Public Class IrsForm1099Buc
 
     Private Sub txtDateSold_KeyUp(sender As Object, e As EventArgs) Handles txtDateSold.KeyUp, txtDateSold.TextChanged
         ' Keys.Back is 8, so after a Backspace no slash is added back and the user can delete one.
-        If (_changeCode = 8 Or String.IsNullOrEmpty(sender.text)) Then Exit Sub
+        If (_changeCode = Keys.Back Or String.IsNullOrEmpty(sender.text)) Then Exit Sub
         sender.ForeColor = Color.Black
         ' A slash is added once the box holds 2 or 4 digits and does not already end in "/": "12"
         ' becomes "12/", "12/31" becomes "12/31/". The end check matters because changing Text

@@ -10,7 +10,7 @@ Partial Public Class IrsForm1099Buc
     Private Sub txtDateAcquired_KeyUp(sender As Object, e As KeyEventArgs) Handles txtDateAcquired.KeyUp
         ' 8 is Keys.Back. Skipping Backspace lets the user delete a slash without it being added
         ' straight back. Empty text is left alone.
-        If _changeCode = 8 Or String.IsNullOrEmpty(sender.text) Then
+        If _changeCode = Keys.Back Or String.IsNullOrEmpty(sender.text) Then
 
         Else
             sender.ForeColor = Color.Black

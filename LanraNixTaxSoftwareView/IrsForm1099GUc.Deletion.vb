@@ -112,7 +112,7 @@ Partial Public Class IrsForm1099GUc : Inherits System.Windows.Forms.UserControl
 
             ' The lookup result is compared as the string "True", not as a Boolean.
             If Vm.IsPrinted1099G(EnumUtil.GetEnumDescription(frm.SelectedIrsForm)) = "True" Then
-                StringUtil.RetVar = MyMsg.XMsgBox(BaseIrsFormVm.VoidPrintedForm, EnumUtil.GetEnumDescription(frm.SelectedIrsForm), CType(32, MyMsg.FlagType), MyMsg.DefaultButton.Button3, 0, 0, "Correct Form", "Delete Form", "Cancel", Nothing, 0)
+                StringUtil.RetVar = MyMsg.XMsgBox(BaseIrsFormVm.VoidPrintedForm, EnumUtil.GetEnumDescription(frm.SelectedIrsForm), MyMsg.FlagType.vbQuestion, MyMsg.DefaultButton.Button3, 0, 0, "Correct Form", "Delete Form", "Cancel", Nothing, 0)
 
                 ' In the printed-form dialog, the No result deletes and Yes turns the delete into
                 ' a correction. Any other result keeps the form unchanged.
@@ -138,7 +138,7 @@ Partial Public Class IrsForm1099GUc : Inherits System.Windows.Forms.UserControl
                     frm.IsDeleted = False
                 End If
             Else
-                StringUtil.RetVar = MyMsg.XMsgBox(BaseIrsFormVm.VoidRegularForm, EnumUtil.GetEnumDescription(frm.SelectedIrsForm), CType(32, MyMsg.FlagType), MyMsg.DefaultButton.Button2, 0, 0, "Cancel", "Delete Form", Nothing, Nothing, 0)
+                StringUtil.RetVar = MyMsg.XMsgBox(BaseIrsFormVm.VoidRegularForm, EnumUtil.GetEnumDescription(frm.SelectedIrsForm), MyMsg.FlagType.vbQuestion, MyMsg.DefaultButton.Button2, 0, 0, "Cancel", "Delete Form", Nothing, Nothing, 0)
 
                 ' For a form that was never printed, only the No result deletes.
                 If StringUtil.RetVar = MsgBoxResult.No Then

@@ -131,7 +131,7 @@ Partial Public Class IrsForm1099MiscUc
         ' This allows numeric characters, backspace (character 8) and the period. It does not
         ' limit how many periods are typed. Commas are rejected, so any comma in the box was put
         ' there by code.
-        If Not Char.IsNumber(e.KeyChar) AndAlso e.KeyChar <> ChrW(8) AndAlso e.KeyChar <> CChar(".") Then
+        If Not Char.IsNumber(e.KeyChar) AndAlso e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> CChar(".") Then
             e.Handled = True
         End If
     End Sub

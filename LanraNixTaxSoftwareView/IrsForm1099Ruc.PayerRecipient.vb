@@ -165,7 +165,7 @@ Partial Public Class IrsForm1099Ruc
     ''' characters. It also handles the control's own KeyPress, not just the Roth-year box.
     ''' </summary>
     Private Sub IrsForm1099RUC_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtFirstYearOfRoth.KeyPress, MyBase.KeyPress
-        If Not Char.IsNumber(e.KeyChar) AndAlso Not AscW(e.KeyChar) = 8 Then e.Handled = True
+        If Not Char.IsNumber(e.KeyChar) AndAlso Not e.KeyChar = ControlChars.Back Then e.Handled = True
     End Sub
 
     ''' <summary>

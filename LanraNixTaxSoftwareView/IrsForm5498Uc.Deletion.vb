@@ -233,7 +233,7 @@ Partial Public Class IrsForm5498Uc
             ' IsPrinted5498 is compared with the string "True". Any other value takes the
             ' regular-form prompt.
             If Vm.IsPrinted5498(EnumUtil.GetEnumDescription(dataListForm.SelectedIrsForm)) = "True" Then
-                StringUtil.RetVar = MyMsg.XMsgBox(ViewModel.BaseIrsFormVm.VoidPrintedForm, EnumUtil.GetEnumDescription(dataListForm.SelectedIrsForm), MyMsg.FlagType.vbInformation, 512, 0, 0, "Correct Form", "Delete Form", "Cancel", Nothing, 0)
+                StringUtil.RetVar = MyMsg.XMsgBox(ViewModel.BaseIrsFormVm.VoidPrintedForm, EnumUtil.GetEnumDescription(dataListForm.SelectedIrsForm), MyMsg.FlagType.vbInformation, MyMsg.DefaultButton.Button3, 0, 0, "Correct Form", "Delete Form", "Cancel", Nothing, 0)
                 ' On the printed-form prompt, vbNo is the delete path, vbYes switches the form to
                 ' a correction, and anything else cancels.
                 If StringUtil.RetVar = vbNo Then
@@ -257,7 +257,7 @@ Partial Public Class IrsForm5498Uc
                 End If
             Else
                 ' A form that was never printed offers only Cancel or Delete Form.
-                StringUtil.RetVar = MyMsg.XMsgBox(ViewModel.BaseIrsFormVm.VoidRegularForm, EnumUtil.GetEnumDescription(dataListForm.SelectedIrsForm), MyMsg.FlagType.vbInformation, 256, 0, 0, "Cancel", "Delete Form", Nothing, Nothing, 0)
+                StringUtil.RetVar = MyMsg.XMsgBox(ViewModel.BaseIrsFormVm.VoidRegularForm, EnumUtil.GetEnumDescription(dataListForm.SelectedIrsForm), MyMsg.FlagType.vbInformation, MyMsg.DefaultButton.Button2, 0, 0, "Cancel", "Delete Form", Nothing, Nothing, 0)
                 If StringUtil.RetVar = vbNo Then
                     ret = True
                     Delete()

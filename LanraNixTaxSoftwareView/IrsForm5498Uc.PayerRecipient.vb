@@ -297,7 +297,7 @@ Partial Public Class IrsForm5498Uc
     Private Sub dptDateRMD_KeyUp(sender As Object, e As EventArgs) Handles dptDateRMD.TextChanged, dptDateRMD.KeyUp
         ' A key code of 8 is Keys.Back, so after a backspace no slash is added and the user can
         ' delete past one. The empty check also keeps the Substring below from starting at -1.
-        If Not (_changeCode = 8 Or String.IsNullOrEmpty(sender.text)) Then
+        If Not (_changeCode = Keys.Back Or String.IsNullOrEmpty(sender.text)) Then
             dptDateRMD.ForeColor = Color.Black
             ' Slashes are removed before counting, so a slash is added after the 2nd and 4th
             ' digit. For example, typing 1,2 gives "12/" and then 3,4 gives "12/34/". A trailing

@@ -244,9 +244,9 @@ Partial Public Class IrsFormw3Uc
     End Sub
 
     Private Sub Numeric_KeyPress(sender As Object, e As KeyPressEventArgs)
-        ' ChrW(8) is Backspace and is let through so the user can still delete. Char.IsNumber also
+        ' Backspace is let through so the user can still delete. Char.IsNumber also
         ' accepts non-ASCII digits. Pasted text does not pass through this check.
-        If Not Char.IsNumber(e.KeyChar) AndAlso e.KeyChar <> ChrW(8) Then
+        If Not Char.IsNumber(e.KeyChar) AndAlso e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
 
@@ -255,7 +255,7 @@ Partial Public Class IrsFormw3Uc
     Private Sub TaxId_KeyPress(sender As Object, e As KeyPressEventArgs)
 
         ' Lets through digits, Backspace and the hyphen used in tax id formatting.
-        If Not Char.IsNumber(e.KeyChar) AndAlso e.KeyChar <> ChrW(8) AndAlso e.KeyChar <> Convert.ToChar("-") Then
+        If Not Char.IsNumber(e.KeyChar) AndAlso e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> Convert.ToChar("-") Then
             e.Handled = True
         End If
 
@@ -264,7 +264,7 @@ Partial Public Class IrsFormw3Uc
     Private Sub AmtBox_KeyPress(sender As Object, e As KeyPressEventArgs)
 
         ' Lets through digits, Backspace and the decimal point.
-        If Not Char.IsNumber(e.KeyChar) AndAlso e.KeyChar <> ChrW(8) AndAlso e.KeyChar <> CType(".", Char) Then
+        If Not Char.IsNumber(e.KeyChar) AndAlso e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> CType(".", Char) Then
             e.Handled = True
         End If
 

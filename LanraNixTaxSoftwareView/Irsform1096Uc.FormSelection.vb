@@ -241,7 +241,7 @@ Partial Public Class IrsForm1096Uc
         Handles txtFaxNum.KeyPress, txtPhone.KeyPress
 
         ''#Filter out everything except numbers
-        If Not Char.IsNumber(e.KeyChar) AndAlso Not e.KeyChar = Chr(8) AndAlso Not e.KeyChar = "." Then
+        If Not Char.IsNumber(e.KeyChar) AndAlso Not e.KeyChar = ControlChars.Back AndAlso Not e.KeyChar = "." Then
             e.Handled = True
         End If
 
@@ -256,7 +256,7 @@ Partial Public Class IrsForm1096Uc
         ' KeyDown runs before TextChanged, so code 8 (Backspace) skips formatting and a deleted
         ' ")" or "-" is not added straight back. _changeCode keeps the last key, so a change made
         ' without a key press uses the previous key.
-        If _changeCode = 8 Or String.IsNullOrEmpty(sender.text) Then Exit Sub
+        If _changeCode = Keys.Back Or String.IsNullOrEmpty(sender.text) Then Exit Sub
 
         ''#Add " () " around the first 3 characters of the phone number.
         If sender.text.Length = 1 And sender.text.StartsWith("(") = False Then

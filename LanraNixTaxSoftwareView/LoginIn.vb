@@ -386,13 +386,13 @@ Public Class LoginIn
     Private Sub txtPassword_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPassword.KeyPress
         ' Enter in the password box submits. Nothing is passed as EventArgs, which btLogIn_Click
         ' never reads.
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             btLogIn_Click(sender, Nothing)
         End If
     End Sub
 
     Private Sub txtEmail_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtEmail.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             ' Enter in the email box moves to the password box instead of submitting.
             txtPassword.Focus()
         End If
