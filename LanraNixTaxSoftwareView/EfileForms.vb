@@ -352,10 +352,8 @@ Public Class EfileForms
         btnEfile.Enabled = False
         If Text.Contains("Export") Then
             If SinglePayer.Checked Then
-                Dim strOldpayer As String
                 Vm.TableList = New List(Of DataTable)
-                strOldpayer = cboPayer.SelectedValue.ToString
-                Vm.Oldpayer = strOldpayer
+                Vm.Oldpayer = cboPayer.SelectedValue.ToString
                 For j = 0 To RecipientsToEfile.SelectedItems.Count - 1
                     Vm.CollectRecipientsToExport(CType(RecipientsToEfile.SelectedItems(j), DataRowView).Row("fid").ToString)
                 Next
@@ -401,9 +399,7 @@ Public Class EfileForms
                 Vm.Is1095C = False
             End If
             If SinglePayer.Checked Then
-                Dim strOldpayer As String
-                strOldpayer = cboPayer.SelectedValue.ToString
-                Vm.Oldpayer = strOldpayer
+                Vm.Oldpayer = cboPayer.SelectedValue.ToString
                 If cboForm.SelectedItem.ToString = "1095-C" Then
                     Dim _check1094c As Boolean
                     Vm.Get1094CByFiler("1094-C", cboPayer.SelectedValue.ToString, 0)
@@ -701,7 +697,7 @@ Public Class EfileForms
             If Not Me.Text.Contains("Export") Then
                 ' The empty-text guard relies on the places that blank cboPayer.Text when no
                 ' payers are found.
-                If Not String.IsNullOrEmpty(cboPayer.Text.ToString) Then
+                If Not String.IsNullOrEmpty(cboPayer.Text) Then
                     RecipientsToEfile.DisplayMember = "TaxIdAndEntityName"
                     RecipientsToEfile.ValueMember = "fid"
                     RecipientsToEfile.DataSource = Vm.GetEmployeeByFormType(cboForm.SelectedItem.ToString, 0, cboPayer.SelectedValue.ToString(), cboSort.SelectedItem.ToString)
@@ -710,7 +706,7 @@ Public Class EfileForms
                     RecipientsEfiled.DataSource = Vm.GetEmployeeByFormType(cboForm.SelectedItem.ToString, 1, cboPayer.SelectedValue.ToString(), cboSort.SelectedItem.ToString)
                 End If
             Else
-                If Not String.IsNullOrEmpty(cboPayer.Text.ToString) Then
+                If Not String.IsNullOrEmpty(cboPayer.Text) Then
                     RecipientsToEfile.DisplayMember = "TaxIdAndEntityName"
                     RecipientsToEfile.ValueMember = "fid"
                     ' The export lists always sort by "TIN", whatever cboSort holds.

@@ -192,10 +192,10 @@ Partial Public Class IrsForm1096Uc
 
     End Sub
     Private Sub CopyViewToVm()
-        Vm.ContactName = txtPersonName.Text.ToString.Trim
+        Vm.ContactName = txtPersonName.Text.Trim
         Vm.ContactNum = txtPhone.Text.Trim
-        Vm.ContactEmail = txtEmailAddress.Text.ToString.Trim
-        Vm.ContactFaxNum = txtFaxNum.Text.ToString.Trim
+        Vm.ContactEmail = txtEmailAddress.Text.Trim
+        Vm.ContactFaxNum = txtFaxNum.Text.Trim
         Vm.TotalAmout = txtTotalAmout.Text
         Vm.Federal = txtFederal.Text
     End Sub

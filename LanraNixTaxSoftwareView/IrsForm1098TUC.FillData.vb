@@ -63,7 +63,7 @@ Partial Public Class IrsForm1098Tuc
             ' and postal code, each separated by ", ".
             txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & strTemp & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
 
-            txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number.ToString
+            txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number
             Vm.CurrRecipientVm.ParentFilerVm.ContactPerson = BaseIrsFormVm.DtFiler.Rows(0)("CompContactName").ToString
 
             ' This replaces the Id set from the "Id" column above, so the filer keeps filerId.

@@ -290,7 +290,7 @@ Partial Public Class IrsForm1098Tuc
                 countryZip = ""
             End If
             txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City + ", " + Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince + " " + countryZip + Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
-            txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number.ToString
+            txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number
             Vm.CurrRecipientVm.ParentFilerVm.ContactPerson = BaseIrsFormVm.DtFiler.Rows(0).Item("CompContactName").ToString
             ' This overwrites the Id set from the "Id" column above, so the filer Id ends up taken
             ' from the "filerId" column.

@@ -211,13 +211,13 @@ Partial Public Class IrsForm1098Uc
 		Vm.RefundOverpaid = ValidationList.TrimCommaSeparator(txtRefundOverpaid.Text)
 		Vm.MortgageIns = ValidationList.TrimCommaSeparator(txtMortgageIns.Text)
 		Vm.PointPaid = ValidationList.TrimCommaSeparator(txtPointPaid.Text)
-		Vm.PropetyDescription1 = txtPropetyDescription1.Text.ToString.Trim()
-		Vm.PropetyDescription2 = txtPropetyDescription2.Text.ToString.Trim()
-		Vm.PropetyDescription3 = txtPropetyDescription3.Text.ToString.Trim()
-		Vm.PropetyDescription4 = txtPropetyDescription4.Text.ToString.Trim()
+		Vm.PropetyDescription1 = txtPropetyDescription1.Text.Trim()
+		Vm.PropetyDescription2 = txtPropetyDescription2.Text.Trim()
+		Vm.PropetyDescription3 = txtPropetyDescription3.Text.Trim()
+		Vm.PropetyDescription4 = txtPropetyDescription4.Text.Trim()
 		Vm.MortgagedNum = txtMortgagedNum.Text
-		Vm.Other1 = txtOther1.Text.ToString.Trim()
-		Vm.Other2 = txtOther2.Text.ToString.Trim()
+		Vm.Other1 = txtOther1.Text.Trim()
+		Vm.Other2 = txtOther2.Text.Trim()
 		Vm.AcquisitionDate = dtpAcquisition.Text
 	End Sub
 

@@ -128,8 +128,7 @@ Partial Public Class IrsForm1099Buc
 
         Dim box As System.Windows.Forms.TextBox = sender
 
-        Dim tag As String = box.Text
-        box.Text = UCase(tag)
+        box.Text = UCase(box.Text)
 
     End Sub
 

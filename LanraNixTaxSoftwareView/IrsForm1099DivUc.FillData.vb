@@ -33,7 +33,7 @@ Partial Public Class IrsForm1099DivUc
             End If
 
             'We are saving the filer information in current recipient view model's parent filer.
-            Vm.CurrRecipientVm.ParentFilerVm.TaxId = CStr(DataEncryption.Decrypt(BaseIrsFormVm.DtFiler.Rows(0).Item("TaxId").ToString()))
+            Vm.CurrRecipientVm.ParentFilerVm.TaxId = DataEncryption.Decrypt(BaseIrsFormVm.DtFiler.Rows(0).Item("TaxId").ToString())
             Vm.CurrRecipientVm.ParentFilerVm.EntityName1 = BaseIrsFormVm.DtFiler.Rows(0).Item("EntityName1").ToString()
             Vm.CurrRecipientVm.ParentFilerVm.EntityName2 = BaseIrsFormVm.DtFiler.Rows(0).Item("EntityName2").ToString()
             txtTaxpayerNo.Text = Vm.CurrRecipientVm.ParentFilerVm.TaxId
@@ -86,7 +86,7 @@ Partial Public Class IrsForm1099DivUc
             Vm.CurrRecipientVm.EntityName2 = BaseIrsFormVm.DtTax.Rows(0).Item("EntityName2").ToString()
             txtCompanyName.Text = Vm.CurrRecipientVm.ParentCompany
 
-            Vm.CurrRecipientVm.TaxId = CStr(DataEncryption.Decrypt(BaseIrsFormVm.DtTax.Rows(0).Item("TaxId").ToString()))
+            Vm.CurrRecipientVm.TaxId = DataEncryption.Decrypt(BaseIrsFormVm.DtTax.Rows(0).Item("TaxId").ToString())
             ' The box shows the decrypted tax number.
             txtFederalNum.Text = Vm.CurrRecipientVm.TaxId
 

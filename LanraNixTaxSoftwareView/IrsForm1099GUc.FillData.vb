@@ -23,7 +23,7 @@ Partial Public Class IrsForm1099GUc
             If Vm.CurrRecipientVm.ParentFilerVm Is Nothing Then Vm.CurrRecipientVm.ParentFilerVm = New FilerVm()
             ' TaxId is stored encrypted and is decrypted before it is shown or kept in the view
             ' model.
-            Vm.CurrRecipientVm.ParentFilerVm.TaxId = CStr(DataEncryption.Decrypt(DtFiler.Rows(0)("TaxId").ToString()))
+            Vm.CurrRecipientVm.ParentFilerVm.TaxId = DataEncryption.Decrypt(DtFiler.Rows(0)("TaxId").ToString())
             Vm.CurrRecipientVm.ParentFilerVm.EntityName1 = DtFiler.Rows(0)("EntityName1").ToString()
             Vm.CurrRecipientVm.ParentFilerVm.EntityName2 = DtFiler.Rows(0)("EntityName2").ToString()
 
@@ -76,7 +76,7 @@ Partial Public Class IrsForm1099GUc
             Vm.CurrRecipientVm.EntityName2 = DtTax.Rows(0)("EntityName2").ToString()
             txtCompanyName.Text = Vm.CurrRecipientVm.ParentCompany
 
-            Vm.CurrRecipientVm.TaxId = CStr(DataEncryption.Decrypt(DtTax.Rows(0)("TaxId").ToString()))
+            Vm.CurrRecipientVm.TaxId = DataEncryption.Decrypt(DtTax.Rows(0)("TaxId").ToString())
             txtTaxpayerNo.Text = Vm.CurrRecipientVm.TaxId
 
             Vm.CurrRecipientVm.PersonNameFirst = DtTax.Rows(0)("PersNameFirst").ToString()

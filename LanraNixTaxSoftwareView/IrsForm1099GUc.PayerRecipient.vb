@@ -95,8 +95,7 @@ Partial Public Class IrsForm1099GUc
     End Sub
     Private Sub StateBox_Leave(sender As Object, e As EventArgs)
         Dim txtbox = DirectCast(sender, TextBox)
-        Dim sTemp As String = txtbox.Text
-        txtbox.Text = UCase(sTemp)
+        txtbox.Text = UCase(txtbox.Text)
     End Sub
     Private Sub IrsForm1099gUC_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBox2TaxYear.KeyPress, Me.KeyPress
         ' Only digits and Backspace get through. Char.IsNumber also accepts non-ASCII numeric

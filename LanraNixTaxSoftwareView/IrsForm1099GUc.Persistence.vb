@@ -158,10 +158,9 @@ Partial Public Class IrsForm1099GUc
 
         Vm.IsVoid = (chkIsVoid.CheckState)
         Vm.IsCorrected = (chkIsCorrected.CheckState)
-        Dim tempNoSpaces1 As String = Me.txtAccountNumber.Text
         ' Codes and IDs are upper-cased and trimmed, so the stored value doesn't depend on how it
         ' was typed.
-        Vm.AccountNumber = tempNoSpaces1.ToUpper.Trim
+        Vm.AccountNumber = Me.txtAccountNumber.Text.ToUpper.Trim
         Vm.AmtUnemployment = ViewModel.ValidationList.TrimCommaSeparator(Me.txtAmtUnemployment.Text)
         Vm.AmtStateRefunds = ViewModel.ValidationList.TrimCommaSeparator(Me.txtAmtStateRefunds.Text)
         ' The box 2 year is copied exactly as typed, without trimming.
@@ -172,14 +171,10 @@ Partial Public Class IrsForm1099GUc
         Vm.AmtAgriculture = ViewModel.ValidationList.TrimCommaSeparator(Me.txtAmtAgriculture.Text)
         Vm.AmtMarketGain = ViewModel.ValidationList.TrimCommaSeparator(Me.txtAmtMarketGain.Text)
 
-        Dim tempNoSpaces7 As String = Me.txtState1.Text
-        Vm.State1 = tempNoSpaces7.ToUpper.Trim
-        Dim tempNoSpaces8 As String = Me.txtState2.Text
-        Vm.State2 = tempNoSpaces8.ToUpper.Trim
-        Dim tempNoSpaces9 As String = Me.txtStateIDNo1.Text
-        Vm.StateIdNo1 = tempNoSpaces9.ToUpper.Trim
-        Dim tempNoSpaces10 As String = Me.txtStateIDNo2.Text
-        Vm.StateIdNo2 = tempNoSpaces10.ToUpper.Trim
+        Vm.State1 = Me.txtState1.Text.ToUpper.Trim
+        Vm.State2 = Me.txtState2.Text.ToUpper.Trim
+        Vm.StateIdNo1 = Me.txtStateIDNo1.Text.ToUpper.Trim
+        Vm.StateIdNo2 = Me.txtStateIDNo2.Text.ToUpper.Trim
 
         Vm.StateTaxWithheld1 = ViewModel.ValidationList.TrimCommaSeparator(Me.txtStateTaxWithheld1.Text)
         Vm.StateTaxWithheld2 = ViewModel.ValidationList.TrimCommaSeparator(Me.txtStateTaxWithheld2.Text)

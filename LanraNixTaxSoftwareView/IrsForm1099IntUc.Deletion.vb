@@ -25,7 +25,7 @@ Partial Public Class IrsForm1099IntUc
             End If
             ' The tax ID is stored encrypted in the table and is decrypted before it reaches the
             ' view model and the text box.
-            Vm.CurrRecipientVm.ParentFilerVm.TaxId = CType(DataEncryption.Decrypt(BaseIrsFormVm.dtFiler.Rows(0)("TaxId").ToString()), String)
+            Vm.CurrRecipientVm.ParentFilerVm.TaxId = DataEncryption.Decrypt(BaseIrsFormVm.dtFiler.Rows(0)("TaxId").ToString())
             Vm.CurrRecipientVm.ParentFilerVm.EntityName1 = BaseIrsFormVm.dtFiler.Rows(0)("EntityName1").ToString()
             Vm.CurrRecipientVm.ParentFilerVm.EntityName2 = BaseIrsFormVm.dtFiler.Rows(0)("EntityName2").ToString()
             txtTaxpayerNo.Text = Vm.CurrRecipientVm.ParentFilerVm.TaxId

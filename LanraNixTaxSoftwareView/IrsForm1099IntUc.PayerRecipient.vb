@@ -148,9 +148,7 @@ Partial Public Class IrsForm1099IntUc
     Private Sub StateBox_Leave(sender As Object, e As EventArgs)
         Dim txtControl As TextBox
         txtControl = sender
-        Dim str As String
-        str = txtControl.Text
-        txtControl.Text = UCase(str)
+        txtControl.Text = UCase(txtControl.Text)
     End Sub
 
 

@@ -401,7 +401,7 @@ Partial Public Class IrsForm1099MiscUc
         Else
             ' The payer and recipient are reloaded after the dialog closes, whatever result it
             ' returns.
-            Dim recipientFilerVm As RecipientVm = New RecipientVm(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, CInt(Vm.RecipientId))
+            Dim recipientFilerVm As RecipientVm = New RecipientVm(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, Vm.RecipientId)
             Dim recipientFilerFrm As Filer = New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, recipientFilerVm, Filer.EntityTypeEnum.F1099Recipient)
             recipientFilerFrm.ShowDialog()
             'save and close, Fill data.

@@ -29,7 +29,7 @@ Partial Public Class IrsForm1099MiscUc
             With BaseIrsFormVm.DtFiler
                 ' The decrypted payer tax ID is kept in the view model and shown in plain
                 ' text.
-                Me.Vm.CurrRecipientVm.ParentFilerVm.TaxId = CStr(DataEncryption.Decrypt(.Rows(0).Item("TaxId").ToString())) ' Tax Id is encrypted in the DB.
+                Me.Vm.CurrRecipientVm.ParentFilerVm.TaxId = DataEncryption.Decrypt(.Rows(0).Item("TaxId").ToString()) ' Tax Id is encrypted in the DB.
                 Me.txtFilerFederalTaxId.Text = Me.Vm.CurrRecipientVm.ParentFilerVm.TaxId
                 Me.Vm.CurrRecipientVm.ParentFilerVm.EntityName1 = .Rows(0).Item("EntityName1").ToString()
                 Me.txtFilerEntityName1.Text = .Rows(0).Item("EntityName1").ToString()
@@ -81,7 +81,7 @@ Partial Public Class IrsForm1099MiscUc
 
             ' The recipient tax ID is decrypted the same way as the payer's before it is
             ' stored and shown.
-            Me.Vm.CurrRecipientVm.TaxId = CStr(DataEncryption.Decrypt(BaseIrsFormVm.DtTax.Rows(0).Item("TaxId").ToString())) ' Tax Id is encrypted in the DB.
+            Me.Vm.CurrRecipientVm.TaxId = DataEncryption.Decrypt(BaseIrsFormVm.DtTax.Rows(0).Item("TaxId").ToString()) ' Tax Id is encrypted in the DB.
             Me.txtRecipientTaxId.Text = Me.Vm.CurrRecipientVm.TaxId
             ' CBool throws InvalidCastException when isTaxIdSSN is DBNull or not a boolean
             ' value.
@@ -190,7 +190,7 @@ Partial Public Class IrsForm1099MiscUc
                 Me.Vm.CurrRecipientVm.ParentFilerVm = New FilerVm()
             End If
             With BaseIrsFormVm.DtFiler
-                Me.Vm.CurrRecipientVm.ParentFilerVm.TaxId = CStr(DataEncryption.Decrypt(.Rows(0).Item("TaxId").ToString())) ' Tax Id is encrypted in the DB.
+                Me.Vm.CurrRecipientVm.ParentFilerVm.TaxId = DataEncryption.Decrypt(.Rows(0).Item("TaxId").ToString()) ' Tax Id is encrypted in the DB.
                 Me.txtFilerFederalTaxId.Text = Me.Vm.CurrRecipientVm.ParentFilerVm.TaxId
                 Me.Vm.CurrRecipientVm.ParentFilerVm.EntityName1 = .Rows(0).Item("EntityName1").ToString()
                 Me.txtFilerEntityName1.Text = .Rows(0).Item("EntityName1").ToString()

@@ -60,9 +60,7 @@ Partial Public Class IrsForm1099MiscUc
     ''' </summary>
     Private Sub StateBox_Leave(ByVal sender As Object, ByVal e As EventArgs)
         Dim txtbox1 As TextBox = DirectCast(sender, TextBox)
-        Dim txt As String = txtbox1.Text()
-
-        txtbox1.Text = UCase(txt)
+        txtbox1.Text = UCase(txtbox1.Text)
 
     End Sub
 

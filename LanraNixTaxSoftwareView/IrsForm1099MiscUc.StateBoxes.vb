@@ -216,7 +216,7 @@ Partial Public Class IrsForm1099MiscUc
             If Vm.IsPrinted1099Misc(EnumUtil.GetEnumDescription(F.SelectedIrsForm)) = "True" Then
                 ' The custom captions map to Yes = Correct Form, No = Delete Form, Cancel =
                 ' Cancel. The default is button 2, Delete Form.
-                StringUtil.RetVar = MyMsg.XMsgBox(BaseIrsFormVm.VoidPrintedForm, EnumUtil.GetEnumDescription(F.SelectedIrsForm), CType(MyMsg.FlagType.vbYesNoCancel Or MyMsg.FlagType.vbInformation, MyMsg.FlagType), CType(MyMsg.DefaultButton.vbDefaultButton2, MyMsg.DefaultButton), 0, 0, "Correct Form", "Delete Form", "Cancel", Nothing, 0)
+                StringUtil.RetVar = MyMsg.XMsgBox(BaseIrsFormVm.VoidPrintedForm, EnumUtil.GetEnumDescription(F.SelectedIrsForm), MyMsg.FlagType.vbYesNoCancel Or MyMsg.FlagType.vbInformation, MyMsg.DefaultButton.vbDefaultButton2, 0, 0, "Correct Form", "Delete Form", "Cancel", Nothing, 0)
                 Select Case StringUtil.RetVar
                     Case MsgBoxResult.No
                         returnValue = True
@@ -246,7 +246,7 @@ Partial Public Class IrsForm1099MiscUc
                 Else
                     ' Here Yes = Cancel and No = Delete Form, so only No deletes. The default is
                     ' button 1, Cancel.
-                    StringUtil.RetVar = MyMsg.XMsgBox(BaseIrsFormVm.VoidRegularForm, EnumUtil.GetEnumDescription(F.SelectedIrsForm), CType(MyMsg.FlagType.vbYesNoCancel Or MyMsg.FlagType.vbInformation, MyMsg.FlagType), MyMsg.DefaultButton.vbDefaultButton1, 0, 0, "Cancel", "Delete Form", Nothing, Nothing, 0)
+                    StringUtil.RetVar = MyMsg.XMsgBox(BaseIrsFormVm.VoidRegularForm, EnumUtil.GetEnumDescription(F.SelectedIrsForm), MyMsg.FlagType.vbYesNoCancel Or MyMsg.FlagType.vbInformation, MyMsg.DefaultButton.vbDefaultButton1, 0, 0, "Cancel", "Delete Form", Nothing, Nothing, 0)
                     Select Case StringUtil.RetVar
                         Case MsgBoxResult.No
                             returnValue = True

@@ -6,7 +6,7 @@ Partial Public Class IrsForm1099NecUc
 
     Private Sub txtAccountNumber_Leave(sender As Object, e As System.EventArgs) Handles txtAccountNumber.Leave
         If Not String.IsNullOrEmpty(txtAccountNumber.Text) Then
-            txtAccountNumber.Text = CType(txtAccountNumber.Text, String).Trim()
+            txtAccountNumber.Text = txtAccountNumber.Text.Trim()
         End If
     End Sub
 
@@ -21,12 +21,12 @@ Partial Public Class IrsForm1099NecUc
         Else
             Dim oFilerAndRecipientValidator = New FilerAndRecipientValidator()
             ' The state code is upper-cased, so lowercase entry is treated the same as uppercase.
-            If oFilerAndRecipientValidator.StateFilingDirectNEC(UCase(CType(txtStateCode1.Text, String))) Then
+            If oFilerAndRecipientValidator.StateFilingDirectNEC(UCase(txtStateCode1.Text)) Then
                 chkStateFiling1.Enabled = True
             Else
                 chkStateFiling1.Enabled = False
             End If
-            If oFilerAndRecipientValidator.StateFilingDirectNEC(UCase(CType(txtStateCode2.Text, String))) Then
+            If oFilerAndRecipientValidator.StateFilingDirectNEC(UCase(txtStateCode2.Text)) Then
                 chkStateFiling2.Enabled = True
             Else
                 chkStateFiling2.Enabled = False

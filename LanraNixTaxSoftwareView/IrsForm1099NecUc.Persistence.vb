@@ -56,11 +56,8 @@ Partial Public Class IrsForm1099NecUc
     ''' Uppercases the box's text on leave, so "ca" becomes "CA".
     ''' </summary>
     Private Sub StateBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim isBox As TextBox = sender
-        Dim data As String
-
-        data = isBox.Text
-        isBox.Text = UCase(data)
+        Dim box As TextBox = sender
+        box.Text = UCase(box.Text)
     End Sub
 
     Public Sub Delete()

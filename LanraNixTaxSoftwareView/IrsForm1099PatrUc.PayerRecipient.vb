@@ -136,7 +136,7 @@ Partial Public Class IrsForm1099PatrUc
             ' A new RecipientVm loaded by Vm.RecipientId feeds the edit dialog, so the dialog does
             ' not work on the screen's own recipient object.
             Dim currRecip As New RecipientVm(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, Vm.RecipientId)
-            Dim recipFrm As New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, CType(currRecip, RecipientVm), Filer.EntityTypeEnum.F1099Recipient)
+            Dim recipFrm As New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, currRecip, Filer.EntityTypeEnum.F1099Recipient)
 
             recipFrm.ShowDialog()
 

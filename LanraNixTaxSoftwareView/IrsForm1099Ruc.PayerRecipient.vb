@@ -182,8 +182,7 @@ Partial Public Class IrsForm1099Ruc
     ''' </summary>
     Private Sub StateBox_Leave(sender As Object, e As EventArgs)
         Dim txt = DirectCast(sender, TextBox)
-        Dim val = txt.Text
-        txt.Text = UCase(val)
+        txt.Text = UCase(txt.Text)
     End Sub
 
     Private Sub Recipient_Click(sender As Object, e As EventArgs) Handles txtRecipientNameFirst.Click,

@@ -22,7 +22,7 @@ Partial Public Class IrsForm5498Uc
             End If
             ' The tax ID is stored encrypted and is decrypted before it is kept in the model and
             ' shown.
-            Vm.CurrRecipientVm.ParentFilerVm.TaxId = CType(DataEncryption.Decrypt(BaseIrsFormVm.DtFiler.Rows(0)("TaxId").ToString), String)
+            Vm.CurrRecipientVm.ParentFilerVm.TaxId = DataEncryption.Decrypt(BaseIrsFormVm.DtFiler.Rows(0)("TaxId").ToString)
             Vm.CurrRecipientVm.ParentFilerVm.EntityName1 = BaseIrsFormVm.DtFiler.Rows(0)("EntityName1").ToString
             Vm.CurrRecipientVm.ParentFilerVm.EntityName2 = BaseIrsFormVm.DtFiler.Rows(0)("EntityName2").ToString
             txtTaxpayerNo.Text = Vm.CurrRecipientVm.ParentFilerVm.TaxId
@@ -62,7 +62,7 @@ Partial Public Class IrsForm5498Uc
             Vm.CurrRecipientVm.ParentCompany = BaseIrsFormVm.DtTax.Rows(0)("EntityName2").ToString
             Vm.CurrRecipientVm.EntityName2 = BaseIrsFormVm.DtTax.Rows(0)("EntityName2").ToString
             txtCompanyName.Text = Vm.CurrRecipientVm.ParentCompany
-            Vm.CurrRecipientVm.TaxId = CType(DataEncryption.Decrypt(BaseIrsFormVm.DtTax.Rows(0)("TaxId").ToString), String)
+            Vm.CurrRecipientVm.TaxId = DataEncryption.Decrypt(BaseIrsFormVm.DtTax.Rows(0)("TaxId").ToString)
             txtFederalNum.Text = Vm.CurrRecipientVm.TaxId
             Vm.CurrRecipientVm.PersonNameFirst = BaseIrsFormVm.DtTax.Rows(0)("PersNameFirst").ToString
             txtRecipientNameFirst.Text = Vm.CurrRecipientVm.PersonNameFirst.ToString

@@ -132,9 +132,8 @@ Partial Public Class IrsForm5498Uc
     Private Sub CodeBox_Leave(ByVal sender As Object, ByVal e As EventArgs)
         Dim txtBox As System.Windows.Forms.TextBox
         txtBox = DirectCast(sender, System.Windows.Forms.TextBox)
-        Dim sData As String = txtBox.Text
         ' Code boxes are upper-cased when focus leaves, not while typing.
-        txtBox.Text = UCase(sData)
+        txtBox.Text = UCase(txtBox.Text)
     End Sub
     Private Sub Recipient_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRecipientNameSuffix.Click, txtRecipientNameFirst.Click, txtRecipientNameLast.Click, txtRecipientNameMiddleInitial.Click, txtRecipientAddressCityStateZip.Click, txtFederalNum.Click, txtCompanyName.Click
         ' This assumes the control is hosted in a DataList; frm is used below without a check.

@@ -75,7 +75,7 @@ Partial Public Class IrsFormW2GUc
             txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " &
                         Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & country &
                         Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
-            txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number.ToString
+            txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number
             Vm.CurrRecipientVm.ParentFilerVm.ContactPerson = BaseIrsFormVm.DtFiler.Rows(0).Item("CompContactName").ToString
             ' This replaces the Id set from the "Id" column above, so ParentFilerVm.Id ends up
             ' holding "filerId", while BusinessEntityId keeps "Id".

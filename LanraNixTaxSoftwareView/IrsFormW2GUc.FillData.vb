@@ -99,7 +99,7 @@ Partial Public Class IrsFormW2GUc
 
             txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City + ", " + Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince + CountryName + Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
 
-            txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number.ToString()
+            txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number
             Vm.CurrRecipientVm.ParentFilerVm.ContactPerson = BaseIrsFormVm.DtFiler.Rows(0)("CompContactName").ToString()
 
             ' Id is overwritten here with filerId after being set from Id above, so the final Id

@@ -136,8 +136,7 @@ Partial Public Class IrsFormW2GUc
     Private Sub StateBox_Leave(ByVal sender As Object, ByVal e As EventArgs)
 
         Dim tb As TextBox = CType(sender, TextBox)
-        Dim tmpStr As String = tb.Text
-        tb.Text = UCase(tmpStr)
+        tb.Text = UCase(tb.Text)
 
     End Sub
 

@@ -292,9 +292,7 @@ Partial Public Class IrsFormw3Uc
             sender.checked = Not sender.checked
             MsgBox("The 'Paper' filing method must be selected in order to edit this field.", MsgBoxStyle.Exclamation, "W-3")
         Else
-            Dim chb = New CheckBox
-
-            chb = CType(sender, CheckBox)
+            Dim chb = CType(sender, CheckBox)
             ' Clicking a box that is already checked unchecks it first, then it is checked
             ' again below. Once a payer kind is picked by click, one stays checked and the
             ' group cannot be cleared by clicking.
@@ -312,9 +310,7 @@ Partial Public Class IrsFormw3Uc
             sender.checked = Not sender.checked
             MsgBox("The 'Paper' filing method must be selected in order to edit this field.", MsgBoxStyle.Exclamation, "W-3")
         Else
-            Dim chb = New CheckBox
-
-            chb = CType(sender, CheckBox)
+            Dim chb = CType(sender, CheckBox)
             ResetKindOfEmployers(chb)
             chb.CheckState = CheckState.Checked
         End If

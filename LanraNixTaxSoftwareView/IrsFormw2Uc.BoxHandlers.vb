@@ -138,8 +138,7 @@ Partial Public Class IrsFormw2Uc
     ''' </summary>
     Private Sub StateBox_Leave(sender As Object, e As EventArgs)
         Dim t As TextBox = CType(sender, TextBox)
-        Dim aValue As String = t.Text
-        t.Text = UCase(aValue)
+        t.Text = UCase(t.Text)
     End Sub
     ''' <summary>
     ''' Formats an amount box when focus leaves it. The branch depends on the control's Name string,

@@ -16,7 +16,7 @@ Partial Public Class IrsFormw3Uc
             Vm.CurrRecipientVm.ParentFilerVm.Id = CInt(filerId)
             ' The tax id is stored encrypted, so it is decrypted before it reaches the view model
             ' and the text box. Only the first filer row is read.
-            Vm.CurrRecipientVm.ParentFilerVm.TaxId = CStr(DataEncryption.Decrypt(BaseIrsFormVm.DtFiler.Rows(0)("TaxId").ToString()))
+            Vm.CurrRecipientVm.ParentFilerVm.TaxId = DataEncryption.Decrypt(BaseIrsFormVm.DtFiler.Rows(0)("TaxId").ToString())
             Vm.CurrRecipientVm.ParentFilerVm.EntityName1 = BaseIrsFormVm.DtFiler.Rows(0)("EntityName1").ToString
             Vm.CurrRecipientVm.ParentFilerVm.EntityName2 = BaseIrsFormVm.DtFiler.Rows(0)("EntityName2").ToString
 
@@ -49,7 +49,7 @@ Partial Public Class IrsFormw3Uc
             Vm.CurrRecipientVm.ParentFilerVm.ContactEmail = BaseIrsFormVm.DtFiler.Rows(0)("CompContactEmail").ToString
             txtEmail.Text = Vm.CurrRecipientVm.ParentFilerVm.ContactEmail
             If Vm.CurrRecipientVm.ParentFilerVm.Phone Is Nothing Then Vm.CurrRecipientVm.ParentFilerVm.Phone = New PhoneNumberVm
-            Vm.CurrRecipientVm.ParentFilerVm.Phone.Number = CType(BaseIrsFormVm.DtFiler.Rows(0)("Phone").ToString(), String)
+            Vm.CurrRecipientVm.ParentFilerVm.Phone.Number = BaseIrsFormVm.DtFiler.Rows(0)("Phone").ToString()
             txtFilerPhone.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number
             txtPhoneNum.Text = Vm.CurrRecipientVm.ParentFilerVm.Phone.Number
             Vm.CurrRecipientVm.ParentFilerVm.KindOfPayer = BaseIrsFormVm.DtFiler.Rows(0)("CompKindOfPayer").ToString

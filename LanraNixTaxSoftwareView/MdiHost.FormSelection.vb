@@ -339,12 +339,9 @@ Partial Class MdiHost
             'The form is not loaded.
             Dim startForm1 = New TutorialOnScreen()
             startForm1.Show()
-            Dim sql = ""
             ' Recorded only when a new tutorial window is created. The UPDATE has no WHERE clause,
             ' so every Preparer row gets the flag.
-            Dim hasTutorials As String = "TRUE"
-            sql = "UPDATE Preparer SET hasTutorials = '" & hasTutorials & "'"
-            CurrMdiHostVm.UpdateDetails(sql)
+            CurrMdiHostVm.UpdateDetails("UPDATE Preparer SET hasTutorials = 'TRUE'")
         End If
     End Sub
 
