@@ -51,7 +51,7 @@ Partial Public Class IrsForm1094Cuc
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode = BaseIrsFormVm.DtFiler.Rows(0)("AddressPostalCode").ToString
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode = BaseIrsFormVm.DtFiler.Rows(0)("AddressCountryCode").ToString
             ' FPostal shows the country text, a comma and a space, then the postal code.
-            FPostal.Text = Vm.GetCountry(Vm.CurrRecipientVm.EntityAddress.CountryCode.ToString) + ", " + Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode.ToString
+            FPostal.Text = Vm.GetCountry(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode.ToString) + ", " + Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode.ToString
             ' Get1095CTotalNumber is expected to return at least one row with a CountTotal column.
             ' Row 0 is read without a count check.
             TotalFormCount.Text = Vm.Get1095CTotalNumber(filerId).Rows(0)("CountTotal").ToString

@@ -377,6 +377,7 @@ Public Class Forms7Tests
     Public Sub Form1094CIsSavedAndReloadedWithTheCountOfItsFinished1095CForms()
         WithHost(Sub()
                      Dim f = AddPayer("Acme Co")
+                     Db.UpdateDetails("UPDATE BusinessEntity SET AddressCountryCode = 'AR', AddressPostalCode = 'M5H 3T4';")
                      For Each finished In {1, 1, 0}
                          Db.UpdateDetails("INSERT INTO IrsFormData1095C (RecipientId, FilerId, ClientId, IsFinished) VALUES (@r, @f, @r, @d);",
                                           BaseVm.Params("@r", AddRecipient(f, "E"), "@f", f, "@d", finished))
@@ -384,7 +385,7 @@ Public Class Forms7Tests
                  End Sub,
                  Sub(host, watcher)
                      Dim uc = Open1094C(host)
-                     Assert.Equal({"Acme Co ", "2"}, {uc.FName.Text, uc.TotalFormCount.Text})
+                     Assert.Equal({"Acme Co ", "2", "Argentina, M5H 3T4"}, {uc.FName.Text, uc.TotalFormCount.Text, uc.FPostal.Text})
                      uc.FContactFirstName.Text = "Pat"
                      uc.FContactLastName.Text = "Lee"
                      uc.PPhone.Text = "(555) 123-4567"
