@@ -177,6 +177,7 @@ Partial Public Class IrsForm1099GUc
                 Vm.RecipientId = ctl1.dgvRecipFormsReadyForFiling.SelectedRows(0).Cells(0).Value
                 Vm.RetrieveRecipientData(fillValue1, ctl1.SelectedFiler.Id)
                 FillData()
+            Else
                 ctl1.dgvRecipFormsNotReadyForFiling.Rows(_fillNum).Selected = True
             End If
         End If

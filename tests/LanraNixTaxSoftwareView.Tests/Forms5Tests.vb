@@ -248,9 +248,25 @@ Public Class Forms5Tests
     <Fact>
     Public Sub G_EnterSaveReopenCorrectAndVoid()
         WithForm(Function(h) h.mnu1099G,
-                 Sub(dl, watcher) EnterSaveReopenCorrectVoid(dl, watcher, "IrsFormData1099G", "AmtUnemployment",
-                     Function() dl.IrsForm1099Guc1.txtAmtUnemployment, Function() dl.IrsForm1099Guc1.chkIsCorrected,
-                     Function() dl.IrsForm1099Guc1.chkIsVoid, "Box 1: enter an amount from 0 to 9,999,999,999.99.", correctMessage:=False), "OK")
+                 Sub(dl, watcher)
+                     Dim uc = dl.IrsForm1099Guc1
+                     EnterSaveReopenCorrectVoid(dl, watcher, "IrsFormData1099G", "AmtUnemployment",
+                         Function() uc.txtAmtUnemployment, Function() uc.chkIsCorrected,
+                         Function() uc.chkIsVoid, "Box 1: enter an amount from 0 to 9,999,999,999.99.", correctMessage:=False)
+                     ' The only recipient's saved form, reopened, then its recipient edited from the form.
+                     ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                     uc.txtAmtUnemployment.Text = "4200"
+                     dl.btnSave.PerformClick()
+                     ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+                     watcher.OnDialog = Sub(f)
+                                            Dim d = DirectCast(f, Filer)
+                                            d.txtAddressLine1.Text = "7 Elm Street"
+                                            d.BeginInvoke(New Action(AddressOf d.btnSave.PerformClick))
+                                        End Sub
+                     Raise(uc.txtRecipientNameLast, "OnClick")
+                     Assert.Equal("7 Elm Street", uc.txtRecipientAddressLine1.Text)
+                     Assert.Equal(0, dl.dgvRecipFormsNotReadyForFiling.Rows.Count)
+                 End Sub, "OK")
     End Sub
 
     <Fact>
