@@ -86,9 +86,12 @@ Public Class FilerUc
             Qry = "Select Name FROM lkupCountry WHERE Code = '" & Replace(countrycode, "'", "''") & "'"
             Dim dt1 As DataTable
             dt1 = CurrentMdiHostVm.GetDetails(Qry)
-            ' Expects lkupCountry to hold at least one row for the code; only the first row's Name
-            ' is used.
-            countryname = dt1.Rows(0)("Name").ToString()
+            ' Only the first row's Name is used; with no row for the code the country name is empty.
+            If dt1 IsNot Nothing AndAlso dt1.Rows.Count > 0 Then
+                countryname = dt1.Rows(0)("Name").ToString()
+            Else
+                countryname = String.Empty
+            End If
             cityprovincepostal = .EntityAddress.CityProvincePostal & "  " & countryname
 
 
@@ -106,8 +109,8 @@ Public Class FilerUc
             SetListOfRecipients(txtSearch.Text)
 
             ' RowCount is taken after filtering by the current search text. The search box appears
-            ' only above 8 rows.
-            If Me.dgvRecipients.RowCount > 8 Then
+            ' above 8 rows, or while search text is applied.
+            If Me.dgvRecipients.RowCount > 8 OrElse Me.txtSearch.Text <> String.Empty Then
                 Me.lbSearch.Visible = True
                 Me.txtSearch.Visible = True
             Else

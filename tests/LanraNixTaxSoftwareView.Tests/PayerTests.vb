@@ -164,6 +164,14 @@ Public Class PayerTests
                              Assert.True(uc.txtSearch.Visible)
                              uc.txtSearch.Text = "young"
                              Assert.Equal(1, uc.dgvRecipients.RowCount)
+                             OnFiler(watcher, Sub(d)
+                                                  d.txtTaxId.Text = "123456789"
+                                                  d.txtFirstName.Text = "Bea"
+                                                  d.txtLastName.Text = "Youngs"
+                                                  FillAddress(d)
+                                              End Sub)
+                             uc.btnNewRecipient.PerformClick()
+                             Assert.Equal({2, True}, {uc.dgvRecipients.RowCount, uc.txtSearch.Visible})
                          End Sub, Sub()
                                       Dim p = SavedPayer()
                                       For Each last In {"A", "B", "C", "D", "E", "F", "G", "H", "Young"}
