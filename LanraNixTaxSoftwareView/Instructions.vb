@@ -195,7 +195,7 @@ Friend Class Instructions
             Case IrsFormType.R
                 opt1099R.Checked = True
             Case IrsFormType.W2G
-                optW2W3.Checked = True
+                optW2G.Checked = True
             Case IrsFormType.F1096
                 opt1096.Checked = True
             Case Else
