@@ -35,7 +35,7 @@ Partial Public Class IrsForm1094Cuc
     ''' <summary>
     ''' Returns "1" only when the filer has no tax data rows, and an empty string otherwise,
     ''' including when any step throws. filerId is converted to Integer for the recipient lookup, so
-    ''' a non-numeric value ends up on the silent empty-string path.
+    ''' a non-numeric value ends up on the empty-string path, after an error message is shown.
     ''' </summary>
     Public Overloads Function SetTaxForm(formType As String, filerId As String, Optional findAll As Integer = 2) As String
         Dim ret As String = String.Empty
@@ -55,14 +55,14 @@ Partial Public Class IrsForm1094Cuc
             ' earlier filer on screen.
             ResetTaxData()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "1094-C")
         End Try
         Return ret
     End Function
 
     ''' <summary>
     ''' Lists each recipient once when they have at least one finished, non-voided 1095-C under this
-    ''' filer. On any failure the grid keeps its previous data source.
+    ''' filer. On any failure the grid is cleared and an error message is shown.
     ''' </summary>
     Public Sub PopulateFilledRecipientsChange(filerId As Integer, dgv As DataGridView)
         Try
@@ -81,7 +81,7 @@ Partial Public Class IrsForm1094Cuc
                                    " And bus.TaxId + ' - ' + bus.PersNameLast + ' ' + bus.PersNameFirst + ' ' + bus.PersNameMiddle like '%%'"
 
             ' _currMdiHostVm must be set through CurrentMdiHostVm before this runs. Otherwise the
-            ' lookup fails and the grid is left unchanged.
+            ' lookup fails and the grid is cleared.
             Dim dt As DataTable = _currMdiHostVm.GetDetails(strSql)
 
             'can we find the decrypted recipientTIN and replace the encrypted?
@@ -94,6 +94,8 @@ Partial Public Class IrsForm1094Cuc
             dgv.DataSource = dt
             dgv.ClearSelection()
         Catch ex As Exception
+            If dgv IsNot Nothing Then dgv.DataSource = Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "1094-C")
             Return
         End Try
     End Sub
