@@ -172,11 +172,13 @@ Partial Public Class IrsForm1096Uc
                 Vm.CurrRecipientVm.ParentFilerVm.Phone = New PhoneNumberVm
             End If
             ' A Boolean column converts to the text "True". Only one of the two tax ID boxes is
-            ' filled, and the other keeps its text until ResetPayerData runs.
+            ' filled, and the other is cleared.
             If Vm.DtFiler.Rows(0).Item("IsTaxIdSSN").ToString = "True" Then
                 Me.txtSSN.Text = Vm.CurrRecipientVm.ParentFilerVm.TaxId
+                Me.txtTaxpayerNo.Text = String.Empty
             Else
                 Me.txtTaxpayerNo.Text = Vm.CurrRecipientVm.ParentFilerVm.TaxId
+                Me.txtSSN.Text = String.Empty
             End If
             Vm.CurrRecipientVm.ParentFilerVm.Phone.Number = Vm.DtFiler.Rows(0).Item("Phone").ToString
             txtPhone.Text = Vm.DtFiler.Rows(0).Item("Phone").ToString
@@ -267,11 +269,11 @@ Partial Public Class IrsForm1096Uc
 			If Vm.DtTax.Rows.Count > 0 Then
 				dataListForm.btnSave.Enabled = True
 				If (Vm.DtTax.Rows.Count > 1) Then 'Sum rows
-					' Only rows 0 and 1 are summed, and any later rows are ignored. The sums are
-					' held as Integer, so fractional amounts become whole numbers.
+					' Only rows 0 and 1 are summed, and any later rows are ignored. The
+					' form count is held as Integer and the amounts as Decimal.
 					Dim sumTotal As Integer = Vm.DtTax.Rows(0).Item("totalForms") + Vm.DtTax.Rows(1).Item("totalForms")
-					Dim sumFederalIncomeTaxWithheld As Integer = Vm.DtTax.Rows(0).Item("FederalIncomeTaxWithheld") + Vm.DtTax.Rows(1).Item("FederalIncomeTaxWithheld")
-					Dim sumTotalAmount As Integer = Vm.DtTax.Rows(0).Item("TotalAmount") + Vm.DtTax.Rows(1).Item("TotalAmount")
+					Dim sumFederalIncomeTaxWithheld As Decimal = Vm.DtTax.Rows(0).Item("FederalIncomeTaxWithheld") + Vm.DtTax.Rows(1).Item("FederalIncomeTaxWithheld")
+					Dim sumTotalAmount As Decimal = Vm.DtTax.Rows(0).Item("TotalAmount") + Vm.DtTax.Rows(1).Item("TotalAmount")
 					txtTotalForm.Text = sumTotal
 					txtFederal.Text = sumFederalIncomeTaxWithheld
 					txtTotalAmout.Text = sumTotalAmount
