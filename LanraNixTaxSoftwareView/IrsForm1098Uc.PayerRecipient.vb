@@ -182,11 +182,13 @@ Partial Public Class IrsForm1098Uc
                     FillData()
                 End If
             End If
+            addRecipientForm.Dispose()
         Else
             'Due to change in data model. We have to get parent Filer for currently selected recipient.
             Dim addRecipientForm As New RecipientVm(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, Vm.RecipientId)
             Dim recipientForm As New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, addRecipientForm, Filer.EntityTypeEnum.F1099Recipient)
             recipientForm.ShowDialog()
+            recipientForm.Dispose()
 
             ' After an existing recipient is edited, payer and recipient are reloaded before the
             ' grid is refreshed.
@@ -237,6 +239,7 @@ Partial Public Class IrsForm1098Uc
 
         filerForm.StartPosition = FormStartPosition.CenterParent
         filerForm.ShowDialog(Me)
+        filerForm.Dispose()
 
         ' A first name and a company name that are both empty mean no recipient is loaded. In that
         ' case the form is reset to a blank entry for this filer instead of reloading the
