@@ -35,7 +35,7 @@ Partial Public Class IrsForm1099Buc
         ' amount below.
         Vm.AmtProceeds = Replace(Vm.AmtProceeds, ")", "")
         Vm.AmtProceeds = Replace(Vm.AmtProceeds, "(", "-")
-        Vm.AmtCost = txtAmtCost.Text
+        Vm.AmtCost = ValidationList.TrimCommaSeparator(Me.txtAmtCost.Text)
         Vm.AmtMarketDiscount = ValidationList.TrimCommaSeparator(Me.txtAmtMarketDiscount.Text)
         Vm.AmtWashSales = ValidationList.TrimCommaSeparator(Me.txtAmtWashSales.Text)
         Vm.AmtFederalTax = ValidationList.TrimCommaSeparator(txtAmtFederalTax.Text)
@@ -48,7 +48,7 @@ Partial Public Class IrsForm1099Buc
         Vm.AmtCurrentOpenContract = ValidationList.TrimCommaSeparator(Me.txtAmtCurrentOpenContract.Text)
         Vm.AmtCurrentOpenContract = Replace(Vm.AmtCurrentOpenContract, ")", "")
         Vm.AmtCurrentOpenContract = Replace(Vm.AmtCurrentOpenContract, "(", "-")
-        Vm.AmtAggregateProfit = txtAmtAggregateProfit.Text
+        Vm.AmtAggregateProfit = ValidationList.TrimCommaSeparator(Me.txtAmtAggregateProfit.Text)
         Vm.AmtAggregateProfit = Replace(Vm.AmtAggregateProfit, ")", "")
         Vm.AmtAggregateProfit = Replace(Vm.AmtAggregateProfit, "(", "-")
         Vm.AmtBartering = ValidationList.TrimCommaSeparator(Me.txtAmtBartering.Text)
