@@ -131,10 +131,12 @@ Partial Public Class IrsForm1099DivUc
       End If
 
       If errors.Count = 0 Then
-         ' The returned dictionary now holds UpdateTaxData's result, and BChange is cleared even
-         ' if that result holds errors.
+         ' The returned dictionary now holds UpdateTaxData's result, and BChange is cleared only
+         ' if that result holds no errors.
          errors = Vm.UpdateTaxData()
-         BChange = False
+         If errors Is Nothing OrElse errors.Count = 0 Then
+            BChange = False
+         End If
       End If
       Return errors
 
