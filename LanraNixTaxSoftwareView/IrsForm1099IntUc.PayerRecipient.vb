@@ -203,6 +203,7 @@ Partial Public Class IrsForm1099IntUc
             ' leads to selecting and loading the first not-ready row.
             recipientAdd.CheckSave = "return"
             Dim errors = recipientAdd.SaveData()
+            recipientAdd.Dispose()
             If errors.Count = 0 Then
                 parentFrom.CollectingRecipients()
                 ' With no not-ready rows, nothing is selected and the fields are not refilled.
@@ -223,6 +224,7 @@ Partial Public Class IrsForm1099IntUc
             Dim r = New RecipientVm(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, Vm.RecipientId)
             Dim edit = New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, r, Filer.EntityTypeEnum.F1099Recipient)
             edit.ShowDialog()
+            edit.Dispose()
             Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
             Vm.RetrieveRecipientData(Vm.CurrRecipientVm.Id, Vm.CurrRecipientVm.ParentFilerVm.Id)
             FillData()
@@ -258,6 +260,7 @@ Partial Public Class IrsForm1099IntUc
         filer1.GetData()
         filer1.StartPosition = FormStartPosition.CenterParent
         filer1.ShowDialog(Me)
+        filer1.Dispose()
 
         ' A form with neither a recipient first name nor a company name is treated as new.
         ' Recipient and tax fields are cleared instead of reloaded.
