@@ -172,9 +172,9 @@ Partial Public Class IrsForm1099MiscUc
         ' Account number is upper-cased and trimmed. State IDs below are upper-cased but not
         ' trimmed.
         Vm.AccountNumber = txtAccountNumber.Text.ToUpper().Trim()
-        Vm.Rents = txtRents.Text
-        Vm.Royalties = txtRoyalties.Text
-        Vm.OtherIncome = txtOtherIncome.Text
+        Vm.Rents = ValidationList.TrimCommaSeparator(txtRents.Text)
+        Vm.Royalties = ValidationList.TrimCommaSeparator(txtRoyalties.Text)
+        Vm.OtherIncome = ValidationList.TrimCommaSeparator(txtOtherIncome.Text)
         Vm.CropInsuranceProceeds = ValidationList.TrimCommaSeparator(txtCropInsuranceProceeds.Text)
         Vm.FederalTaxWithheld = ValidationList.TrimCommaSeparator(txtFederalTaxWithheld.Text)
         Vm.FishingBoatProceeds = ValidationList.TrimCommaSeparator(txtFishingBoatProceeds.Text)
