@@ -209,13 +209,13 @@ Partial Public Class IrsForm1099MiscUc
                 Me.Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince = .Rows(0).Item("AddressStateOrProvince").ToString()
                 Me.Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode = .Rows(0).Item("AddressPostalCode").ToString()
                 Dim country As String
-                If Me.Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode <> "US" Then
+                If UCase(Me.Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) <> "US" Then
                     country = ", " & Vm.GetCountry(Me.Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) & ", "
                 Else
-                    country = ""
+                    country = " "
                 End If
                 ' A US payer gets "City, ST 12345", the same as in FillData.
-                Me.txtFilerAddressCityStateZip.Text = Me.Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " & Me.Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & " " _
+                Me.txtFilerAddressCityStateZip.Text = Me.Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " & Me.Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince _
                     & country & Me.Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
 
                 If Me.Vm.CurrRecipientVm.ParentFilerVm.Phone Is Nothing Then
