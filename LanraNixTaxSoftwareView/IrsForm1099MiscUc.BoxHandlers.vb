@@ -404,6 +404,7 @@ Partial Public Class IrsForm1099MiscUc
             Dim recipientFilerVm As RecipientVm = New RecipientVm(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, Vm.RecipientId)
             Dim recipientFilerFrm As Filer = New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, recipientFilerVm, Filer.EntityTypeEnum.F1099Recipient)
             recipientFilerFrm.ShowDialog()
+            recipientFilerFrm.Dispose()
             'save and close, Fill data.
             Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
             Vm.RetrieveRecipientData(Vm.CurrRecipientVm.Id, Vm.CurrRecipientVm.ParentFilerVm.Id)
