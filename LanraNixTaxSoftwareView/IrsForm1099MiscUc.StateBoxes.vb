@@ -23,6 +23,7 @@ Partial Public Class IrsForm1099MiscUc
         payerAddress.GetData()
         payerAddress.StartPosition = FormStartPosition.CenterParent
         payerAddress.ShowDialog(Me)
+        payerAddress.Dispose()
         ' If a recipient name or company is present, payer and recipient are reloaded and
         ' redisplayed. Otherwise the screen starts a new view model for the same payer.
         If Not String.IsNullOrEmpty(Me.txtRecipientNameFirst.Text) OrElse Not String.IsNullOrEmpty(Me.txtCompanyName.Text) Then
@@ -39,9 +40,7 @@ Partial Public Class IrsForm1099MiscUc
         If chkIsVoid.Checked Then
             ' Unchecking the box again raises this handler, but it only acts when checked, so
             ' resetting the box does not loop.
-            If CanDelete() Then
-                Delete()
-            Else
+            If Not CanDelete() Then
                 chkIsVoid.CheckState = CheckState.Unchecked
             End If
         End If
@@ -80,6 +79,7 @@ Partial Public Class IrsForm1099MiscUc
             ResetTaxDataForCorrection()
             Dim frmMsg As New CorrectMessage()
             frmMsg.ShowDialog(Me)
+            frmMsg.Dispose()
         Else
             ' Saved tax data is restored only when a TransId exists, meaning the form has been
             ' stored before.
@@ -107,6 +107,7 @@ Partial Public Class IrsForm1099MiscUc
             txtStateId1.Text = ""
             Dim FrmStateId As New StateId(_payerId, txtFilerFederalTaxId.Text)
             FrmStateId.ShowDialog(Me)
+            FrmStateId.Dispose()
         End If
         If sCode.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
             ' A State ID the user already typed is kept. The stored one fills only a blank field.
@@ -141,6 +142,7 @@ Partial Public Class IrsForm1099MiscUc
             txtStateId2.Text = ""
             Dim FrmStateId As New StateId(_payerId, txtFilerFederalTaxId.Text)
             FrmStateId.ShowDialog(Me)
+            FrmStateId.Dispose()
         End If
         If sCode.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count > 0 Then
             If txtStateId2.Text.Trim() = "" Then
@@ -232,6 +234,8 @@ Partial Public Class IrsForm1099MiscUc
                         ResetTaxDataForCorrection()
                         Dim frmMsg As New CorrectMessage()
                         frmMsg.ShowDialog(Me)
+                        frmMsg.Dispose()
+                        EnabledStateDirect()
                     Case Else
                         chkIsVoid.CheckState = CheckState.Unchecked
                         returnValue = False
