@@ -190,14 +190,14 @@ Partial Public Class IrsForm1099NecUc
             Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode = BaseIrsFormVm.DtFiler.Rows(0)("AddressPostalCode").ToString
             Dim country As String
 
-            ' This comparison is case-sensitive, so only "US" exactly gives the US layout, e.g.
+            ' This comparison is case-insensitive, so "us" also gives the US layout, e.g.
             ' "Austin, TX 78701".
-            If Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode <> "US" Then
+            If UCase(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) <> "US" Then
                 country = ", " & Vm.GetCountry(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) & ", "
             Else
-                country = ""
+                country = " "
             End If
-            txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & " " & country & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
+            txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & country & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
 
             If (Vm.CurrRecipientVm.ParentFilerVm.Phone Is Nothing) Then
                 Vm.CurrRecipientVm.ParentFilerVm.Phone = New PhoneNumberVm()
