@@ -341,7 +341,7 @@ Partial Public Class IrsForm1099NecUc
 
         ' With no recipient shown the panel gets a new view model for the payer instead of
         ' reloading a recipient.
-        If String.IsNullOrEmpty(txtRecipientNameFirst.Text) AndAlso String.IsNullOrEmpty(txtCompanyName.Text) Then
+        If String.IsNullOrEmpty(txtRecipientNameLast.Text) AndAlso String.IsNullOrEmpty(txtCompanyName.Text) Then
             SetNewViewModelByBtn(Vm.CurrRecipientVm.ParentFilerVm.Id)
         Else
             Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
