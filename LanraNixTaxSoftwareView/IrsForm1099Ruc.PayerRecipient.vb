@@ -191,7 +191,7 @@ Partial Public Class IrsForm1099Ruc
 
         ' Row indexes are recorded before any editor opens so the same row can be selected again
         ' once the lists are reloaded. An empty TransId means the return belongs to the not-ready
-        ' list; otherwise the ready list must have a current cell.
+        ' list; otherwise the ready list is used. A list with no current cell records row 0.
         Dim dl = TryCast(ParentForm, DataList)
         If String.IsNullOrEmpty(Vm.TransId) Then
             If dl.dgvRecipFormsNotReadyForFiling.CurrentCell Is Nothing Then
@@ -200,7 +200,11 @@ Partial Public Class IrsForm1099Ruc
                 _fillNum = dl.dgvRecipFormsNotReadyForFiling.CurrentCell.RowIndex
             End If
         Else
-            _readyFillNum = dl.dgvRecipFormsReadyForFiling.CurrentCell.RowIndex
+            If dl.dgvRecipFormsReadyForFiling.CurrentCell Is Nothing Then
+                _readyFillNum = 0
+            Else
+                _readyFillNum = dl.dgvRecipFormsReadyForFiling.CurrentCell.RowIndex
+            End If
         End If
 
         ' An empty last name and an empty city/state/zip are taken to mean no recipient exists
