@@ -114,10 +114,7 @@ Partial Public Class IrsForm1099Ruc
         If chkIsVoid.Checked Then
             If Not CanDelete() Then
                 chkIsVoid.CheckState = CheckState.Unchecked
-                Return
             End If
-
-            Delete()
         End If
     End Sub
 
