@@ -175,6 +175,7 @@ Partial Public Class IrsForm5498Uc
             ' instead.
             swForm.CheckSave = "return"
             Dim ss = swForm.SaveData
+            swForm.Dispose()
             If ss.Count = 0 Then
                 frm.CollectingRecipients()
                 If frm.dgvRecipFormsNotReadyForFiling.Rows.Count > 0 Then
@@ -195,6 +196,7 @@ Partial Public Class IrsForm5498Uc
 
             Dim swform = New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, recipientVm, Filer.EntityTypeEnum.F1099Recipient)
             swform.ShowDialog()
+            swform.Dispose()
             ' Payer and recipient are read again because the dialog may have changed either one.
             Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
             Vm.RetrieveRecipientData(Vm.CurrRecipientVm.Id, Vm.CurrRecipientVm.ParentFilerVm.Id)
@@ -232,6 +234,7 @@ Partial Public Class IrsForm5498Uc
         swform.GetData()
         swform.StartPosition = FormStartPosition.CenterParent
         swform.ShowDialog(Me)
+        swform.Dispose()
         ' An empty first name means no recipient is shown, so only the payer is reloaded and the
         ' recipient and tax fields are reset.
         If String.IsNullOrEmpty(txtRecipientNameFirst.Text) Then
