@@ -90,9 +90,6 @@ Partial Public Class IrsForm5498Uc
         If chkIsVoid.Checked Then
             If Not CanDelete() Then
                 chkIsVoid.CheckState = CheckState.Unchecked
-                Return
-            Else
-                Delete()
             End If
         End If
     End Sub
