@@ -109,8 +109,6 @@ Partial Public Class IrsFormW2GUc
                 ' Unchecking fires CheckedChanged again with Checked False, and this handler
                 ' ignores that.
                 chkIsVoid.CheckState = CheckState.Unchecked
-            Else
-                Delete()
             End If
         End If
     End Sub
