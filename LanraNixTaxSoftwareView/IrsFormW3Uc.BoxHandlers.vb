@@ -352,7 +352,7 @@ Partial Public Class IrsFormw3Uc
     End Sub
 
     Private Sub cbbState_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbbState.SelectedIndexChanged
-        ' Any exception is discarded, so the fields may hold a mix of old and new values.
+        ' Any exception is reported, though the fields may hold a mix of old and new values.
         Try
             ' With no state table loaded, a change of state does nothing.
             If Vm.DtTaxStates IsNot Nothing Then
@@ -384,7 +384,7 @@ Partial Public Class IrsFormw3Uc
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "W-3")
         End Try
     End Sub
 
