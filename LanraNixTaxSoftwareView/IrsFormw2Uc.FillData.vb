@@ -138,6 +138,7 @@ Partial Public Class IrsFormw2Uc
       objFiler.StartPosition = FormStartPosition.CenterParent
       ' Modal, so the reload below runs only after the dialog is closed.
       objFiler.ShowDialog(Me)
+      objFiler.Dispose()
       Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
       FillPayerData()
     End If
