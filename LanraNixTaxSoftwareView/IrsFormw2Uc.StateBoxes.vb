@@ -197,8 +197,9 @@ Partial Public Class IrsFormw2Uc
             txtStateCode1.Text = ""
             txtStateId1.Text = ""
 
-            Dim SId As New StateId(_payerId, txtFilerEIN.Text)
-            SId.ShowDialog(Me)
+            Using SId As New StateId(_payerId, txtFilerEIN.Text)
+                SId.ShowDialog(Me)
+            End Using
         End If
 
         If stateVm.GetStateByStateCode(txtStateCode1.Text, _payerId).Rows.Count > 0 Then
@@ -246,8 +247,9 @@ Partial Public Class IrsFormw2Uc
             txtStateCode2.Text = ""
             txtStateId2.Text = ""
 
-            Dim SId As New StateId(_payerId, txtFilerEIN.Text)
-            SId.ShowDialog(Me)
+            Using SId As New StateId(_payerId, txtFilerEIN.Text)
+                SId.ShowDialog(Me)
+            End Using
         End If
 
         If stateVm.GetStateByStateCode(txtStateCode2.Text, _payerId).Rows.Count > 0 Then
