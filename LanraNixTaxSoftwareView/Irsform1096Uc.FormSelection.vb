@@ -87,25 +87,25 @@ Partial Public Class IrsForm1096Uc
                 Case "IrsFormData1098E"
                     GetFormName = "1098-E"
                     Exit Select
-                Case "IrsFormData1098T"
+                Case "IrsFormData1098t"
                     GetFormName = "1098-T"
                     Exit Select
                 Case "IrsFormData1099A"
                     GetFormName = "1099-A"
                     Exit Select
-                Case "IrsFormData1099B"
+                Case "IrsFormData1099b"
                     GetFormName = "1099-B"
                     Exit Select
-                Case "IrsFormData1099C"
+                Case "IrsFormData1099c"
                     GetFormName = "1099-C"
                     Exit Select
-                Case "IrsFormData1099DIV"
+                Case "IrsFormData1099Div"
                     GetFormName = "1099-DIV"
                     Exit Select
                 Case "IrsFormData1099G"
                     GetFormName = "1099-G"
                     Exit Select
-                Case "IrsFormData1099INT"
+                Case "IrsFormData1099Int"
                     GetFormName = "1099-INT"
                     Exit Select
                 Case "IrsFormData1099Misc"
@@ -114,7 +114,7 @@ Partial Public Class IrsForm1096Uc
                 Case "IrsFormData1099Nec"
                     GetFormName = "1099-NEC"
                     Exit Select
-                Case "IrsFormData1099PATR"
+                Case "IrsFormData1099Patr"
                     GetFormName = "1099-PATR"
                     Exit Select
                 Case "IrsFormData1099R"
@@ -126,7 +126,7 @@ Partial Public Class IrsForm1096Uc
                 Case "IrsFormData5498"
                     GetFormName = "5498"
                     Exit Select
-                Case "IrsFormDataW2G"
+                Case "IrsFormDataW2g"
                     GetFormName = "W-2G"
                     Exit Select
                 Case Else
@@ -218,13 +218,14 @@ Partial Public Class IrsForm1096Uc
             '' Decrypt SSN values for display in the datagridview
             For i As Integer = 0 To dt.Rows.Count - 1
                 ' TINs are decrypted in the table before binding so the grid shows them readable.
-                ' A NULL TaxId makes CStr throw, and the empty Catch leaves the grid as it was.
+                ' A NULL TaxId makes CStr throw, and the Catch shows the message, leaving the grid as it was.
                 dt.Rows(i)("RecipientTIN") = DataEncryption.Decrypt(CStr(dt.Rows(i)("RecipientTIN")))
             Next
 
             dgv.DataSource = dt
             dgv.ClearSelection()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Populate Recipients")
         End Try
 
     End Sub
