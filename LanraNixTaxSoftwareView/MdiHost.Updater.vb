@@ -170,7 +170,8 @@ setValue:
             Dim process = System.Diagnostics.Process.GetCurrentProcess()
             process.Kill()
         Catch ex As Exception
-
+            Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Running Updater")
         End Try
     End Sub
 
