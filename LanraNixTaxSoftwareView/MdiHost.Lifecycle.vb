@@ -235,7 +235,7 @@ Partial Friend Class MdiHost
         If childFormNumber <= 0 Then
             Try
 
-                Dim frm = Me.MdiChildren.FirstOrDefault(Function(f) f Is ManagePayersAndRecipients.GetType())
+                Dim frm = Me.MdiChildren.FirstOrDefault(Function(f) TypeOf f Is ManagePayersAndRecipients)
                 If frm IsNot Nothing Then
                     frm.Show()
 
