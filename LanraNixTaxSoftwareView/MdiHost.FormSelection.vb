@@ -331,7 +331,7 @@ Partial Class MdiHost
                 Where child.Name.ToLower().Contains("datalist"))
         If (From c In gr Select 1).Count() > 0 Then Exit Sub
         Dim startForm As Form
-        startForm = (From f In MdiChildren Where f Is My.Forms.TutorialOnScreen.GetType()).FirstOrDefault
+        startForm = Application.OpenForms.OfType(Of TutorialOnScreen)().FirstOrDefault()
         If Not startForm Is Nothing Then
             ' The form is loaded
             startForm.Show()
