@@ -100,7 +100,12 @@ Partial Friend Class MdiHost
   ''' </summary>
   Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
     If CheckUpdater() = UpdaterStatus.None Then
-      CheckNewVersion(GetCurrentVersion) 'downloads and runs the updater
+      Timer.Enabled = False
+      Try
+        CheckNewVersion(GetCurrentVersion) 'downloads and runs the updater
+      Finally
+        Timer.Enabled = True
+      End Try
       Return
     End If
     Dim md = GetMd5FromFileName(GetUpdater.Name)
@@ -159,9 +164,9 @@ Partial Friend Class MdiHost
       msg.pnlEfileACAmsg.Left = 2
       msg.cmdOK.Visible = True
       msg.Show()
-      ' This centres the popup horizontally on the main window. For a width of 1000 and the size
-      ' of 490 set above, Left is (1000 - 490) / 2 = 255.
-      msg.Left = (Me.Width - msg.Width) / 2
+      ' This centres the popup horizontally on the main window. For a window at Left 0 with a width
+      ' of 1000 and the size of 490 set above, Left is (1000 - 490) / 2 = 255.
+      msg.Left = Me.Left + (Me.Width - msg.Width) / 2
       msg.Top = 150
     End If
   End Sub
@@ -250,6 +255,7 @@ Partial Friend Class MdiHost
     UninstallProc.StartInfo.FileName = "msiexec"
     UninstallProc.StartInfo.Arguments = " /x {0D9B1831-88F9-4F29-ACFB-7EEE945A8E34} /q"
     UninstallProc.Start()
+    UninstallProc.Dispose()
   End Sub
 
   Private Sub UninstallOldTR()
@@ -257,6 +263,7 @@ Partial Friend Class MdiHost
     UninstallProc.StartInfo.FileName = "msiexec"
     UninstallProc.StartInfo.Arguments = " /x {03FFA32A-D6E8-475A-B618-CF730A94D9F9} /q"
     UninstallProc.Start()
+    UninstallProc.Dispose()
   End Sub
 
   Private Sub UninstallOldACA()
@@ -264,6 +271,7 @@ Partial Friend Class MdiHost
     UninstallProc.StartInfo.FileName = "msiexec"
     UninstallProc.StartInfo.Arguments = " /x {C9A5B2D9-A516-4021-994C-74BDCF949C5A} /q"
     UninstallProc.Start()
+    UninstallProc.Dispose()
   End Sub
 
   Private Sub mnuVideo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuVideo.Click
