@@ -33,7 +33,7 @@ Public Class MessagePresenter
 
             Clipboard.SetText(sb.ToString())
         Catch ex As Exception
-
+            MessageBox.Show(Me, "The messages could not be copied to the clipboard." & Environment.NewLine & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
