@@ -251,15 +251,23 @@ Public Class StateId
         End If
         If _vm.GetStateCode.Rows.Count > 0 Then
 
-            ' The record deleted is the grid's current row, identified by the hidden id in column
-            ' 0. The combo box and text box only decide whether the request goes ahead, so they
-            ' can name a different state than the row removed.
-            _vm.SId = Int32.Parse(GrideList.CurrentRow.Cells(0).Value.ToString)
+            ' The record deleted is the grid row whose state code matches the combo box,
+            ' identified by the hidden id in column 0.
+            Dim targetRow As DataGridViewRow = Nothing
+            For Each row As DataGridViewRow In GrideList.Rows
+                If row.Cells(1).Value.ToString.Trim.Equals(cboState.Text.Trim) Then
+                    targetRow = row
+                    Exit For
+                End If
+            Next
+            If targetRow IsNot Nothing Then
+                _vm.SId = Int32.Parse(targetRow.Cells(0).Value.ToString)
 
-            _vm.Delete()
+                _vm.Delete()
 
-            txtStateId.Clear()
-            BtSave.Text = "Save"
+                txtStateId.Clear()
+                BtSave.Text = "Save"
+            End If
         End If
         StateList()
 

@@ -205,8 +205,22 @@ Public Class PayerTests
                              Assert.Equal("12345678", New StateCodeVm().GetStateByStateCode("OR", id).Rows(0)("StateID"))
                              Assert.Equal("12345678", Db.GetValue("SELECT PayerStateCode01 FROM IrsFormData1099Nec;"))
                              Assert.Equal(DBNull.Value, Db.GetValue("SELECT PayerStateCode02 FROM IrsFormData1099Nec;"))
+                             OnFiler(watcher, Sub(d) Return, press:="State")
+                             Dim inner = watcher.OnDialog
+                             watcher.OnDialog = Sub(f)
+                                                    Dim s = TryCast(f, StateId)
+                                                    If s Is Nothing Then inner(f) : Return
+                                                    s.BeginInvoke(Sub()
+                                                                      s.cboState.SelectedValue = "OR"
+                                                                      s.btDelete.PerformClick()
+                                                                      s.Close()
+                                                                  End Sub)
+                                                End Sub
+                             manage.FilerUc1.btnEditFilerDetails.PerformClick()
+                             Assert.Equal("CA", Db.GetValue("SELECT group_concat(StateCode) FROM FilerStateId;"))
                          End Sub, Sub()
                                       Dim p = SavedPayer()
+                                      Db.UpdateDetails("INSERT INTO FilerStateId (FilerId, StateCode, StateId) VALUES (@f, 'CA', '1234567');", BaseVm.Params("@f", p.Id))
                                       Db.UpdateDetails("INSERT INTO IrsFormData1099Nec (FilerId, StateCode01, StateCode02) VALUES (@f, 'OR', 'CA');", BaseVm.Params("@f", p.Id))
                                   End Sub)
     End Sub
