@@ -321,9 +321,7 @@ Partial Public Class IrsForm1098Tuc
                 ' Unchecking re-enters this handler with Checked false, which falls through
                 ' without doing anything.
                 chkIsVoid.CheckState = CheckState.Unchecked
-                Exit Sub
             End If
-            Delete()
         End If
     End Sub
 

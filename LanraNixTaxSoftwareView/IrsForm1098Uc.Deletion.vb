@@ -48,9 +48,6 @@ Partial Public Class IrsForm1098Uc
             ' box. Unchecking raises this event again, but with Checked false it does nothing.
             If (Not CanDelete()) Then
                 chkIsVoid.CheckState = CheckState.Unchecked
-                Return
-            Else
-                Delete()
             End If
         End If
     End Sub

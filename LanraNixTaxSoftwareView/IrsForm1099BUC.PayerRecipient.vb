@@ -253,10 +253,6 @@ Partial Public Class IrsForm1099Buc
             ' nothing runs while it is unchecked.
             If Not CanDelete() Then
                 chkIsVoid.CheckState = CheckState.Unchecked
-
-            Else
-                Delete()
-
             End If
         End If
     End Sub

@@ -292,8 +292,6 @@ Partial Public Class IrsForm1099GUc
         If (chkIsVoid.Checked) Then
             If Not CanDelete() Then
                 chkIsVoid.CheckState = CheckState.Unchecked
-            Else
-                Delete()
             End If
         End If
     End Sub

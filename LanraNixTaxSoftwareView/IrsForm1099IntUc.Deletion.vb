@@ -96,9 +96,6 @@ Partial Public Class IrsForm1099IntUc
         If chkIsVoid.Checked Then
             If Not CanDelete() Then
                 chkIsVoid.CheckState = CheckState.Unchecked
-            Else
-                ' The form gets deleted at this point and its data gets cleared 
-                Delete()
             End If
         End If
     End Sub

@@ -357,8 +357,6 @@ Partial Public Class IrsForm1099NecUc
             ' Checked false and so does nothing.
             If CanDelete() = False Then
                 chkIsVoid.CheckState = CheckState.Unchecked
-            Else
-                Delete()
             End If
         End If
     End Sub

@@ -299,8 +299,6 @@ Partial Public Class IrsForm1099PatrUc
                 ' Unchecking re-enters this handler, which does nothing because Checked is then
                 ' False.
                 chkIsVoid.CheckState = CheckState.Unchecked
-            Else
-                Delete()
             End If
 
         End If

@@ -146,9 +146,7 @@ Partial Public Class IrsFormw2Uc
         If cbIsVoid.Checked Then
             If Not CanDelete() Then
                 cbIsVoid.CheckState = CheckState.Unchecked
-                Exit Sub
             End If
-            Me.Delete()
         End If
     End Sub
 

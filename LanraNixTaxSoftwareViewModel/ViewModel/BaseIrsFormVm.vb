@@ -117,8 +117,7 @@ Namespace ViewModel
         End Function
 
         ''' <summary>
-        ''' Deletes the stored form. The void flow calls it a second time after the screen has reset
-        ''' TransId to "", and then there is nothing left to delete.
+        ''' Deletes the stored form; with no TransId there is nothing to delete.
         ''' </summary>
         Public Sub Delete()
             If String.IsNullOrEmpty(TransId) Then Return
