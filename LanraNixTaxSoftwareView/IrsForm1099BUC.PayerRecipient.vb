@@ -187,9 +187,9 @@ Partial Public Class IrsForm1099Buc
             If UCase(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) <> "US" Then
                 countryCode = ", " & Vm.GetCountry(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) & ", "
             Else
-                countryCode = ""
+                countryCode = " "
             End If
-            txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & " " & countryCode & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
+            txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & countryCode & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
 
             'Fill payer phone number
             If (Vm.CurrRecipientVm.ParentFilerVm.Phone Is Nothing) Then

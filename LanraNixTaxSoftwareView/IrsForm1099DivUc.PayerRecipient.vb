@@ -200,8 +200,8 @@ Partial Public Class IrsForm1099DivUc
         payer.EntityAddress.PostalCode = row("AddressPostalCode").ToString()
         txtFilerAddressLine1.Text = payer.EntityAddress.AddressLine1
         txtFilerAddressLine2.Text = payer.EntityAddress.AddressLine2
-        Dim country = If(UCase(payer.EntityAddress.CountryCode) <> "US", ", " & Vm.GetCountry(payer.EntityAddress.CountryCode) & ", ", "")
-        txtFilerAddressCityStateZip.Text = payer.EntityAddress.City & ", " & payer.EntityAddress.StateOrProvince & " " & country & payer.EntityAddress.PostalCode
+        Dim country = If(UCase(payer.EntityAddress.CountryCode) <> "US", ", " & Vm.GetCountry(payer.EntityAddress.CountryCode) & ", ", " ")
+        txtFilerAddressCityStateZip.Text = payer.EntityAddress.City & ", " & payer.EntityAddress.StateOrProvince & country & payer.EntityAddress.PostalCode
         If payer.Phone Is Nothing Then payer.Phone = New PhoneNumberVm()
         payer.Phone.Number = row("Phone").ToString()
         txtFilerPhone.Text = payer.Phone.Number

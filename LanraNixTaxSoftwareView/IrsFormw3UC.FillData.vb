@@ -36,13 +36,13 @@ Partial Public Class IrsFormw3Uc
             Dim country As String
             ' UCase makes the check case-insensitive, so "us" and "US" both count as domestic. For
             ' any other code the country name goes between state and postal code, as in "Toronto,
-            ' ON , Canada, M5V". A US address reads "Austin, TX 78701".
+            ' ON, Canada, M5V". A US address reads "Austin, TX 78701".
             If UCase(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) <> "US" Then
                 country = ", " & vm.GetCountry(Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.CountryCode) & ", "
             Else
-                country = ""
+                country = " "
             End If
-            txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & " " & country & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
+            txtFilerAddressCityStateZip.Text = Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.City & ", " & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.StateOrProvince & country & Vm.CurrRecipientVm.ParentFilerVm.EntityAddress.PostalCode
 
             Vm.CurrRecipientVm.ParentFilerVm.ContactPerson = BaseIrsFormVm.DtFiler.Rows(0)("CompContactName").ToString
             txtContactPerson.Text = Vm.CurrRecipientVm.ParentFilerVm.ContactPerson
