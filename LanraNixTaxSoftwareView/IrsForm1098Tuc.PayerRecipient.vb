@@ -168,6 +168,7 @@ Partial Public Class IrsForm1098Tuc
             Dim oRecipientVm As New RecipientVm(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, Vm.RecipientId)
             Dim oFiler As New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, oRecipientVm, Filer.EntityTypeEnum.F1099Recipient)
             oFiler.ShowDialog()
+            oFiler.Dispose()
             Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
             Vm.RetrieveRecipientData(Vm.CurrRecipientVm.Id, Vm.CurrRecipientVm.ParentFilerVm.Id)
             FillData()
@@ -206,6 +207,7 @@ Partial Public Class IrsForm1098Tuc
         oFiler.GetData()
         oFiler.StartPosition = FormStartPosition.CenterParent
         oFiler.ShowDialog(Me)
+        oFiler.Dispose()
 
         ' This blank test uses the first name, while Recipient_Click uses the last name.
         If String.IsNullOrEmpty(txtRecipientNameFirst.Text) AndAlso String.IsNullOrEmpty(txtRecipientAddressCityStateZip.Text) Then

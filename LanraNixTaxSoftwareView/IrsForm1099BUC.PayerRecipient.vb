@@ -68,6 +68,7 @@ Partial Public Class IrsForm1099Buc
             Dim recip = New RecipientVm(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, Vm.RecipientId)
             Dim fc = New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, recip, Filer.EntityTypeEnum.F1099Recipient)
             fc.ShowDialog()
+            fc.Dispose()
             Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
 
             Vm.RetrieveRecipientData(Vm.CurrRecipientVm.Id, Vm.CurrRecipientVm.ParentFilerVm.Id)
@@ -112,6 +113,7 @@ Partial Public Class IrsForm1099Buc
         fc.GetData()
         fc.StartPosition = FormStartPosition.CenterParent
         fc.ShowDialog(Me)
+        fc.Dispose()
 
         ' With no recipient first name and no company name the form is treated as blank and
         ' rebuilt around the payer. Otherwise both records are reloaded.

@@ -119,6 +119,7 @@ Partial Public Class IrsForm1099DivUc
             End If
             recipientAdd.CheckSave = "return"
             Dim errors As List(Of KeyValuePair(Of String, String)) = recipientAdd.SaveData()
+            recipientAdd.Dispose()
             If errors.Count = 0 Then
                 dl.CollectingRecipients()
                 If dl.dgvRecipFormsNotReadyForFiling.Rows.Count > 0 Then
@@ -133,6 +134,7 @@ Partial Public Class IrsForm1099DivUc
             Dim r As New RecipientVm(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, Vm.RecipientId)
             Dim edit As New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, r, Filer.EntityTypeEnum.F1099Recipient)
             edit.ShowDialog()
+            edit.Dispose()
             Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
             Vm.RetrieveRecipientData(Vm.CurrRecipientVm.Id, Vm.CurrRecipientVm.ParentFilerVm.Id)
             FillData()
@@ -159,6 +161,7 @@ Partial Public Class IrsForm1099DivUc
         payer.GetData()
         payer.StartPosition = FormStartPosition.CenterParent
         payer.ShowDialog(Me)
+        payer.Dispose()
 
         If String.IsNullOrEmpty(txtRecipientNameLast.Text) AndAlso String.IsNullOrEmpty(txtCompanyName.Text) Then
             SetNewViewModelByBtn(Vm.CurrRecipientVm.ParentFilerVm.Id)

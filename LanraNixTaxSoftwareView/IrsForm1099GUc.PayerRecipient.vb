@@ -140,6 +140,7 @@ Partial Public Class IrsForm1099GUc
             Dim errors As List(Of KeyValuePair(Of String, String))
             modFiler.CheckSave = "return"
             errors = modFiler.SaveData()
+            modFiler.Dispose()
             If errors.Count = 0 Then
                 ctl1.CollectingRecipients()
                 If ctl1.dgvRecipFormsNotReadyForFiling.Rows.Count > 0 Then
@@ -162,6 +163,7 @@ Partial Public Class IrsForm1099GUc
             Dim modRecipientFiler As New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, rVm1, Filer.EntityTypeEnum.F1099Recipient)
 
             modRecipientFiler.ShowDialog()
+            modRecipientFiler.Dispose()
             ' The ShowDialog result is not checked, so payer and recipient are always reloaded
             ' after the dialog closes.
             Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
@@ -205,6 +207,7 @@ Partial Public Class IrsForm1099GUc
         modFilerForm.GetData()
         modFilerForm.StartPosition = FormStartPosition.CenterParent
         modFilerForm.ShowDialog(Me)
+        modFilerForm.Dispose()
 
         ' With neither a first name nor a company name, the form is treated as blank: only the
         ' payer is reloaded, and the recipient and tax entries are cleared.

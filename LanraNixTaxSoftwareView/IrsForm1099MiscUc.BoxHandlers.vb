@@ -382,6 +382,7 @@ Partial Public Class IrsForm1099MiscUc
             ' This runs whether or not the dialog above was cancelled.
             payerFilerFrm.CheckSave = "return"
             Dim errMessages = payerFilerFrm.SaveData()
+            payerFilerFrm.Dispose()
             If errMessages.Count = 0 Then
                 frmDataList.CollectingRecipients()
                 If frmDataList.dgvRecipFormsNotReadyForFiling.Rows.Count > 0 Then

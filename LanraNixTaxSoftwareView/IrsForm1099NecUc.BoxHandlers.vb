@@ -277,6 +277,7 @@ Partial Public Class IrsForm1099NecUc
             'validation case
             fr.CheckSave = "return"
             Dim infosUpdate As List(Of KeyValuePair(Of String, String)) = fr.SaveData()
+            fr.Dispose()
 
             ' An empty list from SaveData leads to reloading the grids and selecting the first
             ' not-ready recipient.
@@ -297,6 +298,7 @@ Partial Public Class IrsForm1099NecUc
             Dim recipientModel As New RecipientVm(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, Vm.RecipientId)
             Dim fr As New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, recipientModel, Filer.EntityTypeEnum.F1099Recipient)
             fr.ShowDialog()
+            fr.Dispose()
 
             ' The editor may have saved changes, so payer and recipient are read back before the
             ' grids are rebuilt.
@@ -338,6 +340,7 @@ Partial Public Class IrsForm1099NecUc
         fr.GetData()
         fr.StartPosition = FormStartPosition.CenterParent
         fr.ShowDialog(Me)
+        fr.Dispose()
 
         ' With no recipient shown the panel gets a new view model for the payer instead of
         ' reloading a recipient.

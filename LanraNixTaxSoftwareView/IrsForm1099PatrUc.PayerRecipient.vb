@@ -112,6 +112,7 @@ Partial Public Class IrsForm1099PatrUc
             ' error list goes on to select the first recipient row.
             recipFrm.CheckSave = "return"
             Dim retErrArr = recipFrm.SaveData()
+            recipFrm.Dispose()
             If retErrArr.Count = 0 Then
 
                 datalistform.CollectingRecipients()
@@ -139,6 +140,7 @@ Partial Public Class IrsForm1099PatrUc
             Dim recipFrm As New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, currRecip, Filer.EntityTypeEnum.F1099Recipient)
 
             recipFrm.ShowDialog()
+            recipFrm.Dispose()
 
             ' The payer and recipient are reloaded after the dialog whatever its result, so edits
             ' saved in the dialog appear on screen.
@@ -184,6 +186,7 @@ Partial Public Class IrsForm1099PatrUc
         f.GetData()
         f.StartPosition = FormStartPosition.CenterParent
         f.ShowDialog(Me)
+        f.Dispose()
 
 
         ' No first name and no company name means no recipient is loaded. The screen is then reset

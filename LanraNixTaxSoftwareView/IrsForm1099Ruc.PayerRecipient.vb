@@ -247,6 +247,7 @@ Partial Public Class IrsForm1099Ruc
             Dim fm2 = New Filer(_currMdiHostVm, Vm.CurrRecipientVm.ParentFilerVm, rvm2,
                             Filer.EntityTypeEnum.F1099Recipient)
             fm2.ShowDialog()
+            fm2.Dispose()
 
             Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
             Vm.RetrieveRecipientData(Vm.CurrRecipientVm.Id, Vm.CurrRecipientVm.ParentFilerVm.Id)
@@ -285,6 +286,7 @@ Partial Public Class IrsForm1099Ruc
         fm.GetData()
         fm.StartPosition = FormStartPosition.CenterParent
         fm.ShowDialog(Me)
+        fm.Dispose()
 
         ' No recipient first name and no company name means no recipient is loaded. The form is
         ' then reset for this payer instead of reloading recipient data.

@@ -237,6 +237,7 @@ Partial Public Class IrsFormW2GUc
             ' first not-ready row and loading that recipient.
             f.CheckSave = "return"
             Dim returnValue = f.SaveData()
+            f.Dispose()
             If returnValue.Count = 0 Then
                 dl.CollectingRecipients()
                 If dl.dgvRecipFormsNotReadyForFiling.Rows.Count > 0 Then
@@ -289,6 +290,7 @@ Partial Public Class IrsFormW2GUc
 
         f.StartPosition = FormStartPosition.CenterParent
         f.ShowDialog(Me)
+        f.Dispose()
         ' if recipient form data is null then fill only payer data 
         If String.IsNullOrEmpty(txtRecipientNameFirst.Text) AndAlso String.IsNullOrEmpty(txtRecipientAddressCityStateZip.Text) Then
             ' The payer id is captured before the reset and written back after it, so the current

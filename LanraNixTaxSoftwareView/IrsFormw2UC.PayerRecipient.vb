@@ -184,6 +184,7 @@ Partial Public Class IrsFormw2Uc
 
             recipientAddress.CheckSave = "return"
             Dim errors = recipientAddress.SaveData()
+            recipientAddress.Dispose()
 
             ' Only an empty result list triggers a reload. The panel then shows the first
             ' not-ready row, whichever recipient was just added.
@@ -216,6 +217,7 @@ Partial Public Class IrsFormw2Uc
 
             ' The dialog result is ignored, so payer and recipient are reloaded even after Cancel.
             recipientAddress.ShowDialog()
+            recipientAddress.Dispose()
             Vm.RetrievePayerData(Vm.CurrRecipientVm.ParentFilerVm.Id)
             Vm.RetrieveRecipientData(Vm.CurrRecipientVm.Id, Vm.CurrRecipientVm.ParentFilerVm.Id)
             FillData()
@@ -259,6 +261,7 @@ Partial Public Class IrsFormw2Uc
         filerForm.GetData()
         filerForm.StartPosition = FormStartPosition.CenterParent
         filerForm.ShowDialog(Me)
+        filerForm.Dispose()
 
         ' With no recipient shown, only the payer is reloaded, and the recipient and tax fields
         ' are cleared.
