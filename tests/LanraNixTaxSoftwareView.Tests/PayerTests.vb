@@ -182,6 +182,14 @@ Public Class PayerTests
 
     ''' <summary>Opens the payer's State IDs from the Filer dialog and saves stateId for Oregon.</summary>
     Private Shared Sub SaveOregonId(manage As ManagePayersAndRecipients, watcher As DialogWatcher, stateId As String)
+        OnOregonStateId(manage, watcher, Sub(s)
+                                             s.txtStateId.Text = stateId
+                                             s.BtSave.PerformClick()
+                                         End Sub)
+    End Sub
+
+    ''' <summary>Opens the payer's State IDs from the Filer dialog, picks Oregon, then acts and closes.</summary>
+    Private Shared Sub OnOregonStateId(manage As ManagePayersAndRecipients, watcher As DialogWatcher, act As Action(Of StateId))
         OnFiler(watcher, Sub(d) Return, press:="State")
         Dim inner = watcher.OnDialog
         watcher.OnDialog = Sub(f)
@@ -189,8 +197,7 @@ Public Class PayerTests
                                If s Is Nothing Then inner(f) : Return
                                s.BeginInvoke(Sub()
                                                  s.cboState.SelectedValue = "OR"
-                                                 s.txtStateId.Text = stateId
-                                                 s.BtSave.PerformClick()
+                                                 act(s)
                                                  s.Close()
                                              End Sub)
                            End Sub
@@ -205,18 +212,7 @@ Public Class PayerTests
                              Assert.Equal("12345678", New StateCodeVm().GetStateByStateCode("OR", id).Rows(0)("StateID"))
                              Assert.Equal("12345678", Db.GetValue("SELECT PayerStateCode01 FROM IrsFormData1099Nec;"))
                              Assert.Equal(DBNull.Value, Db.GetValue("SELECT PayerStateCode02 FROM IrsFormData1099Nec;"))
-                             OnFiler(watcher, Sub(d) Return, press:="State")
-                             Dim inner = watcher.OnDialog
-                             watcher.OnDialog = Sub(f)
-                                                    Dim s = TryCast(f, StateId)
-                                                    If s Is Nothing Then inner(f) : Return
-                                                    s.BeginInvoke(Sub()
-                                                                      s.cboState.SelectedValue = "OR"
-                                                                      s.btDelete.PerformClick()
-                                                                      s.Close()
-                                                                  End Sub)
-                                                End Sub
-                             manage.FilerUc1.btnEditFilerDetails.PerformClick()
+                             OnOregonStateId(manage, watcher, Sub(s) s.btDelete.PerformClick())
                              Assert.Equal("CA", Db.GetValue("SELECT group_concat(StateCode) FROM FilerStateId;"))
                          End Sub, Sub()
                                       Dim p = SavedPayer()
