@@ -206,7 +206,8 @@ Partial Public Class DataList
     ''' <summary>
     ''' Saves the screen's form. Save answers Nothing when the screen already said why it did not
     ''' save, the errors when the form breaks a rule, and an empty list when saved; a saved form is
-    ''' shown again from the ready list.
+    ''' shown again from the ready list, and not at all when the list's filter hides it, as the
+    ''' screens take a shown saved form for the ready list's current row.
     ''' </summary>
     Private Function SaveForm() As Boolean
         Dim errors As Dictionary(Of String, String) = _formUc.Save()
@@ -225,13 +226,15 @@ Partial Public Class DataList
         Dim trans As String = _formUc.Vm.TransId
         Dim filerId = SelectedFiler.Id
         CollectingRecipients()
+        Dim listed = False
         For Each row As DataGridViewRow In dgvRecipFormsReadyForFiling.Rows
             If row.Cells("ClientId").Value.ToString() = trans Then
                 dgvRecipFormsReadyForFiling.CurrentCell = row.Cells(1)
                 row.Selected = True
+                listed = True
             End If
         Next
-        _formUc.SetViewModel(recipientId, filerId, trans)
+        If listed Then _formUc.SetViewModel(recipientId, filerId, trans) Else ShowPayer()
         Return True
     End Function
 
@@ -281,11 +284,8 @@ Partial Public Class DataList
     Private Sub cbGetEfile_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbGetEfile.SelectedIndexChanged
         If _loading Then Return
         If SelectedIrsForm <> IrsFormType.Form1096_Gw2 AndAlso IsPayerForm Then Return
-        If IsPayerForm Then
-            If ConfirmLeave() Then ShowPayer()
-        Else
-            CollectingRecipients()
-        End If
+        ' As for another payer: a saved form that the new filter hides must not stay on the screen.
+        If ConfirmLeave() Then ShowPayer()
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click

@@ -314,6 +314,7 @@ Public Class Form1099IntTests
                     Dim filerId = AddPayer("Acme Bank")
                     AddForm(AddRecipient(filerId, "Baker"), 1)
                     AddForm(AddRecipient(filerId, "Carter"), 2, "UPDATE IrsFormData1099Int SET IsEFile = 1 WHERE ClientId = 2;")
+                    AddRecipient(filerId, "Davis")
                 End Sub,
                 Sub(dl, uc, watcher)
                     Dim counts = {"All", "Paper", "E-file"}.Select(Function(choice)
@@ -321,6 +322,15 @@ Public Class Form1099IntTests
                                                                        Return dl.dgvRecipFormsReadyForFiling.Rows.Count
                                                                    End Function)
                     Assert.Equal({2, 1, 1}, counts)
+                    ' A saved form that the filter hides leaves the screen, for the screens take a
+                    ' shown saved form for the ready grid's current row (its recipient boxes threw).
+                    ClickRow(dl.dgvRecipFormsNotReadyForFiling, 0)
+                    uc.txtInterestIncome.Text = "50"
+                    dl.btnSave.PerformClick()
+                    Assert.Equal({3, False}, {Forms().Length, uc.Enabled})
+                    ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+                    dl.cbGetEfile.SelectedItem = "Paper"
+                    Assert.False(uc.Enabled)
                 End Sub)
     End Sub
 
