@@ -108,7 +108,7 @@ Public Class LoginIn
             ds.Tables(0).Rows(0)("ProductName") = "LL"
         End If
         ' Any exception escaping the branches below, including one from VerifyUserAccount or
-        ' GetToken, is discarded by the final Catch. The dialog then stays open with no message.
+        ' GetToken, is shown by the final Catch. The dialog then stays open.
         Try
             Dim accountResult = VerifyUserAccount(apiwebsite, efileSite, txtEmail.Text, ProductKey)
             Select Case accountResult
@@ -142,19 +142,18 @@ Public Class LoginIn
                     End Try
 
                     If Not String.IsNullOrEmpty(LoginMessage) Then
+                        ' A case-insensitive "bad request" retries once, and the retry's
+                        ' LoginMessage is judged below as the first one would be.
+                        If LoginMessage.Contains("Error:") AndAlso LoginMessage.ToLower().Contains("bad request") Then
+                            LoginProcess(apiwebsite, efileSite, usertoken, txtEmail.Text, txtPassword.Text, ProductKey)
+                        End If
                         ' A message containing "Error:" is treated as a failure; any other
                         ' non-empty message counts as success.
                         If LoginMessage.Contains("Error:") Then
-                            ' A case-insensitive "bad request" retries once. The retry's new
-                            ' LoginMessage is not inspected in this call.
-                            If (LoginMessage.ToLower().Contains("bad request")) Then
-                                LoginProcess(apiwebsite, efileSite, usertoken, txtEmail.Text, txtPassword.Text, ProductKey)
-                            Else
-                                MsgBox(LoginMessage, MsgBoxStyle.Critical, "E-file Log In")
-                                txtError.Text = LoginMessage
-                                txtError.ForeColor = Color.Red
-                                Return
-                            End If
+                            MsgBox(LoginMessage, MsgBoxStyle.Critical, "E-file Log In")
+                            txtError.Text = LoginMessage
+                            txtError.ForeColor = Color.Red
+                            Return
                         Else
                             ' The dialog ends when this handler returns, after the destination
                             ' window or browser page opens.
@@ -174,7 +173,7 @@ Public Class LoginIn
                                         Dim message As String = "Unknown Efile Error." + vbCrLf + ex.Message
                                         ' File.AppendText creates efile.log if it is absent but
                                         ' not EfileFolderPath. A missing folder throws here, and
-                                        ' the outer Catch discards that exception.
+                                        ' the outer Catch shows that exception.
                                         Using sw As StreamWriter = File.AppendText(BaseVm.EfileFolderPath & "\efile.log")
                                             sw.WriteLine(" ")
                                             sw.WriteLine("==========  Begin  ============")
@@ -361,6 +360,7 @@ Public Class LoginIn
             End Select
 
         Catch ex As Exception
+            MsgBox("Unknown Efile Error." + vbCrLf + ex.Message, , "E-filing Error")
         End Try
 
     End Sub
