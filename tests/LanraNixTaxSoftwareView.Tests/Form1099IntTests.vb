@@ -334,4 +334,25 @@ Public Class Form1099IntTests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EditingTheRecipientOfASavedFormKeepsThatFormOnTheScreen()
+        WithInt(Sub()
+                    Dim filerId = AddPayer("Acme Bank")
+                    AddForm(AddRecipient(filerId, "Baker"), 1)
+                    AddForm(AddRecipient(filerId, "Carter"), 2)
+                    Db.UpdateDetails("UPDATE BusinessEntity SET AddressStreetLine1 = '2 Oak Ave', AddressCity = 'Dallas', AddressPostalCode = '75201';")
+                End Sub,
+                Sub(dl, uc, watcher)
+                    ' The screen finds the form's row again by its place in the ready grid.
+                    ClickRow(dl.dgvRecipFormsReadyForFiling, 0)
+                    watcher.OnDialog = Sub(f)
+                                           Dim d = DirectCast(f, Filer)
+                                           d.txtLastName.Text = "Zeller"
+                                           d.BeginInvoke(New Action(AddressOf d.btnSave.PerformClick))
+                                       End Sub
+                    Raise(uc.txtRecipientNameLast, "OnClick")
+                    Assert.Equal({"Zeller", "1"}, {uc.txtRecipientNameLast.Text, uc.Vm.TransId})
+                End Sub)
+    End Sub
+
 End Class
