@@ -168,6 +168,32 @@ Public Class EfileTests
     End Sub
 
     <Fact>
+    Public Sub LoginSaysWhyWhenTheServiceCannotBeReached()
+        UiThread.Run(Sub()
+                         Setup()
+                         Dim address = TestHost.SetSetting("BaseUrlQaProd", "http://127.0.0.1:9/efile/qa-api")
+                         Using watcher As New DialogWatcher()
+                             watcher.OnDialog = Sub(f)
+                                                    If TypeOf f IsNot LoginIn Then Press(f, "OK") : Return
+                                                    _logIn = CType(f, LoginIn)
+                                                    _logIn.txtEmail.Text = _email
+                                                    _logIn.txtPassword.Text = Password
+                                                    _logIn.BeginInvoke(Sub()
+                                                                           _logIn.btLogIn.PerformClick()
+                                                                           _logIn.Close()
+                                                                       End Sub)
+                                                End Sub
+                             Dim host = StartHost()
+                             TestHost.SetSetting("BaseUrlQaProd", address)
+                             host.mnuElectronicFiling.PerformClick()
+                             UiThread.Pump(500)
+                             Assert.Contains(watcher.Seen, Function(s) s.StartsWith("E-filing Error"))
+                             Finish(host)
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LandingPageGivesThePageAddressOnTheStandInForTheSession()
         UiThread.Run(Sub()
                          Dim vm = Setup()

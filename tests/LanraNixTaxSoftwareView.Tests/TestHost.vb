@@ -1,5 +1,7 @@
+Imports System.Configuration
 Imports System.Data.SQLite
 Imports System.Net.Sockets
+Imports System.Reflection
 Imports LanraNix.TaxSoftware.ViewModel
 
 ''' <summary>
@@ -37,6 +39,14 @@ Public Module TestHost
         vm.UpdateDatabaseBeforeLaunch("v" & GetType(MdiHost).Assembly.GetName().Version.ToString())
         vm.GetApplicationSettings()
     End Sub
+
+    ''' <summary>Sets a setting in Mono's cached configuration, from which each read of a setting is made; returns the old value.</summary>
+    Public Function SetSetting(key As String, value As String) As String
+        Dim system = GetType(ConfigurationManager).GetField("configSystem", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Dim settings = CType(system.GetType().GetProperty("Configuration", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(system), Configuration).AppSettings.Settings
+        SetSetting = settings(key).Value
+        settings(key).Value = value
+    End Function
 
     Private _services As Process
 

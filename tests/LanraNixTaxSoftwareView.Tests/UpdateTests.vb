@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.Net.Sockets
 Imports System.Reflection
 Imports LanraNix.TaxSoftware.ViewModel
@@ -45,12 +44,9 @@ Public Class UpdateTests
         Environment.SetEnvironmentVariable("STUB_LOG_FOLDER", Nothing)
     End Sub
 
-    ''' <summary>Sets a setting in Mono's cached configuration, from which each read of a setting is made.</summary>
     Private Sub SetSetting(key As String, value As String)
-        Dim system = GetType(ConfigurationManager).GetField("configSystem", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        Dim settings = CType(system.GetType().GetProperty("Configuration", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(system), Configuration).AppSettings.Settings
-        If Not _saved.ContainsKey(key) Then _saved(key) = settings(key).Value
-        settings(key).Value = value
+        Dim old = TestHost.SetSetting(key, value)
+        If Not _saved.ContainsKey(key) Then _saved(key) = old
     End Sub
 
     Private Shared Function FreePort() As Integer
